@@ -1,0 +1,53 @@
+Partial Class Chrom_CCCSep
+	Inherits UserControlBase
+
+	Friend WithEvents _chkFSpec_15 As CheckBox
+	Friend WithEvents _chkFSpec_14 As CheckBox
+	Friend WithEvents _chkFSpec_13 As CheckBox
+	Friend WithEvents _chkFSpec_12 As CheckBox
+	Friend WithEvents _chkFSpec_11 As CheckBox
+	Friend WithEvents _chkFSpec_10 As CheckBox
+	Friend WithEvents _chkFSpec_9 As CheckBox
+	Friend WithEvents _chkFSpec_8 As CheckBox
+	Friend WithEvents _chkFSpec_7 As CheckBox
+	Friend WithEvents _chkFSpec_6 As CheckBox
+	Friend WithEvents _chkFSpec_5 As CheckBox
+	Friend WithEvents _chkFSpec_4 As CheckBox
+	Friend WithEvents _chkFSpec_3 As CheckBox
+	Friend WithEvents _chkFSpec_2 As CheckBox
+	Friend WithEvents _chkFSpec_1 As CheckBox
+	Friend WithEvents _chkFSpec_0 As CheckBox
+	Friend WithEvents fraFSpec As GroupBox
+	Friend WithEvents _stbMain_TabPage1 As TabPage
+	Friend WithEvents _cmdHelp_2 As Button
+	Friend WithEvents _optRepType_1 As RadioButton
+	Friend WithEvents _optRepType_0 As RadioButton
+	Friend WithEvents fraRepType As GroupBox
+	Friend WithEvents _optRepComp_0 As RadioButton
+	Friend WithEvents _optRepComp_1 As RadioButton
+	Friend WithEvents fraRepScope As GroupBox
+	Friend WithEvents fraRepComp As GroupBox
+	Friend WithEvents _optRepTotal_1 As RadioButton
+	Friend WithEvents _optRepTotal_0 As RadioButton
+	Friend WithEvents fraRepTotal As GroupBox
+	Friend WithEvents cmdReset As Button
+	Friend WithEvents chkReport As CheckBox
+	Friend WithEvents cmdAccum As Button
+	Friend WithEvents fraReport As GroupBox
+	Friend WithEvents _stbMain_TabPage2 As TabPage
+	Friend WithEvents stbMain As TabControl
+	Friend WithEvents fraMain As GroupBox
+	Friend WithEvents cboOption As Microsoft.VisualBasic.Compatibility.VB6.ComboBoxArray
+	Friend WithEvents chkFSpec As Microsoft.VisualBasic.Compatibility.VB6.CheckBoxArray
+	Friend WithEvents chkPSpec As Microsoft.VisualBasic.Compatibility.VB6.CheckBoxArray
+	Friend WithEvents cmdHelp As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+	Friend WithEvents lblIn As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+	Friend WithEvents lblOption As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+	Friend WithEvents lblOptionUOM As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+	Friend WithEvents lblOut As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+	Friend WithEvents lblPort As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+	Friend WithEvents optRepComp As Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray
+	Friend WithEvents optRepTotal As Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray
+	Friend WithEvents optRepType As Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray
+	Friend WithEvents txtOption As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+End Class

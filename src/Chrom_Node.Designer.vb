@@ -1,0 +1,165 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Chrom_Node
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		IsInitializing = True
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+		IsInitializing = False
+	End Sub
+	'UserControl overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing Then
+			UserControl_Terminate()
+			'Required by the Windows Form Designer
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public ToolTip1 As System.Windows.Forms.ToolTip
+	Friend WithEvents cboOpt As System.Windows.Forms.ComboBox
+	Friend WithEvents cboMain As System.Windows.Forms.ComboBox
+	Friend WithEvents _cmdButtons_3 As System.Windows.Forms.Button
+	Friend WithEvents _cmdButtons_0 As System.Windows.Forms.Button
+	Friend WithEvents _cmdButtons_1 As System.Windows.Forms.Button
+	Friend WithEvents _cmdButtons_2 As System.Windows.Forms.Button
+	Friend WithEvents lblOpt As System.Windows.Forms.Label
+	Friend WithEvents lblMain As System.Windows.Forms.Label
+	Friend WithEvents fraMain As System.Windows.Forms.GroupBox
+	Friend WithEvents cmdButtons As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+	'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container
+		Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
+		Me.fraMain = New System.Windows.Forms.GroupBox
+		Me.cboOpt = New System.Windows.Forms.ComboBox
+		Me.cboMain = New System.Windows.Forms.ComboBox
+		Me._cmdButtons_3 = New System.Windows.Forms.Button
+		Me._cmdButtons_0 = New System.Windows.Forms.Button
+		Me._cmdButtons_1 = New System.Windows.Forms.Button
+		Me._cmdButtons_2 = New System.Windows.Forms.Button
+		Me.lblOpt = New System.Windows.Forms.Label
+		Me.lblMain = New System.Windows.Forms.Label
+		Me.cmdButtons = New Microsoft.VisualBasic.Compatibility.VB6.ButtonArray(components)
+		Me.fraMain.SuspendLayout()
+		CType(Me.cmdButtons, System.ComponentModel.ISupportInitialize).BeginInit()
+		Me.SuspendLayout()
+		Me.fraMain.BackColor = System.Drawing.SystemColors.Control
+		Me.fraMain.Controls.Add(cboOpt)
+		Me.fraMain.Controls.Add(cboMain)
+		Me.fraMain.Controls.Add(_cmdButtons_3)
+		Me.fraMain.Controls.Add(_cmdButtons_0)
+		Me.fraMain.Controls.Add(_cmdButtons_1)
+		Me.fraMain.Controls.Add(_cmdButtons_2)
+		Me.fraMain.Controls.Add(lblOpt)
+		Me.fraMain.Controls.Add(lblMain)
+		Me.fraMain.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.fraMain.Location = New System.Drawing.Point(6, 0)
+		Me.fraMain.Margin = New System.Windows.Forms.Padding(0)
+		Me.fraMain.Name = "fraMain"
+		Me.fraMain.Padding = New System.Windows.Forms.Padding(0)
+		Me.fraMain.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.fraMain.Size = New System.Drawing.Size(321, 133)
+		Me.fraMain.TabIndex = 0
+		Me.fraMain.TabStop = False
+		Me.cboOpt.BackColor = System.Drawing.SystemColors.Window
+		Me.cboOpt.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cboOpt.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me.cboOpt.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.cboOpt.Items.AddRange(New Object(){"All equal", "Average inlet", "Minimum inlet"})
+		Me.cboOpt.Location = New System.Drawing.Point(108, 40)
+		Me.cboOpt.Name = "cboOpt"
+		Me.cboOpt.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cboOpt.Size = New System.Drawing.Size(97, 21)
+		Me.cboOpt.TabIndex = 7
+		Me.cboOpt.TabStop = False
+		Me.cboMain.BackColor = System.Drawing.SystemColors.Window
+		Me.cboMain.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cboMain.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me.cboMain.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.cboMain.Items.AddRange(New Object(){"Yes", "No"})
+		Me.cboMain.Location = New System.Drawing.Point(108, 18)
+		Me.cboMain.Name = "cboMain"
+		Me.cboMain.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cboMain.Size = New System.Drawing.Size(53, 21)
+		Me.cboMain.TabIndex = 6
+		Me.cboMain.TabStop = False
+		Me._cmdButtons_3.BackColor = System.Drawing.SystemColors.Control
+		Me._cmdButtons_3.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cmdButtons_3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdButtons.SetIndex(_cmdButtons_3, CType(3, Short))
+		Me._cmdButtons_3.Location = New System.Drawing.Point(212, 44)
+		Me._cmdButtons_3.Name = "_cmdButtons_3"
+		Me._cmdButtons_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cmdButtons_3.Size = New System.Drawing.Size(97, 25)
+		Me._cmdButtons_3.TabIndex = 5
+		Me._cmdButtons_3.Text = "Initials"
+		Me._cmdButtons_3.UseVisualStyleBackColor = False
+		Me._cmdButtons_0.BackColor = System.Drawing.SystemColors.Control
+		Me._cmdButtons_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cmdButtons_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdButtons.SetIndex(_cmdButtons_0, CType(0, Short))
+		Me._cmdButtons_0.Location = New System.Drawing.Point(212, 16)
+		Me._cmdButtons_0.Name = "_cmdButtons_0"
+		Me._cmdButtons_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cmdButtons_0.Size = New System.Drawing.Size(97, 25)
+		Me._cmdButtons_0.TabIndex = 4
+		Me._cmdButtons_0.Text = "Specify"
+		Me._cmdButtons_0.UseVisualStyleBackColor = False
+		Me._cmdButtons_1.BackColor = System.Drawing.SystemColors.Control
+		Me._cmdButtons_1.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cmdButtons_1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdButtons.SetIndex(_cmdButtons_1, CType(1, Short))
+		Me._cmdButtons_1.Location = New System.Drawing.Point(212, 72)
+		Me._cmdButtons_1.Name = "_cmdButtons_1"
+		Me._cmdButtons_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cmdButtons_1.Size = New System.Drawing.Size(97, 25)
+		Me._cmdButtons_1.TabIndex = 2
+		Me._cmdButtons_1.Text = "Results"
+		Me._cmdButtons_1.UseVisualStyleBackColor = False
+		Me._cmdButtons_2.BackColor = System.Drawing.SystemColors.Control
+		Me._cmdButtons_2.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cmdButtons_2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdButtons.SetIndex(_cmdButtons_2, CType(2, Short))
+		Me._cmdButtons_2.Location = New System.Drawing.Point(212, 100)
+		Me._cmdButtons_2.Name = "_cmdButtons_2"
+		Me._cmdButtons_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cmdButtons_2.Size = New System.Drawing.Size(97, 25)
+		Me._cmdButtons_2.TabIndex = 1
+		Me._cmdButtons_2.Text = "Help"
+		Me._cmdButtons_2.UseVisualStyleBackColor = False
+		Me.lblOpt.BackColor = System.Drawing.SystemColors.Control
+		Me.lblOpt.Cursor = System.Windows.Forms.Cursors.Default
+		Me.lblOpt.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblOpt.Location = New System.Drawing.Point(8, 42)
+		Me.lblOpt.Name = "lblOpt"
+		Me.lblOpt.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.lblOpt.Size = New System.Drawing.Size(124, 17)
+		Me.lblOpt.TabIndex = 8
+		Me.lblOpt.Text = "Pressure Constraint"
+		Me.lblMain.BackColor = System.Drawing.SystemColors.Control
+		Me.lblMain.Cursor = System.Windows.Forms.Cursors.Default
+		Me.lblMain.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblMain.Location = New System.Drawing.Point(8, 20)
+		Me.lblMain.Name = "lblMain"
+		Me.lblMain.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.lblMain.Size = New System.Drawing.Size(137, 17)
+		Me.lblMain.TabIndex = 3
+		Me.lblMain.Text = "Include Deadspace:"
+		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0F, 13.0F)
+		Me.Controls.Add(fraMain)
+		Me.Name = "Chrom_Node"
+		Me.Size = New System.Drawing.Size(333, 139)
+		Me.fraMain.ResumeLayout(False)
+		CType(Me.cmdButtons, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.ResumeLayout(False)
+	End Sub
+#End Region
+End Class
