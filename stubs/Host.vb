@@ -349,8 +349,8 @@ Namespace FlowsheetHost
         End Function
 
         ''' <summary>
-        ''' Reads a flowsheet file (format in the README): components, blocks, streams and
-        ''' variables, one a line.
+        ''' Reads a flowsheet file (format in the README): components, blocks, streams, ports with no
+        ''' stream yet and variables, one a line.
         ''' </summary>
         Public Sub Read(ByVal file As String)
             For Each raw As String In System.IO.File.ReadAllLines(file)
@@ -372,6 +372,8 @@ Namespace FlowsheetHost
                         If s.ToPort IsNot Nothing Then s.ToPort.Connection.Add(s)
                         Streams.Add(s)
                         models(Key(words(1))) = s
+                    Case "port"
+                        Port(words(1))
                     Case Else
                         AddVariable(line)
                 End Select
