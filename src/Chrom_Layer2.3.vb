@@ -10,6 +10,32 @@ Partial Public Class Chrom_Layer2
 
     Private z As Short
 
+    ''' <summary>
+    ''' Indexes of this page's control arrays (cboOptions with lblOptions, txtOptions, chkOpt) that
+    ''' Validate_Options and UpdateCombo work on.
+    ''' </summary>
+    Private Enum CCount
+        ratedef = 5 'Film_Model
+        kinmodel = 6 'Kinetic_Model
+        effstoption = 7 'MTC_Type
+        NumAdsComp = 8 'Isotherm_Form
+        estdiffs = 10 'DiffType
+        parafixediff = 11 'PNodes
+        computeadsorp = 12 'IsothermLoadingBase
+        updateeffstofeed = 14 'chkOpt: Global|IsIsothermal
+        fromstream = 15 'DH_Type
+        updatefeed = 16 'Heat_AdsPhase_Type
+        updatetemp = 17 'Wall_EB_Type
+        paradsmeth = 18 'PPDE_Method
+        usecompositionfromstream = 18 'chkOpt: IncludeConduction
+        ModulateRefComp = 19 'ModRefComp
+        paraparamdensity = 20 'DiffTypeS
+        paracondmeth = 21 'DiffMode
+        accountforoxiremoval = 26 'chkOpt: HaveBedDeadVolume
+        printallinletprofile = 27 'chkOpt: Channelled
+        flowdistoption = 28 'chkOpt: DelayChannel
+    End Enum
+
 #Region "Context Interface"
 
     'export spec values to an external file
@@ -61,14 +87,14 @@ Partial Public Class Chrom_Layer2
                         ' Keeps only direct members of the block: the name after the "block."
                         ' prefix must contain no further dot. For block B1, "B1.T" is kept and
                         ' "B1.Layer.T" is skipped.
-                        If InStr(Right(.Name, Len(.Name) - (Len(strVariable) + 1)), ".") = 0 Then
+                        If InStr(Strings.Right(.Name, Len(.Name) - (Len(strVariable) + 1)), ".") = 0 Then
                             ' Non-parameter variables are exported only when fixed and not hidden,
                             ' with the value in current units.
                             If Not .IsParameter And (.IsAlgebraicVariable Or .IsStateVariable) Then
                                 If LCase(.Spec) = "fixed" And Not .IsHidden Then
                                     lCount = lCount + 1
                                     ReDim Preserve PassVar(lCount)
-                                    PassVar(lCount).Name_Renamed = Right(.Name, Len(.Name) - (Len(strVariable) + 1))
+                                    PassVar(lCount).Name_Renamed = Strings.Right(.Name, Len(.Name) - (Len(strVariable) + 1))
                                     PassVar(lCount).IsParameter = False
                                     PassVar(lCount).NumericValue = .Value("CurrentUnits")
                                     PassVar(lCount).UOM = CStr(.Units)
@@ -85,7 +111,7 @@ Partial Public Class Chrom_Layer2
                                         If Not .Name Like "*componentlist" Then
                                             lCount = lCount + 1
                                             ReDim Preserve PassVar(lCount)
-                                            PassVar(lCount).Name_Renamed = Right(.Name, Len(.Name) - (Len(strVariable) + 1))
+                                            PassVar(lCount).Name_Renamed = Strings.Right(.Name, Len(.Name) - (Len(strVariable) + 1))
                                             PassVar(lCount).IsParameter = True
                                             If VarType(.Value) = VariantType.Boolean Then
                                                 PassVar(lCount).StringValue = .Value.ToString

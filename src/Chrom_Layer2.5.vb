@@ -422,7 +422,7 @@ Partial Public Class Chrom_Layer2
         ' Compound column types keep their profiles inside a Column_ array, so one more path level
         ' is inserted, e.g. "FS.B1." & "Column_(*)." & "Axial_Distance(*)". Without wildcards,
         ' Like here is a case-insensitive equality test.
-        If LCase(Right(sType, 10)) Like "separator2" Or LCase(Right(sType, 8)) Like "carousel" Then
+        If LCase(Strings.Right(sType, 10)) Like "separator2" Or LCase(Strings.Right(sType, 8)) Like "carousel" Then
             sTemp = "Column_(*)."
         Else
             sTemp = ""

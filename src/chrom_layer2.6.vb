@@ -103,8 +103,8 @@ Partial Public Class Chrom_Layer2
 				' get variable value
 				If IsNumeric(txtGlobalTemp.Text) Then
 					' if number entered - check for bounds
-					If (CDbl(txtGlobalTemp.Text) >= vars.Lower _
-					 And CDbl(txtGlobalTemp.Text) <= vars.Upper) Then
+					If (CDbl(txtGlobalTemp.Text) >= vars.Lower("CurrentUnits") _
+					 And CDbl(txtGlobalTemp.Text) <= vars.Upper("CurrentUnits")) Then
 						' inside bounds - check if value has changed
 						If vars.Value("CurrentUnits") <> CDbl(txtGlobalTemp.Text) Then
 							' value has changed - send to COM object
