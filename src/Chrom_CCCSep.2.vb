@@ -238,6 +238,14 @@ Partial Public Class Chrom_CCCSep
             MsgBox("Error occuring during value load." & vbCrLf & Err.Description & vbCrLf & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
     End Sub
+    Private Sub Load_Comp_List()
+        ' Show the component list this unit works with
+        With cboCompList
+            .Items.Clear()
+            .Items.Add(ControlContext.ComponentList.Value)
+            .Text = ControlContext.ComponentList.Value
+        End With
+    End Sub
     Private Sub Enable_Controls()
         ' Called form main load and from timer when the model enters run mode
         Dim sState As String

@@ -13,7 +13,7 @@ Partial Public Class Chrom_CCCSep
             ' Only product and feed units hold these accumulators, and other block types are left
             ' untouched. Members are late bound through Object.
             Select Case LCase(objBlock.TypeName)
-                Case "product_unit", "feed_unit"
+                Case sProdUnitType, sFeedUnitType
                     ' Each total has a C-prefixed counterpart, and both must be cleared together.
                     objBlock.Total_Material.Value = 0                            ' reset totalization accumulator
                     objBlock.Total_Energy.Value = 0                         ' reset totalization accumulator
@@ -108,6 +108,78 @@ Partial Public Class Chrom_CCCSep
         ElseIf lngP > 2 Then
             If stbMain.SelectedIndex <> 1 Then stbMain.SelectedIndex = 1
         End If
+    End Sub
+
+    Private Sub Examine_Flowsheet()
+        ' Collect every other block of the flowsheet, with its specs and the streams that join it
+        ' to this unit, and offer those streams in the port editor
+        Try
+            Dim oBlock As Object
+            Dim sStream As Object
+            Dim blk As Block
+            Dim str As Stream
+
+            sMyName = ControlContext.Name
+            BlockInfo.Clear()
+            BlockInfo.AccumTypes = sAccumTypes
+            BlockInfo.ExternalTypes = sExternalTypes
+            For Each oBlock In Flowsheet.Blocks
+                If oBlock.GetPath <> ControlContext.GetPath Then
+                    ' Only the external units have the flow and pressure specs of the specs tab
+                    If sExternalTypes Like "*" & oBlock.TypeName & "*" Then
+                        BlockInfo.Add(oBlock.Name, oBlock.TypeName, oBlock.flowrate.Spec, oBlock.Pressure.Spec)
+                    Else
+                        BlockInfo.Add(oBlock.Name, oBlock.TypeName, "", "")
+                    End If
+                End If
+            Next oBlock
+
+            ' Inlet streams belong to the block at their source, outlet streams to the block at
+            ' their destination
+            iNumIn = ControlContext.Process_In.ConnectionSet.Value.Count
+            For Each sStream In ControlContext.Process_In.ConnectionSet.Value
+                BlockInfo.Item(Flowsheet.Streams(sStream).InputBlockName).Streams.Add(sStream, sIn, _
+                    Flowsheet.Resolve(sMyName & "." & sIniIn & "(""" & sStream & """)").Value, _
+                    Flowsheet.Resolve(sMyName & "." & sCurIn & "(""" & sStream & """)").Value, sStream)
+            Next sStream
+            iNumOut = ControlContext.Process_Out.ConnectionSet.Value.Count
+            For Each sStream In ControlContext.Process_Out.ConnectionSet.Value
+                BlockInfo.Item(Flowsheet.Streams(sStream).OutputBlockName).Streams.Add(sStream, sOut, _
+                    Flowsheet.Resolve(sMyName & "." & sIniOut & "(""" & sStream & """)").Value, _
+                    Flowsheet.Resolve(sMyName & "." & sCurOut & "(""" & sStream & """)").Value, sStream)
+            Next sStream
+
+            ' The port editor offers these streams; it is refilled only while closed, and the
+            ' refill is no choice of the user's
+            If Not cboPort.Visible Then
+                raiseCboPortSelectedIndexChanged = False
+                cboPort.Items.Clear()
+                cboPort.Items.Add(sUnCon)
+                For Each blk In BlockInfo
+                    For Each str In blk.Streams
+                        cboPort.Items.Add(blk.Name & sSep & str.Direction)
+                    Next str
+                Next blk
+            End If
+        Catch ex As Exception
+            MsgBox("Error occured during flowsheet examination." & vbCrLf & _
+            Err.Description & vbCrLf & _
+            "Number: " & CStr(Err.Number), vbCritical, fraMain.Text)
+        End Try
+    End Sub
+
+    Private Sub Check_For_Port_1()
+        ' The first port of the unit must take an inlet stream
+        Dim objBlock As Block
+        Dim objStream As Stream
+
+        For Each objBlock In BlockInfo
+            For Each objStream In objBlock.Streams
+                If objStream.Direction Like sIn And objStream.InitialPort = 1 Then Exit Sub
+            Next objStream
+        Next objBlock
+        MsgBox("No inlet stream is" & vbNewLine & "connected to port 1!" & vbNewLine & vbNewLine & _
+            "Please correct.", MsgBoxStyle.Exclamation, "Check Port 1")
     End Sub
 
     Private Sub Check_Port_Assignment()

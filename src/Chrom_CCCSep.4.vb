@@ -148,6 +148,14 @@ Partial Public Class Chrom_CCCSep
     Private Sub cboPort_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPort.Leave, cboPort.LostFocus
         cboPort.Visible = False
     End Sub
+    Private Sub cboCompList_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboCompList.SelectedIndexChanged
+        If IsInitializing Then Exit Sub
+        ' The chosen list becomes the unit's component list, which sets the report's columns
+        If bOpened And ControlContext.ComponentList.Value <> cboCompList.Text Then
+            ControlContext.ComponentList.Value = cboCompList.Text
+            Call PrepareReportTable()
+        End If
+    End Sub
     Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboOption.SelectedIndexChanged
         If IsInitializing Then Exit Sub
         Dim Index As Short = cboOption.GetIndex(eventSender)

@@ -200,6 +200,20 @@ Namespace FlowsheetHost
                 Return ToPort IsNot Nothing
             End Get
         End Property
+
+        ''' <summary>The name of the block at the stream's source end, "" when that end is open.</summary>
+        Public ReadOnly Property InputBlockName As String
+            Get
+                Return If(FromPort Is Nothing, "", FromPort.GetPath.Split("."c)(0))
+            End Get
+        End Property
+
+        ''' <summary>The name of the block at the stream's destination end, "" when that end is open.</summary>
+        Public ReadOnly Property OutputBlockName As String
+            Get
+                Return If(ToPort Is Nothing, "", ToPort.GetPath.Split("."c)(0))
+            End Get
+        End Property
     End Class
 
     ''' <summary>A block's port, e.g. B1.Process_In, with the streams connected to it.</summary>
