@@ -5,25 +5,19 @@ Imports Xunit
 
 Public Class CCCSepTests
 
-    ''' <summary>Runs the action while a timer answers every modal dialog it opens; returns their texts.</summary>
-    Private Shared Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
-        Dim texts As New List(Of String)
+    ''' <summary>Runs the action while a timer answers every modal dialog it opens (Harness's Dialogs needs the window first).</summary>
+    Private Shared Sub Answering(ByVal action As Action)
         Using t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal Then
-                                           Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                           texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
-                                           f.DialogResult = answer
-                                       End If
+                                       If f.Modal Then f.DialogResult = DialogResult.OK
                                    Next
                                End Sub
             t.Start()
             action()
             Application.DoEvents()
         End Using
-        Return texts
-    End Function
+    End Sub
 
     ''' <summary>
     ''' The window on the separator CCC1 (or on the flowsheet), made while message boxes are
@@ -75,7 +69,7 @@ Public Class CCCSepTests
                 w.Var("RC1.SetCycleTime").Value = True
                 If organizer Then w.App.Simulation.Flowsheet.Blocks("V1").TypeName = "Cycle_Organizer"
                 w.Farm.cboBlock(0).SelectedIndex = w.Farm.cboBlock(0).Items.IndexOf("CCC1")
-                Answering(Sub() w.Farm.cmdBlock(0).PerformClick())
+                w.Dialogs(Sub() w.Farm.cmdBlock(0).PerformClick())
                 Assert.True(w.Page(Of Chrom_CCCSep)().Visible)
                 Assert.Equal(False, w.Var("CCC1.SetCycleTime").Value)
                 Assert.Equal(Not organizer, w.Var("RC1.SetCycleTime").Value)
@@ -89,13 +83,13 @@ Public Class CCCSepTests
             Dim p = w.Page(Of Chrom_CCCSep)()
             For Each bad In {"2", "31", "x"}
                 p.txtNumLayers.Text = bad
-                Dim texts = Answering(Sub() Raise(p.txtNumLayers, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+                Dim texts = w.Dialogs(Sub() Raise(p.txtNumLayers, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
                 Assert.Equal(If(bad = "x", "The value you have entered is not numeric", "You must have 3 to 30 columns in the unit"), texts.Single())
                 Assert.Equal("4", p.txtNumLayers.Text)
             Next
             ' Port 4 of D1 lies beyond 3 columns: it moves to the highest free port.
             p.txtNumLayers.Text = "3"
-            Dim moved = Answering(Sub() Raise(p.txtNumLayers, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+            Dim moved = w.Dialogs(Sub() Raise(p.txtNumLayers, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
             Assert.Equal(3, w.Var("CCC1.Number_Ports").Value)
             Assert.StartsWith("Invalid port assignments where found.", moved.Single())
             Assert.Equal(3, w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value)
@@ -107,7 +101,7 @@ Public Class CCCSepTests
         Using w = Open()
             Dim p = w.Page(Of Chrom_CCCSep)()
             p.txtOption(1).Text = "500"
-            Dim texts = Answering(Sub() Raise(p.txtOption(1), "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+            Dim texts = w.Dialogs(Sub() Raise(p.txtOption(1), "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
             Assert.Equal("The value you have provided for" & vbLf & "Port switching intervalis beyond" & vbLf & "the bounds of 1 to 100", texts.Single().Replace(vbCrLf, vbLf))
             Assert.Equal("10", p.txtOption(1).Text)
             p.cboOption(1).SelectedIndex = p.cboOption(1).Items.IndexOf("s")
@@ -128,7 +122,7 @@ Public Class CCCSepTests
             ClickPort(p, 4, 4)
             Assert.True(p.cboPort.Visible)
             Assert.Equal({"Unconnected", "FEED - In", "PUMP - In", "PROD - Out"}, p.cboPort.Items.Cast(Of String)())
-            Dim texts = Answering(Sub() p.cboPort.SelectedIndex = 3, DialogResult.Yes)
+            Dim texts = w.Dialogs(Sub() p.cboPort.SelectedIndex = 3, DialogResult.Yes)
             Assert.StartsWith("Do you really want to change", texts.Single())
             Assert.Equal(4, w.Var("CCC1.Initial_Outlet_Port(""P1"")").Value)
             Assert.Equal("4", Cells(p.UltraGridPort, 2)(1))
@@ -147,13 +141,13 @@ Public Class CCCSepTests
         Using w = Open()
             Dim p = w.Page(Of Chrom_CCCSep)()
             ClickPort(p, 1, 4)
-            Answering(Sub() p.cboPort.SelectedIndex = 2, DialogResult.No)
+            w.Dialogs(Sub() p.cboPort.SelectedIndex = 2, DialogResult.No)
             Assert.Equal(4, w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value)
             ClickPort(p, 1, 4)
-            Assert.Empty(Answering(Sub() p.cboPort.SelectedIndex = 2, DialogResult.Yes).Skip(1))
+            Assert.Single(w.Dialogs(Sub() p.cboPort.SelectedIndex = 2, DialogResult.Yes))
             Assert.Equal({1, 0}, {CInt(w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value), CInt(w.Var("CCC1.Initial_Inlet_Port(""F1"")").Value)})
             ClickPort(p, 1, 4)
-            Dim texts = Answering(Sub() p.cboPort.SelectedIndex = 0, DialogResult.Yes)
+            Dim texts = w.Dialogs(Sub() p.cboPort.SelectedIndex = 0, DialogResult.Yes)
             Assert.Equal("No inlet stream is" & vbLf & "connected to port 1!" & vbLf & vbLf & "Please correct.", texts.Last().Replace(vbCrLf, vbLf))
             Assert.Equal(0, w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value)
         End Using
