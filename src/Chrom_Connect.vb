@@ -58,7 +58,7 @@ Option Compare Text
 		' writing back an unchanged value.
 		If Not ControlContext.Include_Pipe_Lag.Value Like cboMain.Text Then
 			ControlContext.Include_Pipe_Lag.Value = cboMain.Text
-			cmdButtons(0).Enabled = cboMain.Text Like "yes"
+			cmdButtons(0).Enabled = cboMain.Text Like "yes" Or Flowsheet.Global.HydrostaticHead.Value = True
 		End If
 	End Sub
 	Private Sub cmdButtons_Click(ByVal eventSender As System.Object,

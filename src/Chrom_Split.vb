@@ -86,7 +86,7 @@ Imports ChromShared.General
                 With Flowsheet.Resolve(ControlContext.GetPath & "." & .Tag)
                     ' Writes only when the text differs, so picking the current value again leaves
                     ' the model untouched. Option Compare Text makes this match case-insensitive.
-                    If Not .Value Like .Text Then .Value = .Text
+                    If Not .Value Like cboMain(Index).Text Then .Value = cboMain(Index).Text
                 End With
             End With
             cmdButtons(3).Enabled = cboMain(1).Text Like "yes"

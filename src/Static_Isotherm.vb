@@ -127,7 +127,7 @@ ErrorHandler:
 					FlashOptions.Text = .Value
 					IsLoading = False
 					
-					If FlashOptions.Tag Like "isotherm_form" And FlashOptions.Text Like "ionx*" Then
+					If FlashOptions.Tag Like "isotherm_phase" And FlashOptions.Text Like "ionx*" Then
 						Call Check_CounterIon()
 					End If
 				End With
