@@ -274,27 +274,27 @@ Public Class DisplayBiLangmuir
             nports = theModel.Resolve("Number_Ports").Value
             For ncol = 1 To nports
                 If Not (CompName(0).Equals("High")) Then
-                    theObject = theModel.Resolve("IP(1,""" + CompName(0) + """)_Column(" + ncol.ToString + ")")
+                    theObject = theModel.Resolve("IP_Column(" + ncol.ToString + ",1,""" + CompName(0) + """)")
                     ' Each column adds a 1/nports share, so the result is the mean over columns.
                     ' With nports = 4 and column values 2, 2, 3, 3, the sum is 0.5 + 0.5 + 0.75 +
                     ' 0.75 = 2.5. If Number_Ports is 0 the loop never runs, and the zero sums are
                     ' written to the isotherm below.
                     theqm1(0) += theObject.value / nports
-                    theObject = theModel.Resolve("IP(2,""" + CompName(0) + """)_Column(" + ncol.ToString + ")")
+                    theObject = theModel.Resolve("IP_Column(" + ncol.ToString + ",2,""" + CompName(0) + """)")
                     theb1(0) += theObject.value / nports
-                    theObject = theModel.Resolve("IP(3,""" + CompName(0) + """)_Column(" + ncol.ToString + ")")
+                    theObject = theModel.Resolve("IP_Column(" + ncol.ToString + ",3,""" + CompName(0) + """)")
                     theqm2(0) += theObject.value / nports
-                    theObject = theModel.Resolve("IP(4,""" + CompName(0) + """)_Column(" + ncol.ToString + ")")
+                    theObject = theModel.Resolve("IP_Column(" + ncol.ToString + ",4,""" + CompName(0) + """)")
                     theb2(0) += theObject.value / nports
                 End If
                 If Not (CompName(1).Equals("Low")) Then
-                    theObject = theModel.Resolve("IP(1,""" + CompName(1) + """)_Column(" + ncol.ToString + ")")
+                    theObject = theModel.Resolve("IP_Column(" + ncol.ToString + ",1,""" + CompName(1) + """)")
                     theqm1(1) += theObject.value / nports
-                    theObject = theModel.Resolve("IP(2,""" + CompName(1) + """)_Column(" + ncol.ToString + ")")
+                    theObject = theModel.Resolve("IP_Column(" + ncol.ToString + ",2,""" + CompName(1) + """)")
                     theb1(1) += theObject.value / nports
-                    theObject = theModel.Resolve("IP(3,""" + CompName(1) + """)_Column(" + ncol.ToString + ")")
+                    theObject = theModel.Resolve("IP_Column(" + ncol.ToString + ",3,""" + CompName(1) + """)")
                     theqm2(1) += theObject.value / nports
-                    theObject = theModel.Resolve("IP(4,""" + CompName(1) + """)_Column(" + ncol.ToString + ")")
+                    theObject = theModel.Resolve("IP_Column(" + ncol.ToString + ",4,""" + CompName(1) + """)")
                     theb2(1) += theObject.value / nports
                 End If
             Next

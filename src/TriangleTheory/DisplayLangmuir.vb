@@ -192,15 +192,15 @@ Public Class DisplayLangmuir
             numCols = theModel.Resolve("Number_Ports").Value
             For lcol = 1 To numCols
                 If Not CompName(0).Equals("High") Then 'Dont update isotherm params if comp is High
-                    IPitem = theModel.Resolve("IP(1,""" & CompName(0) & """)_Column(" & lcol.ToString & ")")
+                    IPitem = theModel.Resolve("IP_Column(" & lcol.ToString & ",1,""" & CompName(0) & """)")
                     avXo(0) += IPitem.value / numCols
-                    IPitem = theModel.Resolve("IP(2,""" & CompName(0) & """)_Column(" & lcol.ToString & ")")
+                    IPitem = theModel.Resolve("IP_Column(" & lcol.ToString & ",2,""" & CompName(0) & """)")
                     avYo(0) += IPitem.value / numCols
                 End If
                 If Not CompName(1).Equals("Low") Then 'Dont update isotherm params if comp is Low
-                    IPitem = theModel.Resolve("IP(1,""" & CompName(1) & """)_Column(" & lcol.ToString & ")")
+                    IPitem = theModel.Resolve("IP_Column(" & lcol.ToString & ",1,""" & CompName(1) & """)")
                     avXo(1) += IPitem.value / numCols
-                    IPitem = theModel.Resolve("IP(2,""" & CompName(1) & """)_Column(" & lcol.ToString & ")")
+                    IPitem = theModel.Resolve("IP_Column(" & lcol.ToString & ",2,""" & CompName(1) & """)")
                     avYo(1) += IPitem.value / numCols
                 End If
             Next

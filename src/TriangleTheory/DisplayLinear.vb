@@ -214,15 +214,15 @@ Public Class DisplayLinear
             Dim TP As Integer = theModel.Resolve("Number_Ports").Value
             For j = 1 To TP
                 If Not CompName(0).Equals("High") Then
-                    ' Each column's H is read by name, for example IP(1,"A")_Column(2) for column
+                    ' Each column's H is read by name, for example IP_Column(2,1,"A") for column
                     ' 2.
-                    aValue = theModel.Resolve("IP(1,""" & CompName(0) & """)_Column(" & j.ToString & ")")
+                    aValue = theModel.Resolve("IP_Column(" & j.ToString & ",1,""" & CompName(0) & """)")
                     ' This averages over columns. With TP = 2 and values 2.0 and 3.0, the sum is
                     ' 1.0 + 1.5 = 2.5. If TP is 0 the loop is skipped and H becomes 0.
                     a(0) += aValue.value / TP
                 End If
                 If Not CompName(1).Equals("Low") Then
-                    aValue = theModel.Resolve("IP(1,""" & CompName(1) & """)_Column(" & j.ToString & ")")
+                    aValue = theModel.Resolve("IP_Column(" & j.ToString & ",1,""" & CompName(1) & """)")
                     a(1) += aValue.value / TP
                 End If
             Next

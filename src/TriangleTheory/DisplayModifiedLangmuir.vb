@@ -245,24 +245,24 @@ Public Class DisplayModifiedLangmuir : Inherits DisplayIsotherm
             Dim noOfPorts As Integer = theModel.Resolve("Number_Ports").Value
             For j = 1 To noOfPorts
                 If Not (CompName(0).Equals("High") Or CompName(1).Equals("Low")) Then
-                    ModelValue = theModel.Resolve("IP(1,""" & CompName(0) & """)_Column(" & j.ToString & ")")
+                    ModelValue = theModel.Resolve("IP_Column(" & j.ToString & ",1,""" & CompName(0) & """)")
                     ' Each port adds a quarter-share per component over the port count, giving the
                     ' mean of all 2×N values; with 2 ports and values 0.4, 0.6, 0.5, 0.5 lambda
                     ' becomes 0.5.
                     If Not (ModelValue Is Nothing) Then lambda += ModelValue.Value / 2 / noOfPorts
-                    ModelValue = theModel.Resolve("IP(1,""" & CompName(1) & """)_Column(" & j.ToString & ")")
+                    ModelValue = theModel.Resolve("IP_Column(" & j.ToString & ",1,""" & CompName(1) & """)")
                     If Not (ModelValue Is Nothing) Then lambda += ModelValue.Value / 2 / noOfPorts
                 End If
                 If Not CompName(0).Equals("High") Then
-                    ModelValue = theModel.Resolve("IP(2,""" & CompName(0) & """)_Column(" & j.ToString & ")")
+                    ModelValue = theModel.Resolve("IP_Column(" & j.ToString & ",2,""" & CompName(0) & """)")
                     If Not (ModelValue Is Nothing) Then qm(0) += ModelValue.value / noOfPorts
-                    ModelValue = theModel.Resolve("IP(3,""" & CompName(0) & """)_Column(" & j.ToString & ")")
+                    ModelValue = theModel.Resolve("IP_Column(" & j.ToString & ",3,""" & CompName(0) & """)")
                     If Not (ModelValue Is Nothing) Then B(0) += ModelValue.value / noOfPorts
                 End If
                 If Not CompName(1).Equals("Low") Then
-                    ModelValue = theModel.Resolve("IP(2,""" & CompName(1) & """)_Column(" & j.ToString & ")")
+                    ModelValue = theModel.Resolve("IP_Column(" & j.ToString & ",2,""" & CompName(1) & """)")
                     If Not (ModelValue Is Nothing) Then qm(1) += ModelValue.value / noOfPorts
-                    ModelValue = theModel.Resolve("IP(3,""" & CompName(1) & """)_Column(" & j.ToString & ")")
+                    ModelValue = theModel.Resolve("IP_Column(" & j.ToString & ",3,""" & CompName(1) & """)")
                     If Not (ModelValue Is Nothing) Then B(1) += ModelValue.value / noOfPorts
                 End If
             Next

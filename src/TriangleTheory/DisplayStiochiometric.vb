@@ -266,26 +266,26 @@ Public Class DisplayStiochiometric
             Dim port As Integer
             For port = 1 To num_ports
                 If Not (CompName(0).Equals("High") Or CompName(1).Equals("Low")) Then
-                    theCellInput = theModel.Resolve("IP(1,""" & CompName(0) & """)_Column(" & port.ToString & ")")
+                    theCellInput = theModel.Resolve("IP_Column(" & port.ToString & ",1,""" & CompName(0) & """)")
                     ' Each value is divided by 2 and by the port count, so qm is the mean over
                     ' both components and all ports. With 2 ports, A = 2 and 4, B = 3 and 5:
                     ' (2+4+3+5)/4 = 3.5. When Number_Ports is 0 the loop is skipped and the zeros
                     ' are stored below.
                     myqm += ((theCellInput.Value / 2) / num_ports)
-                    theCellInput = theModel.Resolve("IP(1,""" & CompName(1) & """)_Column(" & port.ToString & ")")
+                    theCellInput = theModel.Resolve("IP_Column(" & port.ToString & ",1,""" & CompName(1) & """)")
                     myqm += ((theCellInput.Value / 2) / num_ports)
                 End If
 
                 If Not CompName(0).Equals("High") Then
-                    theCellInput = theModel.Resolve("IP(2,""" & CompName(0) & """)_Column(" & port.ToString & ")")
+                    theCellInput = theModel.Resolve("IP_Column(" & port.ToString & ",2,""" & CompName(0) & """)")
                     myIsoParam(0) += (theCellInput.value / num_ports)
                 End If
                 If Not CompName(1).Equals("Low") Then
-                    theCellInput = theModel.Resolve("IP(2,""" & CompName(1) & """)_Column(" & port.ToString & ")")
+                    theCellInput = theModel.Resolve("IP_Column(" & port.ToString & ",2,""" & CompName(1) & """)")
                     myIsoParam(1) += (theCellInput.value / num_ports)
                 End If
                 If Not desorbComp.Equals("Desorb") Then
-                    theCellInput = theModel.Resolve("IP(2,""" & desorbComp & """)_Column(" & port.ToString & ")")
+                    theCellInput = theModel.Resolve("IP_Column(" & port.ToString & ",2,""" & desorbComp & """)")
                     myIsoParam(2) += (theCellInput.value / num_ports)
                 End If
             Next

@@ -2,11 +2,13 @@ Namespace TriangleTheory
 Partial Public Class MainView
     Inherits UserControl
 
+#If False Then ' The full property in MainView.4.vb is the one built.
     ''' <summary>
     ''' Declared as Object and read late-bound by CallHelp2. The host must set it before OpenHelp is
     ''' called.
     ''' </summary>
     Public Property ControlContext As Object
+#End If
 
     Private WithEvents PlaneIsotherm As DisplayIsotherm
 

@@ -138,6 +138,59 @@ Partial Public Class MainView
 
 
     End Sub
+
+    ''' <summary>
+    ''' Called from New, before the host sets a context: the solver, the units and their combos, and
+    ''' the scale of the form. Called again from the ControlContext setter: the stream and component
+    ''' lists of the flowsheet and the isotherm, each set to the choice kept in the triangle data
+    ''' when it is offered.
+    ''' </summary>
+    Private Sub InitialiseForm()
+        Dim XScale As Single = 1, YScale As Single = 1
+        Dim oTriT As Object, oItem As Object
+        Dim sStreams As New ArrayList, sComps As New ArrayList
+
+        If mvarControlContext Is Nothing Then
+            oSolver = New GlobalConvergeNewton
+            DefineUnits()
+            LoadUOMCombos(fraFeedConditions)
+            LoadUOMCombos(fraColumn)
+            LoadUOMCombos(fraOpCond)
+            ' GetDC and GetDeviceCaps are Windows DLLs; where they are not to be had the form keeps
+            ' its 96 dpi layout.
+            Try
+                CalculateScale(XScale, YScale)
+            Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException
+            End Try
+            If XScale <> 1 Or YScale <> 1 Then ScaleCore(XScale, YScale)
+            Exit Sub
+        End If
+
+        oTriT = mvarControlContext.TriT
+        sStreams.Add(sUD)
+        For Each oItem In mvarControlContext.Application.Simulation.Flowsheet.Streams
+            sStreams.Add(oItem.Name)
+        Next
+        sComps.Add(sUD)
+        For Each oItem In mvarControlContext.ComponentList.Components
+            sComps.Add(oItem)
+        Next
+        LoadNames(cboDesorbStream, sStreams, oTriT.DesorbentStream.value)
+        LoadNames(cboExtractStream, sStreams, oTriT.ExtractStream.value)
+        LoadNames(cboFeedStream, sStreams, oTriT.MainStream.value)
+        LoadNames(cboRaffinateStream, sStreams, oTriT.RaffinateStream.value)
+        LoadNames(cboHighKeyComp, sComps, oTriT.MostAdsorbedComp.value)
+        LoadNames(cboLowKeyComp, sComps, oTriT.LeastAdsorbedComp.value)
+        ' An isotherm type that is not in the list leaves the choice to the user.
+        cboIsothermType.SelectedItem = CStr(oTriT.IsothermType.value)
+    End Sub
+
+    ' Fills a stream or component combo and selects the stored name, or sUD when it is not offered.
+    Private Sub LoadNames(ByVal cbo As ComboBox, ByVal theNames As ArrayList, ByVal theStored As Object)
+        cbo.Items.Clear()
+        cbo.Items.AddRange(theNames.ToArray())
+        cbo.SelectedIndex = Math.Max(0, theNames.IndexOf(CStr(theStored)))
+    End Sub
     Private Sub pnlDrawPlane_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlDrawPlane.Paint
         Dim oGraphics As Graphics
         oGraphics = e.Graphics

@@ -40,7 +40,7 @@ Namespace TriangleTheory
             ElseIf e.KeyChar = Chr(13) Then
 
                 ' Convert from the UOM to our base UOM (M,cm,s)
-                defaultUOM = oUOM.Item(CStr(oTextBox.Tag))
+                defaultUOM = oUOM.Quantity(CStr(oTextBox.Tag))
                 ' Get the relevent UOM combo
                 sCombobox = "cbo" & oTextBox.Name.Substring(3, oTextBox.Name.Length - 3) & "UOM"
                 ' The combo name comes from the box name, e.g. "txtDRate" gives "cboDRateUOM", so

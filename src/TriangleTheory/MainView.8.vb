@@ -212,18 +212,52 @@ Partial Public Class MainView
     End Sub
 
     ''' <summary>
-    ''' The concentration is read in g/l when the box gains focus, so it holds the text present at
-    ''' that moment.
+    ''' The concentration is read in g/l when the box gains and when it loses focus, so it holds the
+    ''' text present at that moment.
     ''' </summary>
-    Private Sub txtHighKeyCompConc_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHighKeyCompConc.Enter
+    Private Sub txtHighKeyCompConc_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHighKeyCompConc.Enter, txtHighKeyCompConc.Leave
         If Not mvarControlContext Is Nothing Then
             mvarControlContext.TriT.MostAdsorbedValue.value = Me.GetTextboxTextValue(txtHighKeyCompConc, "g/l")
         End If
     End Sub
 
-    Private Sub txtLowKeyCompConc_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLowKeyCompConc.Enter
+    Private Sub txtLowKeyCompConc_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLowKeyCompConc.Enter, txtLowKeyCompConc.Leave
         If Not mvarControlContext Is Nothing Then
             mvarControlContext.TriT.LeastAdsorbedValue.value = Me.GetTextboxTextValue(txtLowKeyCompConc, "g/l")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The column data go to the triangle data when a box gains and when it loses focus, length and
+    ''' diameter in cm and density in kg/m3 with their units; text that is not a number is left to
+    ''' the key handlers.
+    ''' </summary>
+    Private Sub txtColumn_EnterLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtColumnL.Enter, txtColumnL.Leave, _
+            txtColumnDia.Enter, txtColumnDia.Leave, txtColumnEi.Enter, txtColumnEi.Leave, txtColumnEp.Enter, txtColumnEp.Leave, txtColumnRHOp.Enter, txtColumnRHOp.Leave
+        Dim dValue As Double
+        If mvarControlContext Is Nothing Or Not Double.TryParse(sender.Text, dValue) Then Exit Sub
+        With mvarControlContext.TriT
+            Select Case sender.Name
+                Case "txtColumnL"
+                    .Clength.value = Me.GetTextboxTextValue(txtColumnL, "cm")
+                    .Clength.units = "cm"
+                Case "txtColumnDia"
+                    .CDiam.value = Me.GetTextboxTextValue(txtColumnDia, "cm")
+                    .CDiam.units = "cm"
+                Case "txtColumnEi"
+                    .ExtVoidage.value = dValue
+                Case "txtColumnEp"
+                    .IntVoidage.value = dValue
+                Case "txtColumnRHOp"
+                    .SolidDensity.value = Me.GetTextboxTextValue(txtColumnRHOp, "kg/m3")
+                    .SolidDensity.units = "kg/m3"
+            End Select
+        End With
+    End Sub
+
+    Private Sub cboIsothermType_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboIsothermType.SelectedValueChanged
+        If Not mvarControlContext Is Nothing Then
+            mvarControlContext.TriT.IsothermType.value = Me.cboIsothermType.Text
         End If
     End Sub
 
