@@ -153,9 +153,11 @@ Partial Public Class MainView
         If mvarControlContext Is Nothing Then
             oSolver = New GlobalConvergeNewton
             DefineUnits()
+            bLoading = True
             LoadUOMCombos(fraFeedConditions)
             LoadUOMCombos(fraColumn)
             LoadUOMCombos(fraOpCond)
+            bLoading = False
             ' GetDC and GetDeviceCaps are Windows DLLs; where they are not to be had the form keeps
             ' its 96 dpi layout.
             Try

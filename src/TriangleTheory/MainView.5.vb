@@ -275,7 +275,7 @@ Partial Public Class MainView
                         cboName = "cbo" & .Name.Substring(3, .Name.Length - 3) & "UOM"
                         cbo = CType(GetControl(cboName, .Parent), ComboBox)
                         If Not (Double.TryParse(.Text, dValue)) Then
-                            .Text = FormatValue(uom.Convert(oPlane.L, cbo.SelectedValue, "cm"))
+                            .Text = FormatValue(uom.Convert(oPlane.L, "cm", cbo.SelectedValue))
                             MsgBox("Non-numeric entry! Please enter a valid number", MsgBoxStyle.OkOnly, "Triangle Theory")
                         Else
                             dValue = Double.Parse(.Text)
@@ -293,7 +293,7 @@ Partial Public Class MainView
                                     Throw New System.Exception("Unable to update text for " & .Name) 'programming error
                                 End If
                             Else
-                                .Text = FormatValue(uom.Convert(oPlane.L, cbo.SelectedValue, "cm"))
+                                .Text = FormatValue(uom.Convert(oPlane.L, "cm", cbo.SelectedValue))
                                 MsgBox("Please enter a valid number > 0", MsgBoxStyle.OkOnly, "Triangle Theory")
                             End If
                         End If
@@ -302,7 +302,7 @@ Partial Public Class MainView
                         cboName = "cbo" & .Name.Substring(3, .Name.Length - 3) & "UOM"
                         cbo = CType(GetControl(cboName, .Parent), ComboBox)
                         If Not (Double.TryParse(.Text, dValue)) Then
-                            .Text = FormatValue(uom.Convert(oPlane.dia, cbo.SelectedValue, "cm"))
+                            .Text = FormatValue(uom.Convert(oPlane.dia, "cm", cbo.SelectedValue))
                             MsgBox("Non-numeric entry! Please enter a valid number", MsgBoxStyle.OkOnly, "Triangle Theory")
                         Else
                             dValue = Double.Parse(.Text)
@@ -314,7 +314,7 @@ Partial Public Class MainView
                                     Throw New System.Exception("Unable to update text for " & .Name) 'programming error
                                 End If
                             Else
-                                .Text = FormatValue(uom.Convert(oPlane.dia, cbo.SelectedValue, "cm"))
+                                .Text = FormatValue(uom.Convert(oPlane.dia, "cm", cbo.SelectedValue))
                                 MsgBox("Please enter a valid number > 0", MsgBoxStyle.OkOnly, "Triangle Theory")
                             End If
                         End If
@@ -332,7 +332,7 @@ Partial Public Class MainView
                         cboName = "cbo" & .Name.Substring(3, .Name.Length - 3) & "UOM"
                         cbo = CType(GetControl(cboName, .Parent), ComboBox)
                         If Not (Double.TryParse(.Text, dValue)) Then
-                            .Text = FormatValue(uom.Convert(oPlane.rhop, cbo.SelectedValue, "kg/m3"))
+                            .Text = FormatValue(uom.Convert(oPlane.rhop, "kg/m3", cbo.SelectedValue))
                             MsgBox("Non-numeric entry! Please enter a valid number", MsgBoxStyle.OkOnly, "Triangle Theory")
                         Else
                             dValue = Double.Parse(.Text)
@@ -345,7 +345,7 @@ Partial Public Class MainView
                                     Throw New System.Exception("Unable to update text for " & .Name) 'programming error
                                 End If
                             Else
-                                .Text = FormatValue(uom.Convert(oPlane.rhop, cbo.SelectedValue, "kg/m3"))
+                                .Text = FormatValue(uom.Convert(oPlane.rhop, "kg/m3", cbo.SelectedValue))
                                 MsgBox("Please enter a valid number > 0", MsgBoxStyle.OkOnly, "Triangle Theory")
                             End If
                         End If
@@ -354,7 +354,7 @@ Partial Public Class MainView
                         cboName = "cbo" & .Name.Substring(3, .Name.Length - 3) & "UOM"
                         cbo = CType(GetControl(cboName, .Parent), ComboBox)
                         If Not (Double.TryParse(.Text, dValue)) Then
-                            .Text = FormatValue(uom.Convert(oPlane.cFa, cbo.SelectedValue, "g/l"))
+                            .Text = FormatValue(uom.Convert(oPlane.cFa, "g/l", cbo.SelectedValue))
                             MsgBox("Non-numeric entry! Please enter a valid number", MsgBoxStyle.OkOnly, "Triangle Theory")
                         Else
                             dValue = Double.Parse(.Text)
@@ -367,7 +367,7 @@ Partial Public Class MainView
                                     Throw New System.Exception("Unable to update text for " & .Name) 'programming error
                                 End If
                             Else
-                                .Text = FormatValue(uom.Convert(oPlane.cFa, cbo.SelectedValue, "g/l"))
+                                .Text = FormatValue(uom.Convert(oPlane.cFa, "g/l", cbo.SelectedValue))
                                 MsgBox("Please enter a valid number > 0", MsgBoxStyle.OkOnly, "Triangle Theory")
                             End If
                         End If
@@ -376,7 +376,7 @@ Partial Public Class MainView
                         cboName = "cbo" & .Name.Substring(3, .Name.Length - 3) & "UOM"
                         cbo = CType(GetControl(cboName, .Parent), ComboBox)
                         If Not (Double.TryParse(.Text, dValue)) Then
-                            .Text = FormatValue(uom.Convert(oPlane.cFb, cbo.SelectedValue, "g/l"))
+                            .Text = FormatValue(uom.Convert(oPlane.cFb, "g/l", cbo.SelectedValue))
                             MsgBox("Non-numeric entry! Please enter a valid number", MsgBoxStyle.OkOnly, "Triangle Theory")
                         Else
                             dValue = Double.Parse(.Text)
@@ -388,7 +388,7 @@ Partial Public Class MainView
                                     Throw New System.Exception("Unable to update text for " & .Name) 'programming error
                                 End If
                             Else
-                                .Text = FormatValue(uom.Convert(oPlane.cFb, cbo.SelectedValue, "g/l"))
+                                .Text = FormatValue(uom.Convert(oPlane.cFb, "g/l", cbo.SelectedValue))
                                 MsgBox("Please enter a valid number > 0", MsgBoxStyle.OkOnly, "Triangle Theory")
                             End If
                         End If

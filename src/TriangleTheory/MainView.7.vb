@@ -91,10 +91,10 @@ Partial Public Class MainView
                 If cboHighKeyComp.Text.Equals(sUD) = False Then
                     lr = mvarControlContext.application.simulation.flowsheet.resolve(cboFeedStream.Text & ".Material_Fraction(""" & cboHighKeyComp.Text & """)")
                     If lr IsNot Nothing Then
-                        ' Fraction of the key-component total, e.g. 3 g/l and 1 g/l give 0.75 and
-                        ' 0.25. When both are zero the divisor floor of 1e-10 yields 0 instead of
+                        ' Fraction of the key-component total in %, e.g. 3 g/l and 1 g/l give 75
+                        ' and 25. When both are zero the divisor floor of 1e-10 yields 0 instead of
                         ' NaN.
-                        lr.value("%") = GetTextboxTextValue(txtHighKeyCompConc, "g/l") / Math.Max(0.0000000001, Ctotal)
+                        lr.value("%") = 100 * GetTextboxTextValue(txtHighKeyCompConc, "g/l") / Math.Max(0.0000000001, Ctotal)
                     End If
                 End If
 
@@ -102,7 +102,7 @@ Partial Public Class MainView
                 If cboLowKeyComp.Text.Equals(sUD) = False Then
                     lr = mvarControlContext.application.simulation.flowsheet.resolve(cboFeedStream.Text & ".Material_Fraction(""" & cboLowKeyComp.Text & """)")
                     If lr IsNot Nothing Then
-                        lr.value("%") = GetTextboxTextValue(txtLowKeyCompConc, "g/l") / Math.Max(0.0000000001, Ctotal)
+                        lr.value("%") = 100 * GetTextboxTextValue(txtLowKeyCompConc, "g/l") / Math.Max(0.0000000001, Ctotal)
                     End If
                 End If
             End If
