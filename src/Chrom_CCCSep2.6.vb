@@ -42,7 +42,7 @@ Partial Public Class Chrom_CCCSep2
                     BuildTable()
                     MsgBox("Please enter an integer" & vbCrLf & "between " & 1 + iLayerOS & " and " & CShort(iNumLayers + iLayerOS) & "!", MsgBoxStyle.Exclamation, "Invalid Outlet Port")
                     Exit Sub
-                ElseIf sStream.Contains(sIn) And Not (bRecycle And CShort(sActive) >= 1 And CShort(sActive) <= iNumLayers) Then
+                ElseIf sStream.Contains(sIn) And Not (CShort(sActive) >= 1 And CShort(sActive) <= iNumLayers) Then
                     BuildTable()
                     MsgBox("Please enter an integer" & vbCrLf & "between " & 1 & " and " & CShort(iNumLayers) & "!", MsgBoxStyle.Exclamation, "Invalid Inlet Port")
                     Exit Sub

@@ -283,20 +283,20 @@ Partial Public Class Chrom_CCCSep2
                         If lblPort(iPortS - 1).Tag Like sUnConnected Then
                             .Text = sUnConnected
                         Else
-                            ' An outlet mapped to this port overrides an inlet match for the
+                            ' An outlet on this port overrides an inlet match for the
                             ' preselected text.
                             If bRecycle Or iPortS < (iNumLayers + iLayerOS) Then
                                 For i = 1 To iNumIn
-                                    If ControlContext.Inlet_Port_Map(sarrInletStreams(i)).Value = iPortS Then
-                                        .Text = ControlContext.Initial_Inlet_Port(sarrInletStreams(i)).Value & sSep & sIn
+                                    If ControlContext.Initial_Inlet_Port(sarrInletStreams(i)).Value = iPortS Then
+                                        .Text = sarrInletStreams(i) & sSep & sIn
                                         Exit For
                                     End If
                                 Next
                             End If
                             If bRecycle Or iPortS > 1 And Not bRecycle Then
                                 For i = 1 To iNumOut
-                                    If ControlContext.Outlet_Port_Map(sarrOutletStreams(i)).Value = iPortS Then
-                                        .Text = ControlContext.Initial_Outlet_Port(sarrOutletStreams(i)).Value & sSep & sOut
+                                    If ControlContext.Initial_Outlet_Port(sarrOutletStreams(i)).Value = iPortS Then
+                                        .Text = sarrOutletStreams(i) & sSep & sOut
                                         Exit For
                                     End If
                                 Next

@@ -36,8 +36,7 @@ Partial Public Class IonX_CCCSep2
                     ' Outlet ports are offset by iLayerOS: with iLayerOS = 2 and iNumLayers = 8,
                     ' only 3 to 10 are accepted.
                     If sInfo.Contains(sOut) And Not (CType(sNewValue, Short) >= 1 + iLayerOS And CType(sNewValue, Short) <= iNumLayers + iLayerOS) Then BuildTable() : MsgBox("Please enter an integer" & Chr(13) & Chr(10) & "between " & 1 + iLayerOS & " and " & iNumLayers + iLayerOS & "!", vbExclamation, "Invalid Outlet Port") : Exit Sub
-                    ' Without bRecycle every inlet entry is rejected here, whatever its value.
-                    If sInfo.Contains(sIn) And Not (bRecycle And CType(sNewValue, Short) >= 1 And CType(sNewValue, Short) <= iNumLayers) Then BuildTable() : MsgBox("Please enter an integer" & Chr(13) & Chr(10) & "between 1 and " & CType(iNumLayers, Short) & "!", vbExclamation, "Invalid Inlet Port") : Exit Sub
+                    If sInfo.Contains(sIn) And Not (CType(sNewValue, Short) >= 1 And CType(sNewValue, Short) <= iNumLayers) Then BuildTable() : MsgBox("Please enter an integer" & Chr(13) & Chr(10) & "between 1 and " & CType(iNumLayers, Short) & "!", vbExclamation, "Invalid Inlet Port") : Exit Sub
 
                     If sInfo.Contains(sOut) Then
                         For s As Integer = 1 To iNumOut
