@@ -19,15 +19,15 @@ Public Class SeparatorPagesTests
         End Using
     End Function
 
-    ''' <summary>Raises the key press in the control, as if the user typed the key there.</summary>
-    Private Shared Sub Press(ByVal c As Control, ByVal key As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
+    ''' <summary>Raises the control's event through its On... method, as the user's key or mouse would.</summary>
+    Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ''' <summary>Types the text into the box and presses Enter; returns the texts of the message boxes.</summary>
     Private Shared Function TypeIn(ByVal w As FarmWindow, ByVal box As TextBox, ByVal text As String) As List(Of String)
         box.Text = text
-        Return w.Dialogs(Sub() Press(box, ChrW(13)))
+        Return w.Dialogs(Sub() Raise(box, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
     End Function
 
     ''' <summary>Edits a cell of the grid as the page's own Enter key does: enter edit mode, type, exit.</summary>
@@ -51,8 +51,8 @@ Public Class SeparatorPagesTests
     ''' <summary>Moves the mouse onto the picture at the height of the port's number and clicks there.</summary>
     Private Shared Sub ClickPort(ByVal picture As PictureBox, ByVal portLabel As Label)
         Dim y As Integer = portLabel.Top + portLabel.Height \ 2 - picture.Top
-        GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picture, {New MouseEventArgs(MouseButtons.None, 0, picture.Width \ 2, y, 0)})
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picture, {EventArgs.Empty})
+        Raise(picture, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, picture.Width \ 2, y, 0))
+        Raise(picture, "OnClick", EventArgs.Empty)
     End Sub
 
     ' ---- Chrom_CCCSep2 ----
@@ -110,7 +110,7 @@ Public Class SeparatorPagesTests
             Assert.Contains("Msg !!!Communication interval automatically changed to 20", w.App.Calls)
             p.cboOption(2).Text = "l/min"
             Assert.Empty(TypeIn(w, p.txtOption(2), "0.5"))
-            Assert.Equal(0.5, CDbl(w.Var("CS.Recycle_Flowrate").Value("ml/min")) / 1000, 9)
+            Assert.Equal(0.5, CDbl(w.Var("CS.Recycle_Flowrate").Value("l/min")), 9)
             Assert.Equal(20.0, w.App.Simulation.CommunicationInterval)
         End Using
     End Sub
@@ -299,6 +299,123 @@ Public Class SeparatorPagesTests
             Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 7!"}, Edit(w, p.UltraGrid1, 3, "Initial Port", "1"))
             Assert.Equal(4, w.Var("IX.Initial_Outlet_Port(IW)").Value)
             Assert.Empty(w.App.Calls)
+        End Using
+    End Sub
+
+    ' ---- Chrom_Carousel and IonX_Carousel ----
+
+    Private Shared Function PortMap(ByVal w As FarmWindow, ByVal block As String, ByVal n As Integer) As Integer()
+        Return Enumerable.Range(1, n).Select(Function(i) CInt(w.Var(block & ".Rotary_Valve_.PortMap(" & i & ")").Value)).ToArray()
+    End Function
+
+    Private Shared Function IndexMap(ByVal w As FarmWindow, ByVal block As String, ByVal n As Integer) As Integer()
+        Return Enumerable.Range(0, n * n).Select(Function(k) CInt(w.Var(block & ".Rotary_Valve_.IndexMap(" & (k \ n + 1) & "," & (k Mod n + 1) & ")").Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ChromCarouselTakesTheCycleTimeAndItsOptionsSetTheModeAndWhatIsEditable()
+        Using w As FarmWindow = Open("CR")
+            Dim p As Chrom_Carousel = w.Page(Of Chrom_Carousel)()
+            Assert.True(p.Visible)
+            Assert.True(CBool(w.Var("Global.Cyclic").Value))
+            Assert.True(CBool(w.Var("CR.SetCycleTime").Value))
+            Assert.Equal({"Simulated moving bed (SMB)", "Clockwise", "Timed", "Identical", "4", "4", "6", "5", "min", "ml/min"},
+                         {p.cboOpt(0).Text, p.cboOpt(1).Text, p.cboOpt(2).Text, p.cboOpt(8).Text, p.txtOpt(3).Text, p.txtOpt(5).Text, p.txtOpt(6).Text, p.txtOpt(7).Text, p.cboOptUOM(6).Text, p.cboOptUOM(7).Text})
+            Assert.Equal({False, True, True}, {p.txtOpt(5).Enabled, p.txtOpt(6).Enabled, p.txtOpt(7).Enabled})
+
+            p.cboOpt(0).Text = "True moving bed (TMB)"
+            Assert.Equal("Steady State", w.App.Simulation.RunMode)
+            p.cboOpt(0).Text = "Simulated moving bed (SMB)"
+            Assert.Equal("Dynamic", w.App.Simulation.RunMode)
+            p.cboOpt(1).Text = "Counterclockwise"
+            Assert.Equal("Counterclockwise", w.Var("CR.Rotation_Direction").Value)
+            p.cboOpt(2).Text = "Manual"
+            Assert.Equal("Manual", w.Var("CR.Index_Control").Value)
+            Assert.Equal({True, False}, {p.txtOpt(5).Enabled, p.txtOpt(6).Enabled})
+            p.cboOpt(8).Text = "Individual"
+            p.cboOpt(8).Text = "Identical"
+            Raise(p.chkOpt(4), "OnClick", EventArgs.Empty)
+            Assert.False(CBool(w.Var("CR.Provide_Recycle_Flowrate").Value))
+            Assert.False(p.txtOpt(7).Enabled)
+            Assert.Equal({"CR.Initial_2_RateInitial", "CR.RateInitial_2_Initial", "CR.ReplicateIdentical", "CR.RestoreIdentical"}, w.App.Calls)
+            p.cmdMain(0).PerformClick()
+            p.cmdMain(1).PerformClick()
+            Assert.Equal({"LaunchFormView CR.Specify", "ShowContextHelp chmlibref>ref 1"}, w.App.Calls.Skip(4))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ColumnsAre1To50AndTheIndexFollowsThem()
+        Using w As FarmWindow = Open("CR")
+            Dim p As Chrom_Carousel = w.Page(Of Chrom_Carousel)()
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(w, p.txtOpt(3), "51"))
+            Assert.Single(TypeIn(w, p.txtOpt(3), "0"))
+            Assert.Single(TypeIn(w, p.txtOpt(3), "2.5"))
+            Assert.Equal({"The value you have entered is not numeric"}, TypeIn(w, p.txtOpt(3), "x"))
+            Assert.Equal(4, w.Var("CR.Number_Columns").Value)
+            ' Fewer columns than the index: the index comes down with them.
+            Assert.Empty(TypeIn(w, p.txtOpt(3), "3"))
+            Assert.Equal({3, 3}, {w.Var("CR.Number_Columns").Value, w.Var("CR.Index").Value})
+            Assert.Equal("3", p.txtOpt(5).Text)
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 3"}, TypeIn(w, p.txtOpt(5), "4"))
+            Assert.Empty(TypeIn(w, p.txtOpt(5), "2"))
+            Assert.Equal(2, w.Var("CR.Index").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IndexTimeSetsTheIntervalAndIsRefusedOutOfBounds()
+        Using w As FarmWindow = Open("CR")
+            Dim p As Chrom_Carousel = w.Page(Of Chrom_Carousel)()
+            p.cboOptUOM(6).Text = "s"
+            Assert.Equal("360", p.txtOpt(6).Text)
+            Assert.Empty(TypeIn(w, p.txtOpt(6), "60"))
+            Assert.Equal(60.0, w.Var("CR.Index_Time").Value)
+            Assert.Equal(10.0, w.App.Simulation.CommunicationInterval)
+            Assert.Equal({"The value you have entered is invalid. Please enter an Indexing Time greater than 0 and less than or equal to 6000"}, TypeIn(w, p.txtOpt(6), "0"))
+            Assert.Empty(TypeIn(w, p.txtOpt(7), "7"))
+            Assert.Equal(7.0, CDbl(w.Var("CR.Qrfsmb").Value("ml/min")), 9)
+            Assert.Equal(10.0, w.App.Simulation.CommunicationInterval)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ResetSetsTheValveToIdentityOnlyWhenReadyOrPausedAndConfirmed()
+        Using w As FarmWindow = Open("CR")
+            Dim p As Chrom_Carousel = w.Page(Of Chrom_Carousel)()
+            w.App.Simulation.State = "Running"
+            Assert.Equal({"Simulation is running!" & vbNewLine & "Pause before resetting."}, w.Dialogs(Sub() p.cmdMain(2).PerformClick()))
+            w.App.Simulation.State = "Ready"
+            Assert.Equal({"Do you really want to reset" & vbNewLine & "the rotary valve position?"}, w.Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.No))
+            Assert.Equal({2, 3, 4, 1}, PortMap(w, "CR", 4))
+            Assert.Equal(2, w.Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.Yes).Count)
+            Assert.Equal({1, 2, 3, 4}, PortMap(w, "CR", 4))
+            Assert.Equal({1, 0, 0, 0, 0, 1, 0, 0, 0, 0, 1, 0, 0, 0, 0, 1}, IndexMap(w, "CR", 4))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IonXCarouselSetsItsOptionsAndResetsTheValveWhenPaused()
+        Using w As FarmWindow = Open("IR")
+            Dim p As IonX_Carousel = w.Page(Of IonX_Carousel)()
+            Assert.True(p.Visible)
+            Assert.True(CBool(w.Var("IR.SetCycleTime").Value))
+            Assert.Equal({"Manual", "3", "3", "6"}, {p.cboOpt(2).Text, p.txtOpt(3).Text, p.txtOpt(5).Text, p.txtOpt(6).Text})
+            Assert.Equal({True, False, False}, {p.txtOpt(5).Enabled, p.txtOpt(6).Enabled, p.txtOpt(7).Enabled})
+            p.cboOpt(2).Text = "Timed"
+            Assert.Equal({False, True}, {p.txtOpt(5).Enabled, p.txtOpt(6).Enabled})
+            Raise(p.chkOpt(4), "OnClick", EventArgs.Empty)
+            Assert.True(CBool(w.Var("IR.Provide_Recycle_Flowrate").Value))
+            Assert.True(p.txtOpt(7).Enabled)
+            p.cboOpt(0).Text = "True moving bed (TMB)"
+            Assert.Equal("Steady State", w.App.Simulation.RunMode)
+            Assert.Empty(TypeIn(w, p.txtOpt(6), "2"))
+            Assert.Equal(20.0, w.App.Simulation.CommunicationInterval)
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(w, p.txtOpt(3), "51"))
+            w.App.Simulation.State = "Paused"
+            Assert.Equal(2, w.Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.Yes).Count)
+            Assert.Equal({1, 2, 3}, PortMap(w, "IR", 3))
+            Assert.Equal({1, 0, 0, 0, 1, 0, 0, 0, 1}, IndexMap(w, "IR", 3))
         End Using
     End Sub
 
