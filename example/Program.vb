@@ -20,7 +20,7 @@ Module Program
             End If
         End If
 
-        Dim window As New Form With {.Text = "Configure Form", .ClientSize = New Size(640, 480)}
+        Dim window As New Form With {.Text = "Configure Form", .ClientSize = New Size(900, 700)}
         Dim farm As New VALDETOR.FormFarm With {.Dock = DockStyle.Fill}
         window.Controls.Add(farm)
         AddHandler window.Shown, Sub() farm.ControlContext = context
