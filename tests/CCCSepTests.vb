@@ -1,38 +1,8 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports VALDETOR
 Imports Xunit
 
 Public Class CCCSepTests
-
-    ''' <summary>Runs the action while a timer answers every modal dialog it opens (Harness's Dialogs needs the window first).</summary>
-    Private Shared Sub Answering(ByVal action As Action)
-        Using t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal Then f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-            Application.DoEvents()
-        End Using
-    End Sub
-
-    ''' <summary>
-    ''' The window on the separator CCC1 (or on the flowsheet), made while message boxes are
-    ''' answered: FormFarm also loads Chrom_Layer for this type.
-    ''' </summary>
-    Private Shared Function Open(Optional ByVal path As String = "CCC1") As FarmWindow
-        Dim w As FarmWindow = Nothing
-        Answering(Sub() w = New FarmWindow("CCCSep.flowsheet", path))
-        Return w
-    End Function
-
-    ''' <summary>Raises a control's event through its protected On... method.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
-    End Sub
 
     ''' <summary>Points at port n of the vessel picture and clicks it, as the user does.</summary>
     Private Shared Sub ClickPort(ByVal p As Chrom_CCCSep, ByVal n As Integer, ByVal ports As Integer)
@@ -50,7 +20,7 @@ Public Class CCCSepTests
 
     <Fact>
     Public Sub OpensAsTheDefaultPageOwningTheCycleTimeAndShowsTheOptions()
-        Using w = Open()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
             Assert.True(p.Visible)
             Assert.Equal("Visible", w.Farm.Chrom_Layer.Tag)
@@ -65,11 +35,10 @@ Public Class CCCSepTests
     <Fact>
     Public Sub TheCycleTimeStaysWithAnotherOwnerOrWithAnOrganizer()
         For Each organizer As Boolean In {False, True}
-            Using w = Open(Nothing)
+            Using w As New FarmWindow("CCCSep.flowsheet")
                 w.Var("RC1.SetCycleTime").Value = True
                 If organizer Then w.App.Simulation.Flowsheet.Blocks("V1").TypeName = "Cycle_Organizer"
-                w.Farm.cboBlock(0).SelectedIndex = w.Farm.cboBlock(0).Items.IndexOf("CCC1")
-                w.Dialogs(Sub() w.Farm.cmdBlock(0).PerformClick())
+                Dialogs(Sub() w.OpenFromChooser(0, "CCC1"))
                 Assert.True(w.Page(Of Chrom_CCCSep)().Visible)
                 Assert.Equal(False, w.Var("CCC1.SetCycleTime").Value)
                 Assert.Equal(Not organizer, w.Var("RC1.SetCycleTime").Value)
@@ -79,17 +48,15 @@ Public Class CCCSepTests
 
     <Fact>
     Public Sub TheColumnCountRunsFromTheStreamCountTo30AndMovesPortsBeyondIt()
-        Using w = Open()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
             For Each bad In {"2", "31", "x"}
-                p.txtNumLayers.Text = bad
-                Dim texts = w.Dialogs(Sub() Raise(p.txtNumLayers, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+                Dim texts = TypeIn(p.txtNumLayers, bad)
                 Assert.Equal(If(bad = "x", "The value you have entered is not numeric", "You must have 3 to 30 columns in the unit"), texts.Single())
                 Assert.Equal("4", p.txtNumLayers.Text)
             Next
             ' Port 4 of D1 lies beyond 3 columns: it moves to the highest free port.
-            p.txtNumLayers.Text = "3"
-            Dim moved = w.Dialogs(Sub() Raise(p.txtNumLayers, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+            Dim moved = TypeIn(p.txtNumLayers, "3")
             Assert.Equal(3, w.Var("CCC1.Number_Ports").Value)
             Assert.StartsWith("Invalid port assignments where found.", moved.Single())
             Assert.Equal(3, w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value)
@@ -98,16 +65,14 @@ Public Class CCCSepTests
 
     <Fact>
     Public Sub OptionsAreWrittenInTheirUnitsWithinTheirBounds()
-        Using w = Open()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
-            p.txtOption(1).Text = "500"
-            Dim texts = w.Dialogs(Sub() Raise(p.txtOption(1), "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+            Dim texts = TypeIn(p.txtOption(1), "500")
             Assert.Equal("The value you have provided for" & vbLf & "Port switching intervalis beyond" & vbLf & "the bounds of 1 to 100", texts.Single().Replace(vbCrLf, vbLf))
             Assert.Equal("10", p.txtOption(1).Text)
             p.cboOption(1).SelectedIndex = p.cboOption(1).Items.IndexOf("s")
             Assert.Equal({"s", "600"}, {w.Var("CCC1.Switch_Time").Units, p.txtOption(1).Text})
-            p.txtOption(1).Text = "1200"
-            Raise(p.txtOption(1), "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+            TypeIn(p.txtOption(1), "1200")
             Assert.Equal(20.0, w.Var("CCC1.Switch_Time").Value("min"))
             p.cboOption(0).SelectedIndex = 1
             Assert.Equal("Instantaneous", w.Var("CCC1.Port_Material_Balance").Value)
@@ -117,12 +82,12 @@ Public Class CCCSepTests
 
     <Fact>
     Public Sub TheVesselPictureAssignsAStreamToAPortAndShowsTheCurrentPorts()
-        Using w = Open()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
             ClickPort(p, 4, 4)
             Assert.True(p.cboPort.Visible)
             Assert.Equal({"Unconnected", "FEED - In", "PUMP - In", "PROD - Out"}, p.cboPort.Items.Cast(Of String)())
-            Dim texts = w.Dialogs(Sub() p.cboPort.SelectedIndex = 3, DialogResult.Yes)
+            Dim texts = Dialogs(Sub() p.cboPort.SelectedIndex = 3, DialogResult.Yes)
             Assert.StartsWith("Do you really want to change", texts.Single())
             Assert.Equal(4, w.Var("CCC1.Initial_Outlet_Port(""P1"")").Value)
             Assert.Equal("4", Cells(p.UltraGridPort, 2)(1))
@@ -138,16 +103,16 @@ Public Class CCCSepTests
 
     <Fact>
     Public Sub APortTakesOneStreamEachWayAndPort1NeedsAnInlet()
-        Using w = Open()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
             ClickPort(p, 1, 4)
-            w.Dialogs(Sub() p.cboPort.SelectedIndex = 2, DialogResult.No)
+            Dialogs(Sub() p.cboPort.SelectedIndex = 2, DialogResult.No)
             Assert.Equal(4, w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value)
             ClickPort(p, 1, 4)
-            Assert.Single(w.Dialogs(Sub() p.cboPort.SelectedIndex = 2, DialogResult.Yes))
+            Assert.Single(Dialogs(Sub() p.cboPort.SelectedIndex = 2, DialogResult.Yes))
             Assert.Equal({1, 0}, {CInt(w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value), CInt(w.Var("CCC1.Initial_Inlet_Port(""F1"")").Value)})
             ClickPort(p, 1, 4)
-            Dim texts = w.Dialogs(Sub() p.cboPort.SelectedIndex = 0, DialogResult.Yes)
+            Dim texts = Dialogs(Sub() p.cboPort.SelectedIndex = 0, DialogResult.Yes)
             Assert.Equal("No inlet stream is" & vbLf & "connected to port 1!" & vbLf & vbLf & "Please correct.", texts.Last().Replace(vbCrLf, vbLf))
             Assert.Equal(0, w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value)
         End Using
@@ -155,7 +120,7 @@ Public Class CCCSepTests
 
     <Fact>
     Public Sub TheSpecsTabSetsFlowAndPressureSpecs()
-        Using w = Open()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
             p.stbMain.SelectedIndex = 1
             Assert.Equal({"FEED", "PUMP", "PROD"}, p.chkFSpec.Cast(Of CheckBox).Where(Function(c) c.Visible).OrderBy(Function(c) p.chkFSpec.GetIndex(c)).Select(Function(c) c.Text))
@@ -170,7 +135,7 @@ Public Class CCCSepTests
 
     <Fact>
     Public Sub TheReportTabTogglesReportingFillsTheGridsAndResets()
-        Using w = Open()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
             p.stbMain.SelectedIndex = 2
             p.chkReport.CheckState = CheckState.Checked
@@ -194,7 +159,7 @@ Public Class CCCSepTests
 
     <Fact>
     Public Sub TheButtonsAskTheHostForTheViewsAndHelp()
-        Using w = Open()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
             p.cmdHelp(0).PerformClick()
             p.stbMain.SelectedIndex = 1

@@ -7,39 +7,19 @@ Public Class ColumnPagesTests
     Private Const Sheet As String = "ColumnPages.flowsheet"
 
     ''' <summary>
-    ''' Runs the action as w.Dialogs does, but answers a file dialog as a user would: the file name
+    ''' Runs the action as Dialogs does, but answers a file dialog as a user would: the file name
     ''' typed into its name box, then its Open/Save button. Message boxes are answered OK.
     ''' </summary>
-    Private Shared Function FileDialog(ByVal w As FarmWindow, ByVal file As String, ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Using t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f Is w.Window OrElse Not f.Modal Then Continue For
-                                       Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                       If name IsNot Nothing AndAlso f.AcceptButton IsNot Nothing Then
-                                           texts.Add(f.Text)
-                                           name.Text = file
-                                           CType(f.AcceptButton, Button).PerformClick()
-                                       Else
-                                           Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                           texts.Add(CStr(field.GetValue(f)))
-                                           f.DialogResult = DialogResult.OK
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-            Application.DoEvents()
-        End Using
-        Return texts
+    Private Shared Function FileDialog(ByVal file As String, ByVal action As Action) As List(Of String)
+        Return Answering(action, Function(f)
+                                     Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                     If name Is Nothing OrElse f.AcceptButton Is Nothing Then Return AnswerMessageBox(f, DialogResult.OK)
+                                     Dim title As String = f.Text
+                                     name.Text = file
+                                     CType(f.AcceptButton, Button).PerformClick()
+                                     Return title
+                                 End Function)
     End Function
-
-    ''' <summary>Types the text into the box and presses Enter.</summary>
-    Private Shared Sub Enter(ByVal box As TextBox, ByVal text As String)
-        box.Text = text
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(ChrW(13))})
-    End Sub
 
     Private Shared Function TempFile(ByVal name As String) As String
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), name & ".crs")
@@ -76,24 +56,22 @@ Public Class ColumnPagesTests
     Public Sub NodeCountsOutOfTheirRangesAreRefusedWithAMessage()
         Using w As New FarmWindow(Sheet, "C1")
             Dim p As Chrom_Layer = w.Page(Of Chrom_Layer)()
-            Assert.Equal({"You must be 4 or more" & vbCrLf & "nodes in a layer"}, w.Dialogs(Sub() Enter(p.txtOptions(1), "3")))
-            Assert.Equal({"You must have between 3 and 7" & vbCrLf & "collocation points"}, w.Dialogs(Sub() Enter(p.txtOptions(2), "8")))
-            Assert.Equal({"You must be 4 or more" & vbCrLf & "nodes in a particle"}, w.Dialogs(Sub() Enter(p.txtOptions(11), "3")))
-            Assert.Equal({"The value you have entered is not numeric"}, w.Dialogs(Sub() Enter(p.txtOptions(1), "many")))
+            Assert.Equal({"You must be 4 or more" & vbCrLf & "nodes in a layer"}, TypeIn(p.txtOptions(1), "3"))
+            Assert.Equal({"You must have between 3 and 7" & vbCrLf & "collocation points"}, TypeIn(p.txtOptions(2), "8"))
+            Assert.Equal({"You must be 4 or more" & vbCrLf & "nodes in a particle"}, TypeIn(p.txtOptions(11), "3"))
+            Assert.Equal({"The value you have entered is not numeric"}, TypeIn(p.txtOptions(1), "many"))
             Assert.Equal("20", p.txtOptions(1).Text)
             Assert.Equal({20, 5, 5}, {w.Var("C1.Nodes").Value, w.Var("C1.NumOCFE").Value, w.Var("C1.Npart").Value})
 
-            Assert.Empty(w.Dialogs(Sub()
-                                       Enter(p.txtOptions(1), "4")
-                                       Enter(p.txtOptions(2), "7")
-                                   End Sub))
+            Assert.Empty(TypeIn(p.txtOptions(1), "4"))
+            Assert.Empty(TypeIn(p.txtOptions(2), "7"))
             Assert.Equal({4, 7}, {w.Var("C1.Nodes").Value, w.Var("C1.NumOCFE").Value})
         End Using
         Using w As New FarmWindow(Sheet, "R1")
-            Assert.Equal({"There must be 1 or more" & vbCrLf & "elements in a layer"}, w.Dialogs(Sub() Enter(w.Page(Of Chrom_Layer2)().txtOptions(1), "0")))
+            Assert.Equal({"There must be 1 or more" & vbCrLf & "elements in a layer"}, TypeIn(w.Page(Of Chrom_Layer2)().txtOptions(1), "0"))
         End Using
         Using w As New FarmWindow(Sheet, "X1")
-            Assert.Equal({"You must be 4 or more" & vbNewLine & "nodes in a layer"}, w.Dialogs(Sub() Enter(w.Page(Of IonX_Layer2)().txtOptions(1), "3")))
+            Assert.Equal({"You must be 4 or more" & vbNewLine & "nodes in a layer"}, TypeIn(w.Page(Of IonX_Layer2)().txtOptions(1), "3"))
             Assert.Equal(20, w.Var("X1.Nodes").Value)
         End Using
     End Sub
@@ -114,8 +92,8 @@ Public Class ColumnPagesTests
     Public Sub LayerPresetsOfACccSeparatorSetTheFirstNodeSpecsAndOpenItsInitials()
         Using w As New FarmWindow(Sheet)
             w.Farm.cboBlock(0).Text = "CCC1"
-            w.Dialogs(Sub() w.Farm.cmdBlock(0).PerformClick())
-            w.Dialogs(Sub() w.Farm.Chrom_Layer.PerformClick())
+            Dialogs(Sub() w.Farm.cmdBlock(0).PerformClick())
+            Dialogs(Sub() w.Farm.Chrom_Layer.PerformClick())
             Dim p As Chrom_Layer = w.Page(Of Chrom_Layer)()
             Assert.True(p.Visible)
             Assert.Equal({"Specify", "Presets/Initials", "Initialize", "Open", "Save", "Help"}, p.cmdButtons.Select(Function(b) b.Text))
@@ -133,11 +111,11 @@ Public Class ColumnPagesTests
     Public Sub LayerSavesTheFixedVariablesAndStringParametersThatOpenReadsIntoAnotherBlock()
         Dim file As String = TempFile("layer")
         Using w As New FarmWindow(Sheet, "C1")
-            Assert.Equal({"Save Configuration"}, FileDialog(w, file, Sub() w.Page(Of Chrom_Layer)().cmdButtons(6).PerformClick()))
+            Assert.Equal({"Save Configuration"}, FileDialog(file, Sub() w.Page(Of Chrom_Layer)().cmdButtons(6).PerformClick()))
         End Using
         Using w As New FarmWindow(Sheet, "C2")
             Dim p As Chrom_Layer = w.Page(Of Chrom_Layer)()
-            Assert.Equal({"Open Configuration"}, FileDialog(w, file, Sub() p.cmdButtons(5).PerformClick()))
+            Assert.Equal({"Open Configuration"}, FileDialog(file, Sub() p.cmdButtons(5).PerformClick()))
 
             Assert.Equal({"OCFE", "Convection Only", "Constant Pressure", "Langmuir"}, {"PDE_Method", "Material_Balance_Assumption", "Momentum_Balance_Type", "Isotherm_Form"}.Select(Function(n) w.Var("C2." & n).Value))
             Assert.Equal(30.0, w.Var("C2.Hb").Value("cm"), 6)
@@ -162,10 +140,10 @@ Public Class ColumnPagesTests
                     Case "count" : comps.Add("Z")
                     Case "name" : comps(0) = "Z"
                 End Select
-                FileDialog(w, file, Sub() w.Page(Of Chrom_Layer)().cmdButtons(6).PerformClick())
+                FileDialog(file, Sub() w.Page(Of Chrom_Layer)().cmdButtons(6).PerformClick())
             End Using
             Using w As New FarmWindow(Sheet, "C2")
-                Dim texts = FileDialog(w, file, Sub() w.Page(Of Chrom_Layer)().cmdButtons(5).PerformClick())
+                Dim texts = FileDialog(file, Sub() w.Page(Of Chrom_Layer)().cmdButtons(5).PerformClick())
                 Assert.StartsWith(c.Item2, texts.Last())
                 Assert.Equal("UDS1", w.Var("C2.PDE_Method").Value)
                 Assert.Empty(w.App.Calls)
@@ -241,9 +219,9 @@ Public Class ColumnPagesTests
             Assert.Equal("C", p.cboGlobalTemp.Text)
             Assert.Equal("25.00", p.txtGlobalTemp.Text)
 
-            Assert.Empty(w.Dialogs(Sub() Enter(p.txtGlobalTemp, "30")))
+            Assert.Empty(TypeIn(p.txtGlobalTemp, "30"))
             Assert.Equal(303.15, t.Value, 6)
-            Assert.Equal({"The value you have entered is not within bounds"}, w.Dialogs(Sub() Enter(p.txtGlobalTemp, "160")))
+            Assert.Equal({"The value you have entered is not within bounds"}, TypeIn(p.txtGlobalTemp, "160"))
             Assert.Equal("30.00", p.txtGlobalTemp.Text)
 
             p.cboGlobalTemp.Text = "K"
@@ -256,11 +234,11 @@ Public Class ColumnPagesTests
     Public Sub Layer2SavesASpecFileThatOpenReadsIntoAnotherBlock()
         Dim file As String = TempFile("layer2")
         Using w As New FarmWindow(Sheet, "R1")
-            FileDialog(w, file, Sub() w.Page(Of Chrom_Layer2)().cmdButtons(5).PerformClick())
+            FileDialog(file, Sub() w.Page(Of Chrom_Layer2)().cmdButtons(5).PerformClick())
         End Using
         Using w As New FarmWindow(Sheet, "R2")
             Dim p As Chrom_Layer2 = w.Page(Of Chrom_Layer2)()
-            Assert.Equal({"Open Configuration"}, FileDialog(w, file, Sub() p.cmdButtons(4).PerformClick()))
+            Assert.Equal({"Open Configuration"}, FileDialog(file, Sub() p.cmdButtons(4).PerformClick()))
 
             Assert.Equal({"UDS2", "Extended Langmuir", True}, {w.Var("R2.PDE_Method").Value, w.Var("R2.Isotherm_Form").Value, w.Var("R2.HavePDrop").Value})
             Assert.Equal("cm", w.Var("R2.Hb").Units)
@@ -342,11 +320,11 @@ Public Class ColumnPagesTests
     Public Sub IonXSavesASpecFileThatOpenReadsIntoAnotherBlock()
         Dim file As String = TempFile("ionx")
         Using w As New FarmWindow(Sheet, "X1")
-            FileDialog(w, file, Sub() w.Page(Of IonX_Layer2)().cmdButtons(5).PerformClick())
+            FileDialog(file, Sub() w.Page(Of IonX_Layer2)().cmdButtons(5).PerformClick())
         End Using
         Using w As New FarmWindow(Sheet, "X2")
             Dim p As IonX_Layer2 = w.Page(Of IonX_Layer2)()
-            Assert.Equal({"Open Configuration"}, FileDialog(w, file, Sub() p.cmdButtons(4).PerformClick()))
+            Assert.Equal({"Open Configuration"}, FileDialog(file, Sub() p.cmdButtons(4).PerformClick()))
 
             Assert.Equal({"UDS2", "Langmuir"}, {w.Var("X2.PDE_Method").Value, w.Var("X2.Isotherm_Form").Value})
             Assert.Equal(30.0, w.Var("X2.Hb").Value("cm"), 6)

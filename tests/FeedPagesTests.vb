@@ -6,17 +6,15 @@ Public Class FeedPagesTests
 
     ''' <summary>
     ''' A FarmWindow on a block of FeedPagesStreams.flowsheet showing the stream page T, chosen in
-    ''' the Forms menu. FormFarm loads the block's other pages too; the message boxes that they may
-    ''' raise while loading are answered.
+    ''' the Forms menu. FormFarm loads the block's other pages too, and those may show message boxes
+    ''' (on CAR1 the Chrom_Carousel page misses the options this file does not give): they are answered.
     ''' </summary>
     Private Shared Function StreamPage(Of T As Control)(ByVal path As String) As FarmWindow
         Dim w As FarmWindow = Nothing
-        Using outer As New FarmWindow("FeedPagesStreams.flowsheet")
-            outer.Dialogs(Sub()
-                              w = New FarmWindow("FeedPagesStreams.flowsheet", path)
-                              w.Farm.Form.DropDownItems(GetType(T).Name).PerformClick()
-                          End Sub)
-        End Using
+        Dialogs(Sub()
+                    w = New FarmWindow("FeedPagesStreams.flowsheet", path)
+                    w.Farm.Form.DropDownItems(GetType(T).Name).PerformClick()
+                End Sub)
         Return w
     End Function
 
@@ -53,11 +51,7 @@ Public Class FeedPagesTests
             Dim acc As Button = p.cmdButtons(3)
             Assert.False(acc.Enabled)
             w.Var("Global.Reporting").Value = True
-            Dim until As Date = Now.AddSeconds(5)
-            Do While Not acc.Enabled AndAlso Now < until
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
+            WaitUntil(Function() acc.Enabled)
             Assert.True(acc.Enabled)
             acc.PerformClick()
             Assert.Equal("LaunchFormView F1.Accumulation", w.App.Calls.Last())

@@ -28,7 +28,7 @@ Public Class FrameTests
             ' As typed by the user: no item selected.
             w.Farm.cboBlock(0).SelectedIndex = -1
             w.Farm.cboBlock(0).Text = "Nowhere"
-            w.Dialogs(Sub() w.Farm.cmdBlock(0).PerformClick())
+            Dialogs(Sub() w.Farm.cmdBlock(0).PerformClick())
             Assert.True(w.Farm.lblMain.Visible)
             Assert.Empty(w.Farm.Controls.OfType(Of UserControlBase)())
         End Using

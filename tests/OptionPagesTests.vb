@@ -5,17 +5,6 @@ Imports Xunit
 
 Public Class OptionPagesTests
 
-    ''' <summary>Opens a block (list 0) or stream (list 1) from the flowsheet page, as the user picks it.</summary>
-    Private Shared Sub Open(ByVal w As FarmWindow, ByVal list As Short, ByVal name As String)
-        w.Farm.cboBlock(list).SelectedIndex = w.Farm.cboBlock(list).Items.IndexOf(name)
-        w.Farm.cmdBlock(list).PerformClick()
-    End Sub
-
-    ''' <summary>Types Enter in the text box, as the keyboard does.</summary>
-    Private Shared Sub PressEnter(ByVal box As TextBox)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(ChrW(13))})
-    End Sub
-
     Private Shared Sub DeadVolumeAndPressure(ByVal w As FarmWindow, ByVal path As String, ByVal cboMain As ComboBox, ByVal cboOpt As ComboBox, ByVal cmd As ButtonArray)
         Assert.Equal("No", cboMain.Text)
         Assert.False(cmd(0).Enabled Or cmd(3).Enabled)
@@ -99,7 +88,7 @@ Public Class OptionPagesTests
     Public Sub ConnectKeepsSpecifyWithHydrostaticHeadWhateverThePipeLag()
         Using w As New FarmWindow("OptionPages.flowsheet")
             w.Var("Global.HydrostaticHead").Value = True
-            Open(w, 1, "X2")
+            w.OpenFromChooser(1, "X2")
             Dim p As Chrom_Connect = w.Page(Of Chrom_Connect)()
             Assert.True(p.cmdButtons(0).Enabled)
             p.cboMain.SelectedItem = "Yes"
@@ -123,8 +112,7 @@ Public Class OptionPagesTests
             Assert.True(p.txtMain(2).Enabled And p.cmdButtons(3).Enabled And p.cmdButtons(4).Enabled)
             Assert.False(p.chkMain(3).Enabled)
 
-            p.txtMain(2).Text = "12"
-            PressEnter(p.txtMain(2))
+            TypeIn(p.txtMain(2), "12")
             Assert.Equal(12, w.Var("C1.Nodes").Value)
 
             p.cmdButtons(4).PerformClick()
@@ -138,8 +126,7 @@ Public Class OptionPagesTests
             Dim box As TextBox = w.Page(Of Chrom_Connect2)().txtMain(2)
             Dim texts As New List(Of String)
             For Each typed As String In {"2", "0", "x"}
-                box.Text = typed
-                texts.AddRange(w.Dialogs(Sub() PressEnter(box)))
+                texts.AddRange(TypeIn(box, typed))
                 Assert.Equal("4", box.Text)
             Next
             Assert.Equal({"You must have a minimum of 3 nodes!", "There must be 1 or more" & vbNewLine & "nodes in a layer", "The value you have entered is not numeric"}, texts)
@@ -154,17 +141,17 @@ Public Class OptionPagesTests
             ' The method list is hidden on the page; fill it as Load_Values does a shown one.
             p.cboMain(1).Items.AddRange({"UDS1", "QDS"})
             p.cboMain(0).SelectedItem = "Pipe"
-            Dim texts As List(Of String) = w.Dialogs(Sub() p.cboMain(1).SelectedItem = "QDS", DialogResult.No)
+            Dim texts As List(Of String) = Dialogs(Sub() p.cboMain(1).SelectedItem = "QDS", DialogResult.No)
             Assert.Contains("minimum of" & vbNewLine & "5 nodes when using QDS!", Assert.Single(texts))
             Assert.Equal("QDS", w.Var("C1.PDE_Method").Value)
             Assert.Equal("4", p.txtMain(2).Text)
 
-            Assert.Empty(w.Dialogs(Sub() p.cboMain(1).SelectedItem = "UDS1"))
-            w.Dialogs(Sub() p.cboMain(1).SelectedItem = "QDS", DialogResult.Yes)
+            Assert.Empty(Dialogs(Sub() p.cboMain(1).SelectedItem = "UDS1"))
+            Dialogs(Sub() p.cboMain(1).SelectedItem = "QDS", DialogResult.Yes)
             Assert.Equal("5", p.txtMain(2).Text)
             Assert.True(p.txtMain(2).Focused)
             ' The page sends Enter to the box; under Xvfb no window is active to take it, so press it.
-            PressEnter(p.txtMain(2))
+            Raise(p.txtMain(2), "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
             Assert.Equal(5, w.Var("C1.Nodes").Value)
         End Using
     End Sub
@@ -213,14 +200,14 @@ Public Class OptionPagesTests
             p.cboOption(1).SelectedItem = "Langmuir"
             Assert.Equal("Langmuir", w.Var("SI1.Chrom_Isotherm_Form").Value)
 
-            Dim texts As List(Of String) = w.Dialogs(Sub() p.cboOption(0).SelectedItem = "IonX")
+            Dim texts As List(Of String) = Dialogs(Sub() p.cboOption(0).SelectedItem = "IonX")
             Assert.StartsWith("There is no component named ""CounterIon""", Assert.Single(texts))
             Assert.Equal("IonX", w.Var("SI1.Isotherm_Phase").Value)
             Assert.False(p.cboOption(1).Enabled)
             Assert.True(p.cboOption(2).Enabled)
 
             w.App.Simulation.Flowsheet.ComponentList.Components.Add("CounterIon")
-            Assert.Empty(w.Dialogs(Sub() p.cboOption(2).SelectedItem = "Langmuir"))
+            Assert.Empty(Dialogs(Sub() p.cboOption(2).SelectedItem = "Langmuir"))
             Assert.Equal("Langmuir", w.Var("SI1.IonX_Isotherm_Form").Value)
         End Using
     End Sub
@@ -228,7 +215,7 @@ Public Class OptionPagesTests
     <Fact>
     Public Sub StaticIsothermWarnsOnOpeningWithAnIonXPhaseAndNoCounterIon()
         Using w As New FarmWindow("OptionPages.flowsheet")
-            Dim texts As List(Of String) = w.Dialogs(Sub() Open(w, 0, "SI2"))
+            Dim texts As List(Of String) = Dialogs(Sub() w.OpenFromChooser(0, "SI2"))
             Assert.StartsWith("There is no component named ""CounterIon""", Assert.Single(texts))
         End Using
     End Sub

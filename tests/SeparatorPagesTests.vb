@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports Infragistics.Win.UltraWinGrid
 Imports VALDETOR
@@ -6,38 +5,14 @@ Imports Xunit
 
 Public Class SeparatorPagesTests
 
-    ''' <summary>A FarmWindow on the block at path, built while any message box that loading shows is answered.</summary>
-    Private Shared Function Open(ByVal path As String, Optional ByVal file As String = "SeparatorPages.flowsheet") As FarmWindow
-        Using t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal Then f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            Return New FarmWindow(file, path)
-        End Using
-    End Function
-
-    ''' <summary>Raises the control's event through its On... method, as the user's key or mouse would.</summary>
-    Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
-    ''' <summary>Types the text into the box and presses Enter; returns the texts of the message boxes.</summary>
-    Private Shared Function TypeIn(ByVal w As FarmWindow, ByVal box As TextBox, ByVal text As String) As List(Of String)
-        box.Text = text
-        Return w.Dialogs(Sub() Raise(box, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
-    End Function
-
     ''' <summary>Edits a cell of the grid as the page's own Enter key does: enter edit mode, type, exit.</summary>
-    Private Shared Function Edit(ByVal w As FarmWindow, ByVal g As UltraGrid, ByVal row As Integer, ByVal column As String, ByVal text As String) As List(Of String)
-        Return w.Dialogs(Sub()
-                             g.ActiveCell = g.Rows(row).Cells(column)
-                             g.PerformAction(UltraGridAction.EnterEditMode)
-                             CType(g.Controls(0), DataGridView).EditingControl.Text = text
-                             g.PerformAction(UltraGridAction.ExitEditMode)
-                         End Sub)
+    Private Shared Function Edit(ByVal g As UltraGrid, ByVal row As Integer, ByVal column As String, ByVal text As String) As List(Of String)
+        Return Dialogs(Sub()
+                           g.ActiveCell = g.Rows(row).Cells(column)
+                           g.PerformAction(UltraGridAction.EnterEditMode)
+                           CType(g.Controls(0), DataGridView).EditingControl.Text = text
+                           g.PerformAction(UltraGridAction.ExitEditMode)
+                       End Sub)
     End Function
 
     Private Shared Function Column(ByVal g As UltraGrid, ByVal key As String) As String()
@@ -59,7 +34,7 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub ChromSeparatorTakesTheCycleTimeAndShowsItsOptionsPortsAndPicture()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             Assert.True(p.Visible)
             Assert.True(CBool(w.Var("Global.Cyclic").Value))
@@ -79,11 +54,11 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub AnotherOwnerKeepsTheCycleTimeSoTheIntervalIsLeftAlone()
-        Using w As FarmWindow = Open("CS", "SeparatorPagesOwned.flowsheet")
+        Using w As New FarmWindow("SeparatorPagesOwned.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             Assert.False(CBool(w.Var("CS.SetCycleTime").Value))
             Assert.True(CBool(w.Var("CR.SetCycleTime").Value))
-            TypeIn(w, p.txtOption(1), "2")
+            TypeIn(p.txtOption(1), "2")
             Assert.Equal(120.0, w.Var("CS.Switch_Time").Value)
             Assert.Equal(0.1, w.App.Simulation.CommunicationInterval)
         End Using
@@ -91,7 +66,7 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub ACycleOrganizerTakesTheCycleTimeFromEverySeparator()
-        Using w As FarmWindow = Open("CS", "SeparatorPagesOrganizer.flowsheet")
+        Using w As New FarmWindow("SeparatorPagesOrganizer.flowsheet", "CS")
             Assert.False(CBool(w.Var("CS.SetCycleTime").Value))
             Assert.False(CBool(w.Var("CR.SetCycleTime").Value))
         End Using
@@ -99,17 +74,17 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub SwitchTimeIsTypedInItsUnitsAndSetsTheCommunicationInterval()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             p.cboOption(1).Text = "s"
             Assert.Equal("300", p.txtOption(1).Text)
-            Assert.Empty(TypeIn(w, p.txtOption(1), "120"))
+            Assert.Empty(TypeIn(p.txtOption(1), "120"))
             Assert.Equal(120.0, w.Var("CS.Switch_Time").Value)
             Assert.Equal("s", w.Var("CS.Switch_Time").Units)
             Assert.Equal(20.0, w.App.Simulation.CommunicationInterval)
             Assert.Contains("Msg !!!Communication interval automatically changed to 20", w.App.Calls)
             p.cboOption(2).Text = "l/min"
-            Assert.Empty(TypeIn(w, p.txtOption(2), "0.5"))
+            Assert.Empty(TypeIn(p.txtOption(2), "0.5"))
             Assert.Equal(0.5, CDbl(w.Var("CS.Recycle_Flowrate").Value("l/min")), 9)
             Assert.Equal(20.0, w.App.Simulation.CommunicationInterval)
         End Using
@@ -117,19 +92,19 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub ASwitchTimeOutOfBoundsOrNotNumericIsRefused()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
-            Assert.Equal({"The value you have entered is invalid. Please enter a value greater than 0 and less than or equal to 100"}, TypeIn(w, p.txtOption(1), "0"))
-            Assert.Equal({"The value you have entered" & vbCrLf & "Port switching interval" & vbCrLf & "is not numeric"}, TypeIn(w, p.txtOption(1), "x"))
+            Assert.Equal({"The value you have entered is invalid. Please enter a value greater than 0 and less than or equal to 100"}, TypeIn(p.txtOption(1), "0"))
+            Assert.Equal({"The value you have entered" & vbCrLf & "Port switching interval" & vbCrLf & "is not numeric"}, TypeIn(p.txtOption(1), "x"))
             Assert.Equal("5", p.txtOption(1).Text)
-            Assert.Empty(TypeIn(w, p.txtOption(1), "100"))
+            Assert.Empty(TypeIn(p.txtOption(1), "100"))
             Assert.Equal(6000.0, w.Var("CS.Switch_Time").Value)
         End Using
     End Sub
 
     <Fact>
     Public Sub ChromSeparatorOptionsWriteTheirVariablesAndDoWhatEachAsks()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             w.App.Calls.Clear()
             p.cboOption(3).Text = "True moving bed (TMB)"
@@ -150,12 +125,12 @@ Public Class SeparatorPagesTests
 
             ' An open loop has no outlet on the last port: the page says so.
             Assert.Equal({"No outlet stream is" & vbNewLine & "connected to port 9!" & vbNewLine & vbNewLine & "Please correct."},
-                         w.Dialogs(Sub() p.cboOption(4).Text = "Open loop"))
+                         Dialogs(Sub() p.cboOption(4).Text = "Open loop"))
             Assert.Equal("Open loop", w.Var("CS.Recycle_Type").Value)
             Assert.Equal(9, p.lblPort.Count)
 
             ' A rotary valve needs the recycle: the page closes the loop again.
-            Dim texts As List(Of String) = w.Dialogs(Sub() p.cboOption(5).Text = "Rotary valve")
+            Dim texts As List(Of String) = Dialogs(Sub() p.cboOption(5).Text = "Rotary valve")
             Assert.Equal("With the rotary valve assumption" & vbCrLf & "a recycle must be present!" & vbCrLf & vbCrLf & "This will be automatically enabled.", texts(0))
             Assert.Equal("Rotary valve", w.Var("CS.Valve_Type").Value)
             Assert.Equal("Closed loop", w.Var("CS.Recycle_Type").Value)
@@ -166,14 +141,14 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub NumberOfColumnsIsFromTheStreamCountTo40()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             Assert.Equal("(2 to 40 only)", p.lblLimitLayers.Text)
-            Assert.Equal({"You must have 2 to 40 columns in the unit"}, TypeIn(w, p.txtNumLayers, "41"))
-            Assert.Equal({"The value you have entered is not numeric"}, TypeIn(w, p.txtNumLayers, "x"))
+            Assert.Equal({"You must have 2 to 40 columns in the unit"}, TypeIn(p.txtNumLayers, "41"))
+            Assert.Equal({"The value you have entered is not numeric"}, TypeIn(p.txtNumLayers, "x"))
             Assert.Equal(8, w.Var("CS.Number_Ports").Value)
             Assert.Equal("8", p.txtNumLayers.Text)
-            Assert.Empty(TypeIn(w, p.txtNumLayers, "6"))
+            Assert.Empty(TypeIn(p.txtNumLayers, "6"))
             Assert.Equal(6, w.Var("CS.Number_Ports").Value)
             Assert.Equal(6, p.lblPort.Count)
         End Using
@@ -181,16 +156,16 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub ThePortGridSetsEachStreamsPortAndShiftAndThePictureFollows()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             w.App.Calls.Clear()
-            Assert.Empty(Edit(w, p.UltraGrid1, 1, "Initial Port", "4"))
+            Assert.Empty(Edit(p.UltraGrid1, 1, "Initial Port", "4"))
             Assert.Equal(4, w.Var("CS.Initial_Inlet_Port(F)").Value)
             Assert.Equal({"1", "4", "3", "7"}, Column(p.UltraGrid1, "Initial Port"))
             Assert.Equal("F - In", p.lblPort(3).Tag)
             Assert.Equal({"CS.SetZones"}, w.App.Calls)
             p.cboOption(7).Text = "Asynchronous"
-            Assert.Empty(Edit(w, p.UltraGrid1, 3, "Async Shift", "0.25"))
+            Assert.Empty(Edit(p.UltraGrid1, 3, "Async Shift", "0.25"))
             Assert.Equal(0.25, w.Var("CS.Outlet_Port_Shift(R)").Value)
             Assert.Equal("0.25", p.UltraGrid1.Rows(3).Cells("Async Shift").Value)
         End Using
@@ -198,24 +173,24 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub TheGridRefusesAPortInUseOutOfRangeOrNotAnIntegerAndAShiftOutside0To1()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
-            Assert.Equal({"Port 1 is already in use" & vbCrLf & "by inlet stream D!"}, Edit(w, p.UltraGrid1, 1, "Initial Port", "1"))
-            Assert.Equal({"Please enter an integer" & vbCrLf & "between 1 and 8!"}, Edit(w, p.UltraGrid1, 1, "Initial Port", "9"))
-            Assert.Equal({"Please enter an integer" & vbCrLf & "between 1 and 8!"}, Edit(w, p.UltraGrid1, 3, "Initial Port", "0"))
-            Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 40!"}, Edit(w, p.UltraGrid1, 1, "Initial Port", "2.5"))
-            Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 40!"}, Edit(w, p.UltraGrid1, 1, "Initial Port", "x"))
+            Assert.Equal({"Port 1 is already in use" & vbCrLf & "by inlet stream D!"}, Edit(p.UltraGrid1, 1, "Initial Port", "1"))
+            Assert.Equal({"Please enter an integer" & vbCrLf & "between 1 and 8!"}, Edit(p.UltraGrid1, 1, "Initial Port", "9"))
+            Assert.Equal({"Please enter an integer" & vbCrLf & "between 1 and 8!"}, Edit(p.UltraGrid1, 3, "Initial Port", "0"))
+            Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 40!"}, Edit(p.UltraGrid1, 1, "Initial Port", "2.5"))
+            Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 40!"}, Edit(p.UltraGrid1, 1, "Initial Port", "x"))
             Assert.Equal(5, w.Var("CS.Initial_Inlet_Port(F)").Value)
             Assert.Equal("5", p.UltraGrid1.Rows(1).Cells("Initial Port").Value)
             p.cboOption(7).Text = "Asynchronous"
-            Assert.Equal({"Please enter a value" & vbCrLf & "between 0 and 1!"}, Edit(w, p.UltraGrid1, 0, "Async Shift", "1.5"))
+            Assert.Equal({"Please enter a value" & vbCrLf & "between 0 and 1!"}, Edit(p.UltraGrid1, 0, "Async Shift", "1.5"))
             Assert.Equal(0.0, w.Var("CS.Inlet_Port_Shift(D)").Value)
         End Using
     End Sub
 
     <Fact>
     Public Sub ClickingAPortOfThePictureOffersTheStreamsAndConnectsTheChosenOne()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             ClickPort(p.pbxSMB, p.lblPort(4))
             Assert.True(p.cboPort.Visible)
@@ -226,7 +201,7 @@ Public Class SeparatorPagesTests
             Assert.Equal("Unconnected", p.cboPort.Text)
             Assert.Equal({"D - In", "F - In", "E - Out", "R - Out"}, p.cboPort.Items.Cast(Of String)())
             w.App.Calls.Clear()
-            Assert.Empty(w.Dialogs(Sub() p.cboPort.SelectedIndex = 3))
+            Assert.Empty(Dialogs(Sub() p.cboPort.SelectedIndex = 3))
             Assert.Equal(6, w.Var("CS.Initial_Outlet_Port(R)").Value)
             Assert.Equal("R - Out", p.lblPort(5).Tag)
             Assert.Equal("6", p.UltraGrid1.Rows(3).Cells("Initial Port").Value)
@@ -236,14 +211,11 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub WhileRunningTheGridAndPictureShowTheCurrentPortsAndTheLayoutIsLocked()
-        Using w As FarmWindow = Open("CS")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             w.App.Simulation.State = "Running"
             w.App.Simulation.Time = 10
-            Dim until As Date = Now.AddSeconds(3)
-            While p.txtNumLayers.Enabled AndAlso Now < until
-                Application.DoEvents()
-            End While
+            WaitUntil(Function() Not p.txtNumLayers.Enabled)
             Application.DoEvents()
             Assert.False(p.txtNumLayers.Enabled)
             Assert.False(p.UltraGrid1.Enabled)
@@ -256,7 +228,7 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub IonXSeparatorShowsItsOptionsPortsAndPictureWithoutZones()
-        Using w As FarmWindow = Open("IX")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "IX")
             Dim p As IonX_CCCSep2 = w.Page(Of IonX_CCCSep2)()
             Assert.True(p.Visible)
             Assert.True(CBool(w.Var("IX.SetCycleTime").Value))
@@ -276,12 +248,12 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub IonXSwitchTimeSetsTheIntervalAndRefusesZeroAndValuesOutOfBounds()
-        Using w As FarmWindow = Open("IX")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "IX")
             Dim p As IonX_CCCSep2 = w.Page(Of IonX_CCCSep2)()
-            Assert.Equal({"The value you have entered is invalid. Please enter a value greater than 0"}, TypeIn(w, p.txtOption(1), "0"))
-            Assert.Equal({"The value you have provided for" & vbCrLf & "Port switching intervalis beyond" & vbCrLf & "the bounds of 0 to 100"}, TypeIn(w, p.txtOption(1), "101"))
+            Assert.Equal({"The value you have entered is invalid. Please enter a value greater than 0"}, TypeIn(p.txtOption(1), "0"))
+            Assert.Equal({"The value you have provided for" & vbCrLf & "Port switching intervalis beyond" & vbCrLf & "the bounds of 0 to 100"}, TypeIn(p.txtOption(1), "101"))
             Assert.Equal(600.0, w.Var("IX.Switch_Time").Value)
-            Assert.Empty(TypeIn(w, p.txtOption(1), "3"))
+            Assert.Empty(TypeIn(p.txtOption(1), "3"))
             Assert.Equal(180.0, w.Var("IX.Switch_Time").Value)
             Assert.Equal(30.0, w.App.Simulation.CommunicationInterval)
         End Using
@@ -289,12 +261,12 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub IonXGridMovesAnInletOfTheOpenLoopButKeepsOutletsOffPort1()
-        Using w As FarmWindow = Open("IX")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "IX")
             Dim p As IonX_CCCSep2 = w.Page(Of IonX_CCCSep2)()
-            Assert.Empty(Edit(w, p.UltraGrid1, 1, "Initial Port", "3"))
+            Assert.Empty(Edit(p.UltraGrid1, 1, "Initial Port", "3"))
             Assert.Equal(3, w.Var("IX.Initial_Inlet_Port(IG)").Value)
             Assert.Equal("IG - In", p.lblPort(2).Tag)
-            Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 7!"}, Edit(w, p.UltraGrid1, 3, "Initial Port", "1"))
+            Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 7!"}, Edit(p.UltraGrid1, 3, "Initial Port", "1"))
             Assert.Equal(4, w.Var("IX.Initial_Outlet_Port(IW)").Value)
             Assert.Empty(w.App.Calls)
         End Using
@@ -312,7 +284,7 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub ChromCarouselTakesTheCycleTimeAndItsOptionsSetTheModeAndWhatIsEditable()
-        Using w As FarmWindow = Open("CR")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CR")
             Dim p As Chrom_Carousel = w.Page(Of Chrom_Carousel)()
             Assert.True(p.Visible)
             Assert.True(CBool(w.Var("Global.Cyclic").Value))
@@ -344,33 +316,33 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub ColumnsAre1To50AndTheIndexFollowsThem()
-        Using w As FarmWindow = Open("CR")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CR")
             Dim p As Chrom_Carousel = w.Page(Of Chrom_Carousel)()
-            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(w, p.txtOpt(3), "51"))
-            Assert.Single(TypeIn(w, p.txtOpt(3), "2.5"))
-            Assert.Equal({"The value you have entered is not numeric"}, TypeIn(w, p.txtOpt(3), "x"))
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(p.txtOpt(3), "51"))
+            Assert.Single(TypeIn(p.txtOpt(3), "2.5"))
+            Assert.Equal({"The value you have entered is not numeric"}, TypeIn(p.txtOpt(3), "x"))
             Assert.Equal(4, w.Var("CR.Number_Columns").Value)
             ' Fewer columns than the index: the index comes down with them.
-            Assert.Empty(TypeIn(w, p.txtOpt(3), "3"))
+            Assert.Empty(TypeIn(p.txtOpt(3), "3"))
             Assert.Equal({3, 3}, {w.Var("CR.Number_Columns").Value, w.Var("CR.Index").Value})
             Assert.Equal("3", p.txtOpt(5).Text)
-            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 3"}, TypeIn(w, p.txtOpt(5), "4"))
-            Assert.Empty(TypeIn(w, p.txtOpt(5), "2"))
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 3"}, TypeIn(p.txtOpt(5), "4"))
+            Assert.Empty(TypeIn(p.txtOpt(5), "2"))
             Assert.Equal(2, w.Var("CR.Index").Value)
         End Using
     End Sub
 
     <Fact>
     Public Sub IndexTimeSetsTheIntervalAndIsRefusedOutOfBounds()
-        Using w As FarmWindow = Open("CR")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CR")
             Dim p As Chrom_Carousel = w.Page(Of Chrom_Carousel)()
             p.cboOptUOM(6).Text = "s"
             Assert.Equal("360", p.txtOpt(6).Text)
-            Assert.Empty(TypeIn(w, p.txtOpt(6), "60"))
+            Assert.Empty(TypeIn(p.txtOpt(6), "60"))
             Assert.Equal(60.0, w.Var("CR.Index_Time").Value)
             Assert.Equal(10.0, w.App.Simulation.CommunicationInterval)
-            Assert.Equal({"The value you have entered is invalid. Please enter an Indexing Time greater than 0 and less than or equal to 6000"}, TypeIn(w, p.txtOpt(6), "0"))
-            Assert.Empty(TypeIn(w, p.txtOpt(7), "7"))
+            Assert.Equal({"The value you have entered is invalid. Please enter an Indexing Time greater than 0 and less than or equal to 6000"}, TypeIn(p.txtOpt(6), "0"))
+            Assert.Empty(TypeIn(p.txtOpt(7), "7"))
             Assert.Equal(7.0, CDbl(w.Var("CR.Qrfsmb").Value("ml/min")), 9)
             Assert.Equal(10.0, w.App.Simulation.CommunicationInterval)
         End Using
@@ -378,14 +350,14 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub ResetSetsTheValveToIdentityOnlyWhenReadyOrPausedAndConfirmed()
-        Using w As FarmWindow = Open("CR")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CR")
             Dim p As Chrom_Carousel = w.Page(Of Chrom_Carousel)()
             w.App.Simulation.State = "Running"
-            Assert.Equal({"Simulation is running!" & vbNewLine & "Pause before resetting."}, w.Dialogs(Sub() p.cmdMain(2).PerformClick()))
+            Assert.Equal({"Simulation is running!" & vbNewLine & "Pause before resetting."}, Dialogs(Sub() p.cmdMain(2).PerformClick()))
             w.App.Simulation.State = "Ready"
-            Assert.Equal({"Do you really want to reset" & vbNewLine & "the rotary valve position?"}, w.Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.No))
+            Assert.Equal({"Do you really want to reset" & vbNewLine & "the rotary valve position?"}, Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.No))
             Assert.Equal({2, 3, 4, 1}, PortMap(w, "CR", 4))
-            Assert.Equal(2, w.Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.Yes).Count)
+            Assert.Equal(2, Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.Yes).Count)
             Assert.Equal({1, 2, 3, 4}, PortMap(w, "CR", 4))
             Assert.Equal({1, 0, 0, 0, 0, 1, 0, 0, 0, 0, 1, 0, 0, 0, 0, 1}, IndexMap(w, "CR", 4))
         End Using
@@ -393,7 +365,7 @@ Public Class SeparatorPagesTests
 
     <Fact>
     Public Sub IonXCarouselSetsItsOptionsAndResetsTheValveWhenPaused()
-        Using w As FarmWindow = Open("IR")
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "IR")
             Dim p As IonX_Carousel = w.Page(Of IonX_Carousel)()
             Assert.True(p.Visible)
             Assert.True(CBool(w.Var("IR.SetCycleTime").Value))
@@ -406,11 +378,11 @@ Public Class SeparatorPagesTests
             Assert.True(p.txtOpt(7).Enabled)
             p.cboOpt(0).Text = "True moving bed (TMB)"
             Assert.Equal("Steady State", w.App.Simulation.RunMode)
-            Assert.Empty(TypeIn(w, p.txtOpt(6), "2"))
+            Assert.Empty(TypeIn(p.txtOpt(6), "2"))
             Assert.Equal(20.0, w.App.Simulation.CommunicationInterval)
-            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(w, p.txtOpt(3), "51"))
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(p.txtOpt(3), "51"))
             w.App.Simulation.State = "Paused"
-            Assert.Equal(2, w.Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.Yes).Count)
+            Assert.Equal(2, Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.Yes).Count)
             Assert.Equal({1, 2, 3}, PortMap(w, "IR", 3))
             Assert.Equal({1, 0, 0, 0, 1, 0, 0, 0, 1}, IndexMap(w, "IR", 3))
         End Using

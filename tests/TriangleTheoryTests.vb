@@ -20,7 +20,7 @@ Public Class TriangleTheoryTests
         Using w As FarmWindow = Open()
             Dim v As MainView = View(w)
             v.tabMain.SelectedTab = v.tpgSepPlane
-            Assert.Empty(w.Dialogs(Sub() v.btnUpdatePlane.PerformClick()))
+            Assert.Empty(Dialogs(Sub() v.btnUpdatePlane.PerformClick()))
 
             ' By hand: m1 > HA = 3, -ep/(1-ep) < m4 < HB = 1, vertex w = (HB, HA) = (1, 3).
             Near(3, v.txtSolPlaneM1LimitL.Text)
@@ -45,8 +45,8 @@ Public Class TriangleTheoryTests
         End Using
     End Sub
 
+    ' The other isotherm panels; the first test solves the linear one.
     <Theory>
-    <InlineData("Linear", 3.0)>
     <InlineData("Extended Langmuir", 165 * 0.0321)>
     <InlineData("Linear with Extended Langmuir", 2.62 + 9.67 * 0.127)>
     <InlineData("Dual-Site Langmuir", 80 * 0.0466 + 0.1 * 3)>
@@ -57,7 +57,7 @@ Public Class TriangleTheoryTests
             v.tabMain.SelectedTab = v.tpgColumnConfig
             v.cboIsothermType.SelectedItem = isotherm
             v.tabMain.SelectedTab = v.tpgSepPlane
-            Assert.Empty(w.Dialogs(Sub() v.btnUpdatePlane.PerformClick()))
+            Assert.Empty(Dialogs(Sub() v.btnUpdatePlane.PerformClick()))
 
             Assert.Equal(isotherm, w.Var("TT1.TriT.IsothermType").Value)
             Near(m1min, v.txtSolPlaneM1LimitL.Text)
@@ -74,7 +74,7 @@ Public Class TriangleTheoryTests
         Using w As FarmWindow = Open()
             Dim v As MainView = Solved(w)
             v.tabMain.SelectedTab = v.tpgOpCond
-            TypeIn(v.txtSwitchTime, "5")
+            StartEditingAndTypeIn(v.txtSwitchTime, "5")
 
             Dim q() As Double = {Flow(3, 5), Flow(1, 5), Flow(3, 5), Flow(1, 5)}
             Near(q(0), v.txtZoneFlow1.Text)
@@ -89,7 +89,7 @@ Public Class TriangleTheoryTests
 
             ' With the desorbent flow given instead, the switch time follows from it.
             v.optDRate.PerformClick()
-            TypeIn(v.txtDRate, "0.05")
+            StartEditingAndTypeIn(v.txtDRate, "0.05")
             Near((Flow(3, 1) - Flow(1, 1)) / 0.05, v.txtSwitchTime.Text)
             Assert.True(v.txtSwitchTime.ReadOnly)
             Assert.Equal(True, w.Var("TT1.TriT.DesorbFlowSet").Value)
@@ -107,7 +107,7 @@ Public Class TriangleTheoryTests
             v.txtERate.Text = "0.02"
             v.txtFRate.Text = "0.01"
             v.txtRRate.Text = "0.015"
-            TypeIn(v.txtRecRate, "0.025")
+            StartEditingAndTypeIn(v.txtRecRate, "0.025")
 
             ' Q4 = Qrec, Q3 = Q4 + Qr, Q2 = Q3 - Qf, Q1 = Q2 + Qe, Qd = Q1 - Q4; m = (Q dt / BV - et) / (1 - et)
             Dim q() As Double = {50, 30, 40, 25}
@@ -126,16 +126,16 @@ Public Class TriangleTheoryTests
     Public Sub AnOperatingPointOutsideTheLimitsShowsTheErrorMark()
         Using w As FarmWindow = Open()
             Dim v As MainView = Solved(w)
-            TypeIn(v.txtSolPlaneM1, "2")
+            StartEditingAndTypeIn(v.txtSolPlaneM1, "2")
             Assert.Equal("Current value of m1 is outside limits", ErrorOf(v, v.lblSolPlaneM1LimitH))
             Assert.Equal(0, v.tpgSepPlane.ImageIndex)
 
-            TypeIn(v.txtSolPlaneM1, "4")
-            TypeIn(v.txtSolPlaneM4, "1.5")
+            StartEditingAndTypeIn(v.txtSolPlaneM1, "4")
+            StartEditingAndTypeIn(v.txtSolPlaneM4, "1.5")
             Assert.Equal("", ErrorOf(v, v.lblSolPlaneM1LimitH))
             Assert.Equal("Current value of m4 is outside limits", ErrorOf(v, v.txtSolPlaneM4LimitH))
 
-            TypeIn(v.txtSolPlaneM4, "0.5")
+            StartEditingAndTypeIn(v.txtSolPlaneM4, "0.5")
             Assert.Equal("", ErrorOf(v, v.txtSolPlaneM4LimitH))
             Assert.Equal(-1, v.tpgSepPlane.ImageIndex)
         End Using
@@ -146,19 +146,19 @@ Public Class TriangleTheoryTests
         Using w As FarmWindow = Open()
             Dim v As MainView = Solved(w)
             v.tabMain.SelectedTab = v.tpgOpCond
-            Assert.Equal({"Please enter a valid number > 0"}, w.Dialogs(Sub() TypeIn(v.txtSwitchTime, "-1")))
+            Assert.Equal({"Please enter a valid number > 0"}, StartEditingAndTypeIn(v.txtSwitchTime, "-1"))
             Assert.Equal("10", v.txtSwitchTime.Text)
-            Assert.Equal({"Non-numeric entry! Please enter a valid number"}, w.Dialogs(Sub() TypeIn(v.txtSwitchTime, "ten")))
+            Assert.Equal({"Non-numeric entry! Please enter a valid number"}, StartEditingAndTypeIn(v.txtSwitchTime, "ten"))
             Assert.Equal("10", v.txtSwitchTime.Text)
 
             v.tabMain.SelectedTab = v.tpgColumnConfig
             Choose(v.cboColumnLUOM, "m")
-            Assert.Equal({"Please enter a valid number > 0"}, w.Dialogs(Sub() TypeIn(v.txtColumnL, "0")))
+            Assert.Equal({"Please enter a valid number > 0"}, StartEditingAndTypeIn(v.txtColumnL, "0"))
             Assert.Equal("0.5", v.txtColumnL.Text)
 
             ' An isotherm parameter outside its bounds in the triangle data is refused.
             Dim panel As DisplayLinear = v.pnlIsotherm.Controls.OfType(Of DisplayLinear)().Single()
-            Assert.Equal({"New value is above the upper bound"}, w.Dialogs(Sub() TypeIn(panel.txtLinearHA, "2000")))
+            Assert.Equal({"New value is above the upper bound"}, StartEditingAndTypeIn(panel.txtLinearHA, "2000"))
             Assert.Equal("3", panel.txtLinearHA.Text)
             Assert.Equal(3.0, w.Var("TT1.TriT.HenryHigh").Value)
         End Using
@@ -174,7 +174,7 @@ Public Class TriangleTheoryTests
             w.Var("TT1.IP(1,A)").Value = 4.0
             w.Var("TT1.IP(1,B)").Value = 2.0
             v.tabMain.SelectedTab = v.tpgColumnConfig
-            Assert.Empty(w.Dialogs(Sub() v.cmdLoadData.PerformClick()))
+            Assert.Empty(Dialogs(Sub() v.cmdLoadData.PerformClick()))
 
             Dim panel As DisplayLinear = v.pnlIsotherm.Controls.OfType(Of DisplayLinear)().Single()
             Assert.Equal({"40", "3", "0.4", "0.21"}, {v.txtColumnL.Text, v.txtColumnDia.Text, v.txtColumnEi.Text, v.txtColumnEp.Text})
@@ -182,7 +182,7 @@ Public Class TriangleTheoryTests
             Assert.Equal({40.0, 3.0, 4.0}, {"Clength", "CDiam", "HenryHigh"}.Select(Function(m) CDbl(w.Var("TT1.TriT." & m).Value)))
             Near(4, v.txtSolPlaneM1LimitL.Text)
 
-            TypeIn(v.txtColumnL, "60")
+            StartEditingAndTypeIn(v.txtColumnL, "60")
             panel.txtLinearHA.Text = "5"
             v.btnUpdatePlane2.PerformClick()
             v.chkMassBased.Checked = True
@@ -203,7 +203,7 @@ Public Class TriangleTheoryTests
             w.Var("TT1.IP_Column(1,1,A)").Value = 2.0
             w.Var("TT1.IP_Column(2,1,A)").Value = 4.0
             v.tabMain.SelectedTab = v.tpgColumnConfig
-            w.Dialogs(Sub() v.cmdLoadData.PerformClick())
+            Dialogs(Sub() v.cmdLoadData.PerformClick())
             Assert.Equal("60", v.txtColumnL.Text)
             Assert.Equal("3", v.pnlIsotherm.Controls.OfType(Of DisplayLinear)().Single().txtLinearHA.Text)
 
@@ -220,10 +220,10 @@ Public Class TriangleTheoryTests
             v.cboDesorbStream.SelectedItem = "D1"
             v.cboFeedStream.SelectedItem = "F1"
             v.cboRaffinateStream.SelectedItem = "R1"
-            TypeIn(v.txtHighKeyCompConc, "3")
-            TypeIn(v.txtLowKeyCompConc, "1")
+            StartEditingAndTypeIn(v.txtHighKeyCompConc, "3")
+            StartEditingAndTypeIn(v.txtLowKeyCompConc, "1")
             v.tabMain.SelectedTab = v.tpgOpCond
-            w.Dialogs(Sub() v.btnTransfer.PerformClick())
+            Dialogs(Sub() v.btnTransfer.PerformClick())
 
             Near(10, w.Var("TT1.Switch_Time").Value("min"))
             Near(Flow(1, 10) * 1000, w.Var("TT1.Recycle_Flowrate").Value("ml/min"))
@@ -235,7 +235,7 @@ Public Class TriangleTheoryTests
 
             ' A feed given as overall concentration gets the key components' sum and fractions.
             w.Var("F1.FeedSpec").Value = "Overall Concentration"
-            w.Dialogs(Sub() v.btnTransfer.PerformClick())
+            Dialogs(Sub() v.btnTransfer.PerformClick())
             Assert.Equal(4.0, w.Var("F1.Overall_Concentration").Value("g/l"))
             Assert.Equal({75.0, 25.0}, {"A", "B"}.Select(Function(c) CDbl(w.Var("F1.Material_Fraction(" & c & ")").Value("%"))))
         End Using
@@ -251,7 +251,7 @@ Public Class TriangleTheoryTests
 
             w.Var("TT1.Isotherm_Form").Value = "Freundlich"
             v.tabMain.SelectedTab = v.tpgColumnConfig
-            Dim texts = w.Dialogs(Sub() v.cmdLoadData.PerformClick())
+            Dim texts = Dialogs(Sub() v.cmdLoadData.PerformClick())
             Assert.StartsWith("The currently defined isotherm is not supported!", Assert.Single(texts))
         End Using
     End Sub
@@ -298,21 +298,11 @@ Public Class TriangleTheoryTests
     End Sub
 
     ''' <summary>
-    ''' Opens TT1 in a FormFarm, answering the message boxes of the load, and shows the Triangle
-    ''' Theory page through the Forms menu.
+    ''' Opens TT1 in a FormFarm and shows the Triangle Theory page through the Forms menu.
     ''' </summary>
     Private Shared Function Open() As FarmWindow
-        Dim w As FarmWindow = Answering(Function() New FarmWindow("TriangleTheory.flowsheet", "TT1"))
-        If w.Farm.Controls("TriTContainer") Is Nothing Then
-            ' Until the separator pages of chrom_ccc_separator2 are built, FormFarm stops at the
-            ' first of them and never reaches TriTContainer: add it as ShowForm does.
-            Dim page As New TriTContainer
-            w.Farm.Controls.Add(page)
-            page.ControlContext = w.Farm.ControlContext
-            page.Visible = False
-            w.Farm.TriTContainer.Tag = "Visible"
-        End If
-        w.Dialogs(Sub() w.Farm.TriTContainer.PerformClick())
+        Dim w As New FarmWindow("TriangleTheory.flowsheet", "TT1")
+        w.Farm.TriTContainer.PerformClick()
         Return w
     End Function
 
@@ -328,26 +318,11 @@ Public Class TriangleTheoryTests
         Return v
     End Function
 
-    ' Runs f while a timer answers every modal dialog it opens, as FarmWindow.Dialogs does.
-    Private Shared Function Answering(Of T)(ByVal f As Func(Of T)) As T
-        Using tm As New Timer With {.Interval = 50}
-            AddHandler tm.Tick, Sub()
-                                    For Each d As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If d.Modal Then d.DialogResult = DialogResult.OK
-                                    Next
-                                End Sub
-            tm.Start()
-            Answering = f()
-            Application.DoEvents()
-        End Using
-    End Function
-
-    ' Types text into a box as a user does: a first key, the text, then Enter.
-    Private Shared Sub TypeIn(ByVal box As TextBox, ByVal text As String)
+    ' Types text into a box as a user does: a first key starts the edit, then the text and Enter.
+    Private Shared Function StartEditingAndTypeIn(ByVal box As TextBox, ByVal text As String) As List(Of String)
         Raise(box, "OnKeyPress", New KeyPressEventArgs("0"c))
-        box.Text = text
-        Raise(box, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
-    End Sub
+        Return TypeIn(box, text)
+    End Function
 
     ' Opens a units combo and picks a unit.
     Private Shared Sub Choose(ByVal cbo As ComboBox, ByVal unit As String)
@@ -357,10 +332,6 @@ Public Class TriangleTheoryTests
 
     Private Shared Sub MouseDown(ByVal c As Control, ByVal x As Integer, ByVal y As Integer)
         Raise(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
-    End Sub
-
-    Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
     Private Shared Function ErrorOf(ByVal v As MainView, ByVal c As Control) As String
