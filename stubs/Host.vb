@@ -152,8 +152,10 @@ Namespace FlowsheetHost
         Public Function Member(ByVal name As String, ByVal args() As Object) As Object
             Dim path As String = GetPath & "." & name
             ' A variable called with units alone, as B1.Ei("BaseUnits"), is the variable itself.
-            If args IsNot Nothing AndAlso args.Length = 1 AndAlso TypeOf Sheet.Find(path) Is HostVariable AndAlso
-                {"BaseUnits", "CurrentUnits"}.Contains(CStr(args(0)), StringComparer.OrdinalIgnoreCase) Then Return Sheet.Find(path)
+            If args IsNot Nothing AndAlso args.Length = 1 AndAlso {"BaseUnits", "CurrentUnits"}.Contains(CStr(args(0)), StringComparer.OrdinalIgnoreCase) Then
+                Dim v As HostVariable = TryCast(Sheet.Find(path), HostVariable)
+                If v IsNot Nothing Then Return v
+            End If
             If args IsNot Nothing AndAlso args.Length > 0 Then
                 path &= "(" & String.Join(",", args.Select(Function(a) CStr(a))) & ")"
             End If
