@@ -239,12 +239,8 @@ Partial Public Class Chrom_CCCSep
         End Try
     End Sub
     Private Sub Load_Comp_List()
-        ' Show the component list this unit works with
-        With cboCompList
-            .Items.Clear()
-            .Items.Add(ControlContext.ComponentList.Value)
-            .Text = ControlContext.ComponentList.Value
-        End With
+        ' Offer the flowsheet's component lists and show the one this unit works with
+        Call LoadValidValues(cboCompList, ControlContext.ComponentList)
     End Sub
     Private Sub Enable_Controls()
         ' Called form main load and from timer when the model enters run mode

@@ -84,6 +84,7 @@ Namespace FlowsheetHost
             Sheet = fs
             GetPath = path
             TypeName = type
+            ComponentList = New HostComponentList(fs)
         End Sub
 
         Public ReadOnly Property Name As String
@@ -98,11 +99,8 @@ Namespace FlowsheetHost
             End Get
         End Property
 
+        ''' <summary>The component list this model works with, one of the flowsheet's lists.</summary>
         Public ReadOnly Property ComponentList As HostComponentList
-            Get
-                Return Sheet.ComponentList
-            End Get
-        End Property
 
         Public Function Resolve(ByVal relPath As String) As HostVariable
             Return Sheet.Resolve(GetPath & "." & relPath)
@@ -252,9 +250,41 @@ Namespace FlowsheetHost
         End Sub
     End Class
 
+    ''' <summary>
+    ''' The component list of a block or of the flowsheet: Value names one of the flowsheet's lists,
+    ''' the first declared until it is set; ValidValues names them all.
+    ''' </summary>
     Public Class HostComponentList
-        Public Property Value As String = "Default"
-        Public ReadOnly Components As New List(Of String)
+        Private ReadOnly Sheet As HostFlowsheet
+        Private listName As String
+
+        Public Sub New(ByVal fs As HostFlowsheet)
+            Sheet = fs
+        End Sub
+
+        Public Property Value As String
+            Get
+                Return If(listName, Sheet.ComponentLists.Keys.FirstOrDefault())
+            End Get
+            Set(ByVal name As String)
+                If Not Sheet.ComponentLists.ContainsKey(name) Then Throw New ArgumentException("No component list named " & name)
+                listName = name
+            End Set
+        End Property
+
+        Public ReadOnly Property Components As List(Of String)
+            Get
+                Dim list As List(Of String) = Nothing
+                If Value IsNot Nothing Then Sheet.ComponentLists.TryGetValue(Value, list)
+                Return If(list, New List(Of String))
+            End Get
+        End Property
+
+        Public ReadOnly Property ValidValues As List(Of String)
+            Get
+                Return Sheet.ComponentLists.Keys.ToList()
+            End Get
+        End Property
     End Class
 
     Public Class HostCollection(Of T As HostModel)
@@ -297,7 +327,8 @@ Namespace FlowsheetHost
         Public ReadOnly Property Application As HostApplication
         Public ReadOnly Blocks As New HostCollection(Of HostModel)
         Public ReadOnly Streams As New HostCollection(Of HostStream)
-        Public ReadOnly ComponentList As New HostComponentList
+        Public ReadOnly ComponentLists As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
+        Public ReadOnly ComponentList As HostComponentList
         Public ReadOnly Property [Global] As HostModel
 
         Private ReadOnly variables As New Dictionary(Of String, HostVariable)
@@ -305,6 +336,7 @@ Namespace FlowsheetHost
 
         Public Sub New(ByVal app As HostApplication)
             Application = app
+            ComponentList = New HostComponentList(Me)
             [Global] = New HostModel(Me, "Global", "Global")
         End Sub
 
@@ -378,9 +410,12 @@ Namespace FlowsheetHost
                 Dim words() As String = line.Split({" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
                 Select Case words(0).ToLowerInvariant()
                     Case "components"
-                        ComponentList.Components.AddRange(words.Skip(1))
+                        ' components [<list name>:] A B C; a list with no name is "Default"
+                        Dim named As Boolean = words.Length > 1 AndAlso words(1).EndsWith(":")
+                        ComponentLists(If(named, words(1).TrimEnd(":"c), "Default")) = words.Skip(If(named, 2, 1)).ToList()
                     Case "block"
                         Dim b As New HostModel(Me, words(1), words(2))
+                        If words.Length > 3 Then b.ComponentList.Value = words(3)
                         Blocks.Add(b)
                         models(Key(words(1))) = b
                     Case "stream"

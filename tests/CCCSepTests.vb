@@ -158,6 +158,19 @@ Public Class CCCSepTests
     End Sub
 
     <Fact>
+    Public Sub TheComponentListComboSwitchesTheUnitsListAndTheReportColumns()
+        Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
+            Dim p = w.Page(Of Chrom_CCCSep)()
+            Assert.Equal({"Default", "Salts"}, p.cboCompList.Items.Cast(Of String)())
+            Assert.Equal("Default", p.cboCompList.Text)
+            p.cboCompList.SelectedIndex = 1
+            Dim block = w.App.Simulation.Flowsheet.Blocks("CCC1")
+            Assert.Equal({"Salts", "Na", "Cl", "Water"}, {block.ComponentList.Value}.Concat(block.ComponentList.Components))
+            Assert.Equal({"Block", "Na", "Cl", "Water", "Units"}, p.UltraGridRepComp.DisplayLayout.Bands(0).Columns.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridColumn).Select(Function(c) c.Key))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheButtonsAskTheHostForTheViewsAndHelp()
         Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
