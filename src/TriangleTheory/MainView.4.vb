@@ -386,9 +386,10 @@ Partial Public Class MainView
         oPlane.MassBasedIsotherm = chkMassBased.Checked
 
         ' The names, units and context must be set before UpdateDisplayParams so that the display
-        ' uses them.
+        ' uses them. With a context the boxes then show the values kept in the triangle data.
         PlaneIsotherm.ControlContext = mvarControlContext
         PlaneIsotherm.UpdateDisplayParams()
+        If Not mvarControlContext Is Nothing Then PlaneIsotherm.InitialiseFromModel(mvarControlContext)
 
 
         pnlIsotherm.Controls.Add(PlaneIsotherm)
