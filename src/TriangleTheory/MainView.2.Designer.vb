@@ -673,7 +673,7 @@ Partial Class MainView
         '
         'txtSolPlaneM1LimitL
         '
-        Me.txtSolPlaneM1LimitL.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.txtSolPlaneM1LimitL.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.txtSolPlaneM1LimitL.Location = New System.Drawing.Point(78, 20)
         Me.txtSolPlaneM1LimitL.Name = "txtSolPlaneM1LimitL"
         Me.txtSolPlaneM1LimitL.ReadOnly = True
@@ -684,7 +684,7 @@ Partial Class MainView
         '
         'Label2
         '
-        Me.Label2.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Label2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Label2.Location = New System.Drawing.Point(226, 46)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(24, 16)
@@ -693,7 +693,7 @@ Partial Class MainView
         '
         'lblSolPlaneM1LimitH
         '
-        Me.lblSolPlaneM1LimitH.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblSolPlaneM1LimitH.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSolPlaneM1LimitH.Location = New System.Drawing.Point(298, 22)
         Me.lblSolPlaneM1LimitH.Name = "lblSolPlaneM1LimitH"
         Me.lblSolPlaneM1LimitH.Size = New System.Drawing.Size(68, 16)
@@ -704,7 +704,7 @@ Partial Class MainView
         '
         Me.txtSolPlaneM1.AcceptsReturn = True
         Me.txtSolPlaneM1.AcceptsTab = True
-        Me.txtSolPlaneM1.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.txtSolPlaneM1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.txtSolPlaneM1.Location = New System.Drawing.Point(218, 20)
         Me.txtSolPlaneM1.Name = "txtSolPlaneM1"
         Me.txtSolPlaneM1.Size = New System.Drawing.Size(76, 20)
@@ -713,7 +713,7 @@ Partial Class MainView
         '
         'lblSolPlaneM1
         '
-        Me.lblSolPlaneM1.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblSolPlaneM1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSolPlaneM1.Location = New System.Drawing.Point(186, 22)
         Me.lblSolPlaneM1.Name = "lblSolPlaneM1"
         Me.lblSolPlaneM1.Size = New System.Drawing.Size(28, 16)
@@ -722,7 +722,7 @@ Partial Class MainView
         '
         'lblSolPlaneM2
         '
-        Me.lblSolPlaneM2.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblSolPlaneM2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSolPlaneM2.Location = New System.Drawing.Point(114, 46)
         Me.lblSolPlaneM2.Name = "lblSolPlaneM2"
         Me.lblSolPlaneM2.Size = New System.Drawing.Size(28, 16)
@@ -731,7 +731,7 @@ Partial Class MainView
         '
         'lblSolPlaneM3
         '
-        Me.lblSolPlaneM3.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblSolPlaneM3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSolPlaneM3.Location = New System.Drawing.Point(254, 46)
         Me.lblSolPlaneM3.Name = "lblSolPlaneM3"
         Me.lblSolPlaneM3.Size = New System.Drawing.Size(28, 16)
@@ -740,7 +740,7 @@ Partial Class MainView
         '
         'lblSolPlaneM4
         '
-        Me.lblSolPlaneM4.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblSolPlaneM4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSolPlaneM4.Location = New System.Drawing.Point(186, 70)
         Me.lblSolPlaneM4.Name = "lblSolPlaneM4"
         Me.lblSolPlaneM4.Size = New System.Drawing.Size(28, 16)
@@ -751,7 +751,7 @@ Partial Class MainView
         '
         Me.txtSolPlaneM2.AcceptsReturn = True
         Me.txtSolPlaneM2.AcceptsTab = True
-        Me.txtSolPlaneM2.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.txtSolPlaneM2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.txtSolPlaneM2.Location = New System.Drawing.Point(146, 44)
         Me.txtSolPlaneM2.Name = "txtSolPlaneM2"
         Me.txtSolPlaneM2.Size = New System.Drawing.Size(76, 20)
@@ -762,7 +762,7 @@ Partial Class MainView
         '
         Me.txtSolPlaneM3.AcceptsReturn = True
         Me.txtSolPlaneM3.AcceptsTab = True
-        Me.txtSolPlaneM3.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.txtSolPlaneM3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.txtSolPlaneM3.Location = New System.Drawing.Point(286, 44)
         Me.txtSolPlaneM3.Name = "txtSolPlaneM3"
         Me.txtSolPlaneM3.Size = New System.Drawing.Size(76, 20)
@@ -773,7 +773,7 @@ Partial Class MainView
         '
         Me.txtSolPlaneM4.AcceptsReturn = True
         Me.txtSolPlaneM4.AcceptsTab = True
-        Me.txtSolPlaneM4.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.txtSolPlaneM4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.txtSolPlaneM4.Location = New System.Drawing.Point(218, 68)
         Me.txtSolPlaneM4.Name = "txtSolPlaneM4"
         Me.txtSolPlaneM4.Size = New System.Drawing.Size(76, 20)
@@ -782,7 +782,7 @@ Partial Class MainView
         '
         'Label3
         '
-        Me.Label3.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Label3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Label3.Location = New System.Drawing.Point(158, 22)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(24, 16)
@@ -791,7 +791,7 @@ Partial Class MainView
         '
         'txtSolPlaneM4LimitH
         '
-        Me.txtSolPlaneM4LimitH.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.txtSolPlaneM4LimitH.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.txtSolPlaneM4LimitH.Location = New System.Drawing.Point(326, 68)
         Me.txtSolPlaneM4LimitH.Name = "txtSolPlaneM4LimitH"
         Me.txtSolPlaneM4LimitH.ReadOnly = True
@@ -802,7 +802,7 @@ Partial Class MainView
         '
         'Label4
         '
-        Me.Label4.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Label4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Label4.Location = New System.Drawing.Point(298, 70)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(24, 16)
@@ -811,7 +811,7 @@ Partial Class MainView
         '
         'Label5
         '
-        Me.Label5.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Label5.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Label5.Location = New System.Drawing.Point(158, 70)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(24, 16)
@@ -820,7 +820,7 @@ Partial Class MainView
         '
         'txtSolPlaneM4LimitL
         '
-        Me.txtSolPlaneM4LimitL.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.txtSolPlaneM4LimitL.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.txtSolPlaneM4LimitL.Location = New System.Drawing.Point(78, 68)
         Me.txtSolPlaneM4LimitL.Name = "txtSolPlaneM4LimitL"
         Me.txtSolPlaneM4LimitL.ReadOnly = True
