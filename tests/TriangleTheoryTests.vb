@@ -69,6 +69,26 @@ Public Class TriangleTheoryTests
         End Using
     End Sub
 
+    ' The panel of the chosen isotherm shows the values kept in TriT, on opening and after a change
+    ' of type, and the plane is solved with them: m1 > HA, m4 < HB.
+    <Fact>
+    Public Sub TheIsothermPanelShowsTheStoredValuesAndThePlaneUsesThem()
+        Using w As New FarmWindow("TriangleTheory.flowsheet", "TT1")
+            w.Var("TT1.TriT.HenryHigh").Value = 0.62
+            w.Var("TT1.TriT.HenryLow").Value = 0.28
+            w.Var("TT1.TriT.QmHigh").Value = 100.0
+            w.Farm.TriTContainer.PerformClick()
+            Dim v As MainView = Solved(w)
+            Dim panel As DisplayLinear = v.pnlIsotherm.Controls.OfType(Of DisplayLinear)().Single()
+            Assert.Equal({"0.62", "0.28"}, {panel.txtLinearHA.Text, panel.txtLinearHB.Text})
+            Near(0.62, v.txtSolPlaneM1LimitL.Text)
+            Near(0.28, v.txtSolPlaneM4LimitH.Text)
+
+            v.cboIsothermType.SelectedItem = "Extended Langmuir"
+            Assert.Equal("100", v.pnlIsotherm.Controls.OfType(Of DisplayLangmuir)().Single().txtqmA.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ModeOneGivesTheZoneAndExternalFlowsOfThePointAndOneFlow()
         Using w As FarmWindow = Open()
@@ -161,6 +181,23 @@ Public Class TriangleTheoryTests
             Assert.Equal({"New value is above the upper bound"}, StartEditingAndTypeIn(panel.txtLinearHA, "2000"))
             Assert.Equal("3", panel.txtLinearHA.Text)
             Assert.Equal(3.0, w.Var("TT1.TriT.HenryHigh").Value)
+        End Using
+    End Sub
+
+    ' Left with Tab, a concentration that is not a number ends as with Enter: the message, the last
+    ' value back and TriT unchanged.
+    <Fact>
+    Public Sub ANonNumericConcentrationLeftWithTabGetsTheLastValueBack()
+        Using w As FarmWindow = Open()
+            Dim v As MainView = View(w)
+            StartEditingAndTypeIn(v.txtHighKeyCompConc, "3")
+            StartEditingAndTypeIn(v.txtLowKeyCompConc, "25")
+            v.txtHighKeyCompConc.Focus()
+            Application.DoEvents()
+            v.txtHighKeyCompConc.Text = "abc"
+            Assert.Equal({"Non-numeric entry! Please enter a valid number"}, Dialogs(Sub() v.txtLowKeyCompConc.Focus()))
+            Assert.Equal("3", v.txtHighKeyCompConc.Text)
+            Assert.Equal(3.0, w.Var("TT1.TriT.MostAdsorbedValue").Value)
         End Using
     End Sub
 

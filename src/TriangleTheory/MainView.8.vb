@@ -213,16 +213,17 @@ Partial Public Class MainView
 
     ''' <summary>
     ''' The concentration is read in g/l when the box gains and when it loses focus, so it holds the
-    ''' text present at that moment.
+    ''' text present at that moment; text that is not a number is left to the key handlers, which
+    ''' put the last value back.
     ''' </summary>
     Private Sub txtHighKeyCompConc_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHighKeyCompConc.Enter, txtHighKeyCompConc.Leave
-        If Not mvarControlContext Is Nothing Then
+        If Not mvarControlContext Is Nothing And Double.TryParse(txtHighKeyCompConc.Text, Nothing) Then
             mvarControlContext.TriT.MostAdsorbedValue.value = Me.GetTextboxTextValue(txtHighKeyCompConc, "g/l")
         End If
     End Sub
 
     Private Sub txtLowKeyCompConc_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLowKeyCompConc.Enter, txtLowKeyCompConc.Leave
-        If Not mvarControlContext Is Nothing Then
+        If Not mvarControlContext Is Nothing And Double.TryParse(txtLowKeyCompConc.Text, Nothing) Then
             mvarControlContext.TriT.LeastAdsorbedValue.value = Me.GetTextboxTextValue(txtLowKeyCompConc, "g/l")
         End If
     End Sub
