@@ -117,7 +117,7 @@ Option Compare Text
 
     Protected Overrides Sub UserControl_Show()
         If ControlContext Is Nothing Then Exit Sub
-        BaseGlobalCheck(Flowsheet)
+        Call Check_Topology()
         Load_Values()
     End Sub
 

@@ -37,6 +37,19 @@ Public Class FeedPagesTests
         End Using
     End Sub
 
+    ''' <summary>More than two streams is no batch injection flowsheet: the page says so and stops reporting; two joined streams pass.</summary>
+    <Theory>
+    <InlineData("FeedPagesInjection.flowsheet", True)>
+    <InlineData("FeedPagesOrganizer.flowsheet", False)>
+    Public Sub InjectFeedStopsReportingOnAFlowsheetOfMoreThanTwoStreams(ByVal file As String, ByVal warned As Boolean)
+        Dim w As FarmWindow = Nothing
+        Dim texts As List(Of String) = Dialogs(Sub() w = New FarmWindow(file, "INJ"))
+        Using w
+            Assert.Equal(If(warned, {"This flowsheet is not suitable for" & vbCrLf & "batch injection chromatography"}, New String() {}), texts)
+            Assert.Equal(Not warned, w.Var("Global.Reporting").Value)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FeedProdEditsTheFeedSpecAndItsAccumulationButtonFollowsReporting()
         Using w As New FarmWindow("FeedPages.flowsheet", "F1")
