@@ -81,6 +81,7 @@ Public Class AdOutConn
             bUpdate = False
 
         Catch
+            bUpdate = False
             DisplayError("LoadValues")
             Exit Sub
         End Try
