@@ -160,12 +160,10 @@ Friend Class Blocks
 
     Public Sub Clear()
         Dim Obj As Block
-        Dim NextObj As String
 
         For Each Obj In mCol
             '05/18/99
-            NextObj = Obj.Name
-            mCol.Remove(NextObj)
+            mCol.Remove(1)
 
         Next
     End Sub
