@@ -237,7 +237,8 @@ Partial Public Class Chrom_CCCSep
                                 ' outlet may share a port number. The stream visited first keeps
                                 ' the port. Later ones are set to 0, so when they become the outer
                                 ' stream they no longer match it.
-                                If objStream2.InitialPort = objStream1.InitialPort And _
+                                If objStream1.InitialPort <> 0 And _
+                                objStream2.InitialPort = objStream1.InitialPort And _
                                 objStream2.Direction = objStream1.Direction Then
                                     objStream2.InitialPort = 0                'reset stream port on error
                                     bChange = True
