@@ -233,6 +233,7 @@ Partial Public Class Chrom_CCCSep
             fraMain.Cursor = Cursors.Default
 
         Catch exc As System.Exception
+            fraMain.Cursor = Cursors.Default
             ' Err is filled from the caught exception, so its description and number describe that
             ' exception.
             MsgBox("Error occured during option transfer." & vbCrLf & Err.Description & vbCrLf & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
