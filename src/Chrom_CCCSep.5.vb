@@ -133,7 +133,7 @@ Partial Public Class Chrom_CCCSep
                     ' Accepted range is StreamCount() to 30 inclusive; for example, 4 streams
                     ' allow 4 to 30. IsNumeric accepts decimals and CShort rounds them, so "4.6"
                     ' is taken as 5.
-                    If CShort(txtNumLayers.Text) >= BlockInfo.StreamCount() And CShort(txtNumLayers.Text) <= 30 Then
+                    If Math.Round(CDbl(txtNumLayers.Text)) >= BlockInfo.StreamCount() And Math.Round(CDbl(txtNumLayers.Text)) <= 30 Then
                         ' The count is written and ports rechecked only when it differs from the
                         ' stored value, so pressing Return or leaving the field without a change
                         ' does nothing.
@@ -287,7 +287,9 @@ EventExitSub:
         End If
     End Sub
     Private Function TextWidth(ByVal Str As String) As Single
-        TextWidth = Me.CreateGraphics.MeasureString(Str, Me.Font).Width
+        Using g As System.Drawing.Graphics = Me.CreateGraphics
+            TextWidth = g.MeasureString(Str, Me.Font).Width
+        End Using
     End Function
     Private Sub UltraGrid1_DoubleClickCell(ByVal sender As Object, ByVal e As DoubleClickCellEventArgs)
         If e.Cell.Column.Key = "Description" Then
