@@ -11,14 +11,17 @@ Partial Public Class Chrom_CCCSep
         ' Nothing can be drawn until the control has a context.
         If ControlContext Is Nothing Then Exit Sub
 
+        Dim myPen As System.Drawing.Pen = Nothing
+        Dim myNewPen As System.Drawing.Pen = Nothing
+        Dim myRedPen As System.Drawing.Pen = Nothing
         Try
             Dim myDash() As Single = {4.0F, 3.0F}
             Dim myGraph As Drawing.Graphics = e.Graphics
-            Dim myPen As New System.Drawing.Pen(Color.Black, 1)
+            myPen = New System.Drawing.Pen(Color.Black, 1)
             myPen.DashStyle = Drawing2D.DashStyle.Dash
             myPen.DashPattern = myDash
-            Dim myNewPen As New System.Drawing.Pen(Color.Black, 1.0F) With {.DashStyle = Drawing2D.DashStyle.Solid}
-            Dim myRedPen As New System.Drawing.Pen(Color.Red, 2.0F)
+            myNewPen = New System.Drawing.Pen(Color.Black, 1.0F) With {.DashStyle = Drawing2D.DashStyle.Solid}
+            myRedPen = New System.Drawing.Pen(Color.Red, 2.0F)
 
             '---------- Draw SMB ---------
             StartX = pbxSMB.ClientRectangle.Left
@@ -177,6 +180,10 @@ Partial Public Class Chrom_CCCSep
             ' Any drawing or label error is reported here instead of being raised from the Paint
             ' event.
             ChromShared.General.DisplayError("pbxSMB_Paint")
+        Finally
+            If myPen IsNot Nothing Then myPen.Dispose()
+            If myNewPen IsNot Nothing Then myNewPen.Dispose()
+            If myRedPen IsNot Nothing Then myRedPen.Dispose()
         End Try
     End Sub
     ''' <summary>
