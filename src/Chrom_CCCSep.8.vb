@@ -37,6 +37,7 @@ Partial Public Class Chrom_CCCSep
 			gr.DrawEllipse(pn, 472, 468, 33, 33)
 			gr.DrawLine(pn, 488, 484, 416, 484)
 			gr.DrawLine(pn, 416, 476, 416, 484)
+			pn.Dispose()
 		Else
 			' Fills the painted area with the tab's own BackColor, so no loop lines show unless
 			' the option reads Closed.
