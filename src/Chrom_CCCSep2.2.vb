@@ -220,6 +220,7 @@ Partial Public Class Chrom_CCCSep2
             ' One extra "W" width is added so the text is not clipped.
             lblLimitLayers.Width = TextWidth(lblLimitLayers.Text) + TextWidth("W")
         Catch
+            IsLoadingCmbValue = False
             Call General.DisplayError("LoadValues")
         End Try
     End Sub
