@@ -54,7 +54,7 @@ Partial Public Class Chrom_CCCSep2
                         End If
                     ElseIf ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort)).Value < 1 Or ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort)).Value = ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort - 1)).Value Then
                         'Disconnect
-                        ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort)).Value = IIf(ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort - 1)).Value <= iNumLayers, ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort - 1)).Value + 1, iNumLayers)
+                        ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort)).Value = IIf(ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort - 1)).Value < iNumLayers, ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort - 1)).Value + 1, iNumLayers)
                         bChanged = True
                     ElseIf bRecycle = False And ControlContext.Initial_Outlet_Port(sarrOutletStreams(iPort)).Value >= CShort(iNumLayers + iLayerOS) Then
                         'Recycles are connected...Layered row is always at the bottom, so disconnect it
@@ -148,9 +148,11 @@ Partial Public Class Chrom_CCCSep2
         ' Under Option Compare Text these Like patterns have no wildcards, so they act as
         ' case-insensitive equality.
         If sIOType Like sIn Then
+            Err.Clear()
             ControlContext.Initial_Inlet_Port(sNewComp).Value = iPortS
-            bCompleted = True
+            bCompleted = (Err.Number = 0)
         ElseIf sIOType Like sOut Then
+            Err.Clear()
             ' Without a recycle, the last port cannot hold an outlet, so port 1 is stored instead.
             If bRecycle = False And iPortS = iNumLayers + iLayerOS Then
                 'Recycles are connected...Layered row is always at the bottom, so disconnect it
@@ -158,7 +160,10 @@ Partial Public Class Chrom_CCCSep2
             Else
                 ControlContext.Initial_Outlet_Port(sNewComp).Value = iPortS
             End If
-            bCompleted = True
+            bCompleted = (Err.Number = 0)
+        End If
+        If Not bCompleted And Err.Number <> 0 Then
+            ChromShared.General.DisplayError("cboPort_SelectedIndexChanged")
         End If
 
         If bCompleted Then
