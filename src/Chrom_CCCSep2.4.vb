@@ -22,6 +22,7 @@ Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, B
         Dim bUpdateVal As Boolean
         Dim I, J As Integer
         Dim cboTemp As System.Windows.Forms.ComboBox
+        Dim bIncrDisabled As Boolean
 
         On Error GoTo ErrHandler
 
@@ -49,6 +50,7 @@ Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, B
                 ' change are applied, so the flowsheet is updated once they are both set. They are
                 ' turned back on below.
                 Flowsheet.DisableIncrementalUpdate()
+                bIncrDisabled = True
                 X.Value = cboTemp.Text
                 bUpdateVal = True
                 System.Windows.Forms.Application.DoEvents()
@@ -74,6 +76,7 @@ Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, B
                     End If
                 End If
                 Flowsheet.EnableIncrementalUpdate()
+                bIncrDisabled = False
                 EnableControls()
             End If
         Else
@@ -143,6 +146,7 @@ Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, B
 
 ErrHandler: 
         Call General.DisplayError("cboOption_SelectedIndexChanged")
+        If bIncrDisabled Then Flowsheet.EnableIncrementalUpdate()
         fraMain.Cursor = System.Windows.Forms.Cursors.Default
 End Sub
 
@@ -331,6 +335,8 @@ Public Overrides Sub OpenHelp()
     End Sub
 
     Private Function TextWidth(ByVal Str As String) As Single
-        Return CreateGraphics.MeasureString(Str, Font).Width
+        Using g As System.Drawing.Graphics = CreateGraphics()
+            Return g.MeasureString(Str, Font).Width
+        End Using
     End Function
 End Class
