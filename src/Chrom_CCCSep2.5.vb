@@ -17,7 +17,7 @@ Partial Public Class Chrom_CCCSep2
         If (Me.ControlContext.SwitchControl.Value Like "Synch*" And Me.Simulation.state Like "running") Or _
             (Me.ControlContext.SwitchControl.Value Like "Synch*" And Not e.Cell.Column.Index = 1 And _
              Not Me.Simulation.state Like "running") Or _
-            ((e.Cell.Column.Index = 1 Or e.Cell.Column.Index = 3) And _
+            ((e.Cell.Column.Index = 0 Or e.Cell.Column.Index = 1 Or e.Cell.Column.Index = 3) And _
              Me.ControlContext.SwitchControl.Value Like "Asynch*" And _
              Me.Simulation.state Like "running") Or _
             (e.Cell.Column.Index = 3 And _
