@@ -34,7 +34,7 @@ Partial Public Class Chrom_CCCSep2
                     MsgBox("Please enter an integer" & vbCrLf & "between " & IIf(iNumIn >= iNumOut, iNumIn, iNumOut) & " and 40!", MsgBoxStyle.Exclamation, "Non-Numeric Entry")
 
                     Exit Sub
-                ElseIf Not CShort(sActive) Like sActive Then
+                ElseIf CDbl(sActive) < Short.MinValue OrElse CDbl(sActive) > Short.MaxValue OrElse Not CShort(sActive) Like sActive Then
                     BuildTable()
                     MsgBox("Please enter an integer" & vbCrLf & "between " & IIf(iNumIn >= iNumOut, iNumIn, iNumOut) & " and 40!", MsgBoxStyle.Exclamation, "Non-Ineteger Entry")
                     Exit Sub
