@@ -64,7 +64,7 @@ Public Class Chrom_CCCSep2Stream
         Load_Values()
     End Sub
     Private Sub Chrom_CCCSep2Stream_VisibleChanged(sender As Object, e As System.EventArgs) Handles Me.VisibleChanged
-        If Me.Visible = True Then Load_Values()
+        If Me.Visible = True AndAlso ControlContext IsNot Nothing Then Load_Values()
 
     End Sub
     Private Sub cmdColumn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdColumn.Click
