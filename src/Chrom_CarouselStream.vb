@@ -33,7 +33,7 @@
     End Sub
 
     Private Sub Chrom_CarouselStream_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Visible = True Then
+        If Visible = True AndAlso ControlContext IsNot Nothing Then
             Load_Values()
         End If
     End Sub
