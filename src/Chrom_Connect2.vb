@@ -67,6 +67,7 @@ Partial Public Class Chrom_Connect2
             oTmp = Nothing
             bLoading = False
         Catch
+            bLoading = False
             MsgBox("Error occured during value load." & vbNewLine _
                 & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
@@ -190,6 +191,7 @@ Partial Public Class Chrom_Connect2
             End With
             fraMain.Cursor = System.Windows.Forms.Cursors.Default
         Catch
+            fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during option change." & vbNewLine & _
                 Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
@@ -292,9 +294,12 @@ Partial Public Class Chrom_Connect2
         GoTo EventExitSub
 
 Err_Handl:
+        txtMainLeft = True
         MsgBox("Error during value change." & vbNewLine & _
             Err.Description & vbNewLine & "Number: " & Err.Number, _
             MsgBoxStyle.Critical, fraMain.Text)
+        If oTmp IsNot Nothing Then txtMain(Index).Text = oTmp.Value
+        txtMainLeft = False
         fraMain.Cursor = System.Windows.Forms.Cursors.Default
 
 EventExitSub:
