@@ -106,8 +106,9 @@ Partial Public Class Chrom_Layer
     End Property
 
     Private Sub Open_Spec()
+        Dim k As Integer
         Try
-            Dim I As Integer, j As Integer, k As Integer, VS As Object, Comp As Object, FN As String
+            Dim I As Integer, j As Integer, VS As Object, Comp As Object, FN As String
             Dim y As New VB6.FixedLengthString(75), State As Boolean, sMsg As String, t As Integer
             Dim sPath As String, NumberOfCases As Integer
 
@@ -255,6 +256,7 @@ Partial Public Class Chrom_Layer
                 End If
             End With
         Catch
+            If k <> 0 Then FileClose(k)
             MsgBox("Serious error in file handling." & VbCrLf & Err.Description & " " & VbCrLf & _
                 "Number: " & Err.Number, MsgBoxStyle.Critical + _
                 MsgBoxStyle.OKOnly, fraMain.Text)
@@ -511,15 +513,17 @@ LoadErr:
             Next
             For Each TXT In txtOptions
                 With TXT
-                    VarSet = Flowsheet.Resolve(strName & "." & .Tag)
-                    .Text = VarSet.Value
+                    If Not (.Tag Like "Npart" And strTypeName Like "ionx*") Then
+                        VarSet = Flowsheet.Resolve(strName & "." & .Tag)
+                        .Text = VarSet.Value
+                    End If
                 End With
             Next
             VarSet = Nothing
             strName = Me.ControlContext.Name
             strTypeName = Me.ControlContext.TypeName
-            ' Port type is re-read only for types whose name contains "smb".
-            If strTypeName Like "*smb*" Then
+            ' Port type is re-read for types other than the two column names, as in StartUp.
+            If Not (strTypeName Like strColName Or strTypeName Like strIColName) Then
                 strPortType = ControlContext.Port_Material_Balance.Value
             End If
 
