@@ -181,7 +181,7 @@ Partial Public Class Chrom_Layer2
                                         ' This applies only to pde_method when strBedType starts
                                         ' with "moving"; the stored method may be rewritten to
                                         ' UDS1 before it is applied.
-                                        If ((Not Trim(.StringValue) Like "*OCFE*") Or (Not Trim(.StringValue) Like "CDS*") Or _
+                                        If ((Not Trim(.StringValue) Like "CDS*") And _
                                             (Not Trim(.StringValue) Like "*UDS1")) And _
                                             (strBedType Like "moving*") And _
                                             (Trim(.Name_Renamed) Like "pde_method") Then
@@ -215,6 +215,8 @@ Partial Public Class Chrom_Layer2
 ' Any runtime error in the dialog, the file reads or the model updates ends up here. The user sees
 ' a message and the error is not passed on.
 error_handler:
+        If lhandle <> 0 Then FileClose(lhandle)
+        fraMain.Cursor = System.Windows.Forms.Cursors.Default
 
         MsgBox("Serious error in file handling." & vbCrLf & Err.Description _
          & " " & vbCrLf & "Number: " & Err.Number, MsgBoxStyle.Critical, _
