@@ -180,6 +180,7 @@ Partial Public Class Chrom_Layer2
 
         Catch ex As Exception
             ' Any failure during export is shown to the user and not rethrown.
+            fraMain.Cursor = Cursors.Default
             MsgBox(ex.ToString)
         End Try
 
