@@ -129,6 +129,7 @@ Partial Public Class Chrom_Layer2
             fraMain.Cursor = System.Windows.Forms.Cursors.Default
             '-------------------------------------------------------------------------------------
         Catch
+            fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during option change." & vbNewLine & Err.Description & vbNewLine & "Number: " & CStr(Err.Number), MsgBoxStyle.Critical, fraMain.Text)
             Exit Sub
         End Try
@@ -563,7 +564,11 @@ Partial Public Class Chrom_Layer2
         info_graphics = picMeasure.CreateGraphics
         ' "WWW" adds about three wide characters of margin. The width is measured in DefaultFont
         ' and cut to a Short, so text wider than 32767 pixels raises an overflow.
-        MeasureText = CShort(info_graphics.MeasureString(sValue & "WWW", System.Windows.Forms.Control.DefaultFont).Width)
+        Try
+            MeasureText = CShort(info_graphics.MeasureString(sValue & "WWW", System.Windows.Forms.Control.DefaultFont).Width)
+        Finally
+            info_graphics.Dispose()
+        End Try
     End Function
 
 End Class
