@@ -594,7 +594,9 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
     Private Function TextWidth(ByVal Str As String) As Single
 
-        Return CreateGraphics().MeasureString(Str, Font).Width
+        Using g As Graphics = CreateGraphics()
+            Return g.MeasureString(Str, Font).Width
+        End Using
 
     End Function
 
