@@ -39,7 +39,7 @@ Module Globals
 
     Public Sub GetSigFigs(ByVal acmObject As Object)
         Dim versionSplit() As String
-        Dim preferences As Microsoft.Win32.RegistryKey
+        Dim preferences As Microsoft.Win32.RegistryKey = Nothing
 
         ' With no session object, SigFigs keeps its current value.
         If (acmObject Is Nothing) Then Exit Sub
@@ -59,6 +59,8 @@ Module Globals
         Catch ex As Exception
             'If anything goes wrong, then set sig figs to 6
             SigFigs = 6
+        Finally
+            If preferences IsNot Nothing Then preferences.Close()
         End Try
     End Sub
 End Module
