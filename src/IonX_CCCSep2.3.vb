@@ -45,7 +45,7 @@ Partial Public Class IonX_CCCSep2
                     Else
                         If ControlContext.Initial_Outlet_Port(sarrOutletStreams(i)).Value < 1 Or _
                             ControlContext.Initial_Outlet_Port(sarrOutletStreams(i)).Value = ControlContext.Initial_Outlet_Port(sarrOutletStreams(i - 1)).Value Then
-                            ControlContext.Initial_Outlet_Port(sarrOutletStreams(i)).Value = IIf(ControlContext.Initial_Outlet_Port(sarrOutletStreams(i - 1)).Value <= Me.iNumLayers, _
+                            ControlContext.Initial_Outlet_Port(sarrOutletStreams(i)).Value = IIf(ControlContext.Initial_Outlet_Port(sarrOutletStreams(i - 1)).Value < Me.iNumLayers, _
                                 ControlContext.Initial_Outlet_Port(sarrOutletStreams(i - 1)).Value + 1, Me.iNumLayers)
                             bModified = True
                         Else
