@@ -81,6 +81,7 @@ Partial Public Class IonX_CCCSep2
       End If
       oTemp = Nothing : cb = Nothing : fraMain.Cursor = Cursors.Default
     Catch
+      fraMain.Cursor = Cursors.Default
       Call General.DisplayError("cboOption_SelectedIndexChanged")
     End Try
   End Sub
@@ -136,7 +137,7 @@ Partial Public Class IonX_CCCSep2
         If IsNumeric(txtNumLayers.Text) Then
           ' The count must lie between the larger of the inlet and outlet counts and 40. With 3
           ' inlets and 5 outlets, 5 to 40 is accepted.
-          If (CShort(txtNumLayers.Text) >= IIf(iNumOut >= iNumIn, iNumOut, iNumIn)) And CShort(txtNumLayers.Text) <= 40 Then
+          If (Math.Round(CDbl(txtNumLayers.Text)) >= IIf(iNumOut >= iNumIn, iNumOut, iNumIn)) And Math.Round(CDbl(txtNumLayers.Text)) <= 40 Then
             'Update the Model if the Number of Layers has Changed
             If ControlContext.Number_Ports.Value <> CShort(txtNumLayers.Text) Then
               fraMain.Cursor = Cursors.WaitCursor
@@ -256,7 +257,9 @@ GetOut:
 #End Region
 
   Private Function TextWidth(ByVal Str As String) As Single
-    Return CreateGraphics.MeasureString(Str, Font).Width
+    Using g As System.Drawing.Graphics = CreateGraphics()
+      Return g.MeasureString(Str, Font).Width
+    End Using
   End Function
 
 End Class
