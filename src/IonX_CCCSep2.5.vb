@@ -71,6 +71,8 @@ Partial Public Class IonX_CCCSep2
 
                 Case 2 'Initial Shift Values
 
+                    If Not _saveChange Then BuildTable() : _saveChange = True : Exit Sub
+
                     If Not IsNumeric(sNewValue) Then BuildTable() : MsgBox("Please enter a value" & Chr(13) & Chr(10) & "between 0 and 1!", vbExclamation, "Non-Numeric Entry") : Exit Sub
                     ' The shift fraction must lie between 0 and 1; both ends are allowed.
                     If CType(sNewValue, Double) < 0.0# Or CType(sNewValue, Double) > 1.0# Then BuildTable() : MsgBox("Please enter a value" & Chr(13) & Chr(10) & "between 0 and 1!", vbExclamation, "Invalid Entry") : Exit Sub
