@@ -147,6 +147,7 @@ Partial Public Class IonX_CCCSep2
 			gX.DrawEllipse(pX, 472, 472, 33, 33)
 			gX.DrawLine(pX, 488, 488, 416, 488)
 			gX.DrawLine(pX, 416, 480, 416, 488)
+			pX.Dispose()
 		Else
 			'Erase what is there
 			gX.Clear(fraMain.BackColor)
