@@ -161,6 +161,10 @@ Partial Public Class IonX_CCCSep2 ' CCC version
         '------------------------------------
         If ControlContext Is Nothing Then Exit Sub
 
+        Dim pnDash_Out As New Pen(System.Drawing.Color.Black, 1)
+        Dim pnSolid_Out As New Pen(System.Drawing.Color.Black, 1)
+        Dim pnSolid_In As New Pen(System.Drawing.Color.Red, 2)
+
         Try
             Dim shpLabel As Label
             Dim iLayer As Short       'Layer/port counter
@@ -169,9 +173,6 @@ Partial Public Class IonX_CCCSep2 ' CCC version
             Dim dashValues As Single() = {4F, 3F}
 
             'Declarations
-            Dim pnDash_Out As New Pen(System.Drawing.Color.Black, 1)
-            Dim pnSolid_Out As New Pen(System.Drawing.Color.Black, 1)
-            Dim pnSolid_In As New Pen(System.Drawing.Color.Red, 2)
 
             'Set the nice dash pattern 
             pnDash_Out.DashStyle = Drawing2D.DashStyle.Dash
@@ -257,9 +258,9 @@ Partial Public Class IonX_CCCSep2 ' CCC version
                     End With
                 Next
 
-                ' When either count is zero, the arrow labels are neither resized nor
+                ' When both counts are zero, the arrow labels are neither resized nor
                 ' repositioned.
-                If iNumIn <= 0 Or iNumOut <= 0 Then
+                If iNumIn <= 0 And iNumOut <= 0 Then
                     Exit Sub
                 End If
 
@@ -270,7 +271,11 @@ Partial Public Class IonX_CCCSep2 ' CCC version
                     Next iLayer
                 ElseIf lblIn.Count > iNumIn Then
                     For iLayer = lblIn.Count To iNumIn + 1 Step -1
-                        lblIn.Unload(iLayer - 1)
+                        If iLayer > 1 Then
+                            lblIn.Unload(iLayer - 1)
+                        Else
+                            lblIn(0).Visible = False
+                        End If
                     Next iLayer
                 End If
 
@@ -281,7 +286,11 @@ Partial Public Class IonX_CCCSep2 ' CCC version
                     Next iLayer
                 ElseIf lblOut.Count > iNumOut Then
                     For iLayer = lblOut.Count To iNumOut + 1 Step -1
-                        lblOut.Unload(iLayer - 1)
+                        If iLayer > 1 Then
+                            lblOut.Unload(iLayer - 1)
+                        Else
+                            lblOut(0).Visible = False
+                        End If
                     Next iLayer
                 End If
 
@@ -383,6 +392,10 @@ Partial Public Class IonX_CCCSep2 ' CCC version
         Catch ex As Exception
             ' Any error ends the paint at that point, leaving labels and tags partly updated.
             ChromShared.General.DisplayError("pbxSMB_Paint")
+        Finally
+            pnDash_Out.Dispose()
+            pnSolid_Out.Dispose()
+            pnSolid_In.Dispose()
         End Try
 
     End Sub
