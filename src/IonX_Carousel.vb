@@ -281,8 +281,8 @@ Partial Public Class IonX_Carousel
                     ElseIf Index = 3 Then
                         ' CInt rounds, so a fractional entry such as 2.5 becomes 2, differs from
                         ' its CDbl value and is rejected as not an integer.
-                        If CInt(txtOpt(Index).Text) <> CDbl(txtOpt(Index).Text) Or _
-                        CInt(txtOpt(Index).Text) < lIndexMin Or CInt(txtOpt(Index).Text) > lMaxColumns Then
+                        If CDbl(txtOpt(Index).Text) < lIndexMin OrElse CDbl(txtOpt(Index).Text) > lMaxColumns OrElse _
+                        CInt(txtOpt(Index).Text) <> CDbl(txtOpt(Index).Text) Then
                             txtCurIndexLeft = True
                             MsgBox("The value you have entered is not" & vbNewLine & _
                             "an integer or in the range 1 to 50", _
@@ -309,8 +309,8 @@ Partial Public Class IonX_Carousel
                         End If
 
                     ElseIf Index = 5 Then
-                        If CInt(txtOpt(Index).Text) <> CDbl(txtOpt(Index).Text) Or _
-                        CInt(txtOpt(Index).Text) < lIndexMin Or CInt(txtOpt(Index).Text) > lIndexMax Then
+                        If CDbl(txtOpt(Index).Text) < lIndexMin OrElse CDbl(txtOpt(Index).Text) > lIndexMax OrElse _
+                        CInt(txtOpt(Index).Text) <> CDbl(txtOpt(Index).Text) Then
                             txtCurIndexLeft = True
                             MsgBox("The value you have entered is not" & vbNewLine & _
                             "an integer or in the range 1 to " & CStr(lIndexMax), _
