@@ -262,15 +262,17 @@ Partial Public Class IonX_Layer2
 
 ErrHandler:
 
+        If lFileNumO <> 0 Then FileClose(lFileNumO)
         MsgBox("Serious error in file handling." & vbNewLine & Err.Description & " " & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
 
     End Sub
 
     Private Sub Save_Spec()
 
+        Dim lFileNumO As Integer
+
         Try
 
-            Dim lFileNumO As Integer
 
             Dim i As Integer
             Dim j As Integer
@@ -452,6 +454,7 @@ ErrHandler:
             End With
 
         Catch ex As Exception
+            If lFileNumO <> 0 Then FileClose(lFileNumO)
             Call DisplayError("Save_Spec")
         End Try
 
@@ -649,6 +652,8 @@ ErrHandler:
             bLoading = False
 
         Catch ex As Exception
+
+            bLoading = False
 
             MsgBox("Error occured during value load." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
 
@@ -1057,6 +1062,8 @@ ErrHandler:
                     lLastHelpID = 315
                 Case 3
                     lLastHelpID = 326
+                Case 4
+                    lLastHelpID = 294
                 Case Else
 
             End Select
@@ -1147,6 +1154,7 @@ ErrHandler:
 
 ErrHandler:
 
+        fraMain.Cursor = System.Windows.Forms.Cursors.Default
         MsgBox("Error during value change." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
 
 EventExitSub:
