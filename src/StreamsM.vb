@@ -100,12 +100,9 @@ Friend Class Streams
     End Property
 
     Public Sub Clear()
-        Dim objMember As Stream
-        Dim sMember As String
-        For Each objMember In mCol
-            sMember = objMember.Name
-            mCol.Remove(sMember)
-        Next objMember
+        Do While mCol.Count() > 0
+            mCol.Remove(1)
+        Loop
     End Sub
 
     Private Sub Class_Initialize_Renamed()
