@@ -91,7 +91,8 @@ Public Class DisplayBiLangmuir
             isEditing = True
             ' IsNumeric and Double.Parse can disagree on some inputs. Anything rejected here is
             ' reset to the saved value, and the model is not touched.
-            If Not IsNumeric(theControl.Text) Then
+            Dim enteredValue As Double
+            If Not Double.TryParse(theControl.Text, enteredValue) Then
                 isChanging = True
                 MsgBox("Non-numeric entry! Please enter a valid number", , "Triangle Theory")
                 theControl.Text = FormatValue(lastValue)
@@ -103,42 +104,42 @@ Public Class DisplayBiLangmuir
                         ' This writes the entry to the matching TriT variable through the Leave
                         ' handler. The same pattern applies to every case below.
                         txtqm1A_Leave(sender, e)
-                        If Not sender.Text.Equals(txtqm1A.Text) Then
+                        If Not Double.Parse(txtqm1A.Text).Equals(theIsotherm.qm1(0)) Then
                             theIsotherm.qm1(0) = Double.Parse(txtqm1A.Text)
                         End If
                     Case "txtqm1B"
                         txtqm1B_Leave(sender, e)
-                        If Not sender.Text.Equals(txtqm1B.Text) Then
+                        If Not Double.Parse(txtqm1B.Text).Equals(theIsotherm.qm1(1)) Then
                             theIsotherm.qm1(1) = Double.Parse(txtqm1B.Text)
                         End If
                     Case "txtb1A"
                         txtb1A_Leave(sender, e)
-                        If Not sender.Text.Equals(txtb1A.Text) Then
+                        If Not Double.Parse(txtb1A.Text).Equals(theIsotherm.b1(0)) Then
                             theIsotherm.b1(0) = Double.Parse(txtb1A.Text)
                         End If
                     Case "txtb1B"
                         txtb1B_Leave(sender, e)
-                        If Not sender.Text.Equals(txtb1B.Text) Then
+                        If Not Double.Parse(txtb1B.Text).Equals(theIsotherm.b1(1)) Then
                             theIsotherm.b1(1) = Double.Parse(txtb1B.Text)
                         End If
                     Case "txtqm2A"
                         txtqm2A_Leave(sender, e)
-                        If Not sender.Text.Equals(txtqm2A.Text) Then
+                        If Not Double.Parse(txtqm2A.Text).Equals(theIsotherm.qm2(0)) Then
                             theIsotherm.qm2(0) = Double.Parse(txtqm2A.Text)
                         End If
                     Case "txtqm2B"
                         txtqm2B_Leave(sender, e)
-                        If Not sender.Text.Equals(txtqm2B.Text) Then
+                        If Not Double.Parse(txtqm2B.Text).Equals(theIsotherm.qm2(1)) Then
                             theIsotherm.qm2(1) = Double.Parse(txtqm2B.Text)
                         End If
                     Case "txtb2A"
                         txtb2A_Leave(sender, e)
-                        If Not sender.Text.Equals(txtb2A.Text) Then
+                        If Not Double.Parse(txtb2A.Text).Equals(theIsotherm.b2(0)) Then
                             theIsotherm.b2(0) = Double.Parse(txtb2A.Text)
                         End If
                     Case "txtb2B"
                         txtb2B_Leave(sender, e)
-                        If Not sender.Text.Equals(txtb2B.Text) Then
+                        If Not Double.Parse(txtb2B.Text).Equals(theIsotherm.b2(1)) Then
                             theIsotherm.b2(1) = Double.Parse(txtb2B.Text)
                         End If
 
