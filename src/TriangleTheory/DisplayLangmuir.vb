@@ -60,7 +60,8 @@ Public Class DisplayLangmuir
             isEditing = True
 
 
-            If Not (IsNumeric(theTextBox.Text)) Then
+            Dim enteredValue As Double
+            If Not Double.TryParse(theTextBox.Text, enteredValue) Then
                 ' The message box takes focus, which raises LostFocus and calls txt_KeyPress
                 ' again. isChanging makes that call return early instead of showing a second
                 ' message.
@@ -75,22 +76,22 @@ Public Class DisplayLangmuir
                 Select Case theTextBox.Name
                     Case "txtqmA"
                         txtqmA_Leave(sender, e)
-                        If Not (sender.Text.Equals(Me.txtqmA.Text)) Then
+                        If Not (Double.Parse(txtqmA.Text).Equals(theIsotherm.qm(0))) Then
                             theIsotherm.qm(0) = Double.Parse(txtqmA.Text)
                         End If
                     Case "txtqmB"
                         txtqmB_Leave(sender, e)
-                        If Not (sender.Text.Equals(Me.txtqmB.Text)) Then
+                        If Not (Double.Parse(txtqmB.Text).Equals(theIsotherm.qm(1))) Then
                             theIsotherm.qm(1) = Double.Parse(txtqmB.Text)
                         End If
                     Case "txtbA"
                         txtbA_Leave(sender, e)
-                        If Not (sender.Text.Equals(Me.txtbA.Text)) Then
+                        If Not (Double.Parse(Me.txtbA.Text).Equals(theIsotherm.b(0))) Then
                             theIsotherm.b(0) = Double.Parse(Me.txtbA.Text)
                         End If
                     Case "txtbB"
                         txtbB_Leave(sender, e)
-                        If Not (sender.Text.Equals(Me.txtbA.Text)) Then
+                        If Not (Double.Parse(txtbB.Text).Equals(theIsotherm.b(1))) Then
                             theIsotherm.b(1) = Double.Parse(txtbB.Text)
                         End If
                 End Select
