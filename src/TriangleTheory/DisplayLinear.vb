@@ -71,7 +71,8 @@ Public Class DisplayLinear
         ElseIf e.KeyChar = vbCr Then ' If [Enter] is pressed (change can be committed)
 
             isEditing = True ' We have [Enter]ed. We are still editing the TB until we exit it or hit Enter again. 
-            If Not IsNumeric(TTBox.Text) Then ' Is the number fed in non-numeric?
+            Dim enteredValue As Double
+            If Not Double.TryParse(TTBox.Text, enteredValue) Then ' Is the number fed in non-numeric?
                 isChanging = True
                 MsgBox("Non-numeric entry! Please enter a valid number", , "Triangle Theory")
                 TTBox.Text = FormatValue(lastValue) ' If so, restore the original value. 
@@ -85,12 +86,12 @@ Public Class DisplayLinear
                 Select Case TTBox.Name
                     Case "txtLinearHA"
                         txtLinearHA_Leave(sender, e)
-                        If Not sender.Text.Equals(txtLinearHA.Text) Then
+                        If Double.Parse(txtLinearHA.Text) <> theIsotherm.H(0) Then
                             theIsotherm.H(0) = Double.Parse(txtLinearHA.Text)
                         End If
                     Case "txtLinearHB"
                         txtLinearHB_Leave(sender, e)
-                        If Not sender.Text.Equals(txtLinearHB.Text) Then
+                        If Double.Parse(txtLinearHB.Text) <> theIsotherm.H(1) Then
                             theIsotherm.H(1) = Double.Parse(txtLinearHB.Text)
                         End If
                 End Select
