@@ -68,6 +68,7 @@ Partial Public Class MainView
         ' Passes the class property, not a parameter, so help depends on whatever ControlContext
         ' the host assigned.
         CallHelp2(ControlContext, Help_File, Help_ID, Help_Window)
+        Return Len(Help_File) > 0
     End Function
 
     ''' <summary>
