@@ -32,9 +32,9 @@ Partial Public Class MainView
 
         With Me
             iHeight = .ClientSize.Height
-            iHeight = iHeight * dx
+            iHeight = iHeight * dy
             iWidth = .ClientSize.Width
-            iWidth = iWidth * dy
+            iWidth = iWidth * dx
             For Each cntrl In .Controls
                 cntrl.Scale(New SizeF(dx, dy))
             Next
@@ -44,6 +44,7 @@ Partial Public Class MainView
         CType(Me, MainView).ClientSize = New System.Drawing.Size(iWidth, iHeight)
 
     End Sub
+    Private Declare Function ReleaseDC Lib "user32" (ByVal hwnd As Integer, ByVal hdc As Integer) As Integer
     ' Calculate resolution scaling factor on the basis of screen resolution and default scaling to 96 in each direction
     Private Sub CalculateScale(ByRef XScale As Single, ByRef YScale As Single)
         Dim hdc As Integer, Res As Integer
@@ -54,6 +55,7 @@ Partial Public Class MainView
         ' Dividing by 96 gives 1.0 at 96 dpi. At 120 dpi the factor is 1.25.
         XScale = ResX / 96
         YScale = ResY / 96
+        ReleaseDC(Me.Handle.ToInt32, hdc)
     End Sub
 #End Region
 
@@ -114,10 +116,10 @@ Partial Public Class MainView
             .Add("m3/year", New ConversionFactor.Factors(0.001901334, 0))
             .Add("gal/min", New ConversionFactor.Factors(3.78541, 0))
             .Add("gal/hr", New ConversionFactor.Factors(0.06309, 0))
-            .Add("ft3/s", New ConversionFactor.Factors(169.9008, 0))
+            .Add("ft3/s", New ConversionFactor.Factors(1699.008, 0))
             .Add("ft3/hr", New ConversionFactor.Factors(0.471947, 0))
             .Add("ft3/min", New ConversionFactor.Factors(28.31682, 0))
-            .Add("Mft3/day", New ConversionFactor.Factors(1966.446, 0))
+            .Add("Mft3/day", New ConversionFactor.Factors(19.66446, 0))
             .Add("MMft3/hr", New ConversionFactor.Factors(471948, 0))
             .Add("MMft3/day", New ConversionFactor.Factors(19664.46, 0))
             .Add("bbl/hr", New ConversionFactor.Factors(2.649786, 0))
@@ -211,7 +213,9 @@ Partial Public Class MainView
             End With
 
             ' Draw backgroundpolygon
-            oGraphics.FillPolygon(New Drawing.SolidBrush(Color.FromArgb(128, 240, 240, 240)), CType(pArrayList.ToArray(pArrayList(0).GetType), Point()))
+            Using bgBrush As New Drawing.SolidBrush(Color.FromArgb(128, 240, 240, 240))
+                oGraphics.FillPolygon(bgBrush, CType(pArrayList.ToArray(pArrayList(0).GetType), Point()))
+            End Using
 
             Dim pPoint As Point
             Dim p As PlaneSolution.PlanePoint
@@ -231,15 +235,19 @@ Partial Public Class MainView
                     PlanePlotPoints.Add(pPoint)
                 Next
             End With
-            oGraphics.DrawPolygon(New Pen(Color.DarkBlue), CType(PlanePlotPoints.ToArray(PlanePlotPoints(0).GetType), Point()))
+            Using outlinePen As New Pen(Color.DarkBlue)
+                oGraphics.DrawPolygon(outlinePen, CType(PlanePlotPoints.ToArray(PlanePlotPoints(0).GetType), Point()))
+            End Using
 
             ' Draw the operatingpoint on the plane if it is within the plane
             If OPlane.UserOperatingPoint.m3 >= OPlane.UserOperatingPoint.m2 Then
                 Dim opPoint As Point
                 opPoint.X = Math.Round((pnlDrawPlane.Width * (OPlane.UserOperatingPoint.m2 - oPlane.xMin)) / (OPlane.xMax - OPlane.xMin))
                 opPoint.Y = pnlDrawPlane.Height - Math.Round(pnlDrawPlane.Height * (OPlane.UserOperatingPoint.m3 - oPlane.yMin) / (OPlane.yMax - OPlane.yMin))
-                oGraphics.DrawLine(New Pen(Color.Red), opPoint.X, opPoint.Y - 5, opPoint.X, opPoint.Y + 5)
-                oGraphics.DrawLine(New Pen(Color.Red), opPoint.X - 5, opPoint.Y, opPoint.X + 5, opPoint.Y)
+                Using crossPen As New Pen(Color.Red)
+                    oGraphics.DrawLine(crossPen, opPoint.X, opPoint.Y - 5, opPoint.X, opPoint.Y + 5)
+                    oGraphics.DrawLine(crossPen, opPoint.X - 5, opPoint.Y, opPoint.X + 5, opPoint.Y)
+                End Using
             End If
         End If
     End Sub
