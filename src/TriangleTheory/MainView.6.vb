@@ -31,7 +31,7 @@ Namespace TriangleTheory
                 ' bLoading is raised around the programmatic text change so handlers that check it
                 ' ignore the restore.
                 bLoading = True
-                oTextBox.Text = FormatValue(lastValue)
+                If bEditing AndAlso Not oTextBox.ReadOnly Then oTextBox.Text = FormatValue(lastValue)
                 bLoading = False
                 bEditing = False
                 ' Marking the key handled stops the Escape character reaching the box.
@@ -39,6 +39,7 @@ Namespace TriangleTheory
                 ' Otherwise process the value
             ElseIf e.KeyChar = Chr(13) Then
 
+                bEditing = False
                 ' Convert from the UOM to our base UOM (M,cm,s)
                 defaultUOM = oUOM.Quantity(CStr(oTextBox.Tag))
                 ' Get the relevent UOM combo
@@ -309,7 +310,7 @@ Namespace TriangleTheory
                     ' KeyPress fires before the character is inserted, so this records the text as
                     ' it was before the edit began. bEditing stops later keystrokes from
                     ' overwriting it.
-                    lastValue = Double.Parse(oTextBox.Text)
+                    Double.TryParse(oTextBox.Text, lastValue)
                 End If
 
             End If
