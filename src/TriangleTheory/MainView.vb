@@ -71,7 +71,7 @@ Partial Public Class MainView
     ''' arguments; binding HtmlHelpW with this same Declare would pass the help file name in the
     ''' wrong character set.
     ''' </summary>
-    Private Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwnd As Integer, ByVal lpHelpFile As String, ByVal wCommand As Long, ByVal dwData As Long) As Long
+    Private Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwnd As Integer, ByVal lpHelpFile As String, ByVal wCommand As Integer, ByVal dwData As Integer) As Integer
 
 #Region " Windows Form Designer Methods "
 
