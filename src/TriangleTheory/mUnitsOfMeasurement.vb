@@ -77,8 +77,8 @@ Public Class PhysicalQuantity
         Dim aFactors As ConversionFactor.Factors
         ' The literal "BaseUnits" is accepted as an alias for the base unit.
         oldValidUnit = (theOldUnits.Equals("BaseUnits") Or mValidUnits.Contains(theOldUnits))
-        newValidUnit = (theOldUnits.Equals("BaseUnits") Or mValidUnits.Contains(theNewUnits))
-        If Not (oldValidUnit Or newValidUnit) Then
+        newValidUnit = (theNewUnits.Equals("BaseUnits") Or mValidUnits.Contains(theNewUnits))
+        If Not (oldValidUnit And newValidUnit) Then
             ' Sentinel for unknown units, so callers must test for it.
             Return -9.0E+20
         Else
