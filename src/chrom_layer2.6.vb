@@ -197,7 +197,7 @@ EventExitSub:
 								' CShort rounds to the nearest even number, so "0.4" is rejected
 								' but "1.5" is accepted as 2. Text above 32767 overflows and goes
 								' to ErrCode.
-								If CShort(.Text) >= 1 Then
+								If CDbl(.Text) >= 1 And CShort(.Text) >= 1 Then
 									If varCurr.Value <> .Text Then
 										varCurr.Value = .Text
 									End If
@@ -209,7 +209,7 @@ EventExitSub:
 									txtBoxLeaveHandled = False
 								End If
 							Case 11
-								If CShort(.Text) >= 1 Then
+								If CDbl(.Text) >= 1 And CShort(.Text) >= 1 Then
 									If varCurr.Value <> .Text Then
 										varCurr.Value = .Text
 									End If
