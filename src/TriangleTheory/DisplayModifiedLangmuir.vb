@@ -69,13 +69,14 @@ Public Class DisplayModifiedLangmuir : Inherits DisplayIsotherm
         If Me.isChanging Then Exit Sub
         If e.KeyChar = Chr(27) Then
             isChanging = True
-            theCtrl.Text = FormatValue(Me.lastValue)
+            If isEditing Then theCtrl.Text = FormatValue(Me.lastValue)
             isChanging = False
             Me.isEditing = False
             e.Handled = True
         ElseIf e.KeyChar = vbCr Then
             Me.isEditing = True
-            If Not (IsNumeric(theCtrl.Text)) Then
+            Dim enteredValue As Double
+            If Not Double.TryParse(theCtrl.Text, enteredValue) Then
                 ' MsgBox takes focus, so LostFocus re-enters this handler; isChanging makes that
                 ' nested call exit at once.
                 isChanging = True
@@ -88,28 +89,28 @@ Public Class DisplayModifiedLangmuir : Inherits DisplayIsotherm
                 Select Case theCtrl.Name
                     Case "txtLambda"
                         Call txtLambda_Leave(sender, e)
-                        If Not sender.Text.Equals(txtLambda.Text) Then
+                        If Not Double.Parse(txtLambda.Text).Equals(theIsotherm.lambda) Then
                             theIsotherm.lambda = Double.Parse(txtLambda.Text)
                             thePlane.Offset = theIsotherm.lambda
                         End If
                     Case "txtqmA"
                         Call txtqmA_Leave(sender, e)
-                        If Not sender.Text.Equals(txtqmA.Text) Then
+                        If Not Double.Parse(txtqmA.Text).Equals(theIsotherm.qm(0)) Then
                             theIsotherm.qm(0) = Double.Parse(txtqmA.Text)
                         End If
                     Case "txtqmB"
                         Call txtqmB_Leave(sender, e)
-                        If Not sender.Text.Equals(txtqmB.Text) Then
+                        If Not Double.Parse(txtqmB.Text).Equals(theIsotherm.qm(1)) Then
                             theIsotherm.qm(1) = Double.Parse(txtqmB.Text)
                         End If
                     Case "txtbA"
                         Call txtbA_Leave(sender, e)
-                        If Not sender.Text.Equals(txtbA.Text) Then
+                        If Not Double.Parse(txtbA.Text).Equals(theIsotherm.b(0)) Then
                             theIsotherm.b(0) = Double.Parse(txtbA.Text)
                         End If
                     Case "txtbB"
                         Call txtbB_Leave(sender, e)
-                        If Not sender.Text.Equals(txtbB.Text) Then
+                        If Not Double.Parse(txtbB.Text).Equals(theIsotherm.b(1)) Then
                             theIsotherm.b(1) = Double.Parse(txtbB.Text)
                         End If
 
