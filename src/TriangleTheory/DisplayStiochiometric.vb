@@ -69,7 +69,7 @@ Public Class DisplayStiochiometric
 
         If e.KeyChar = Chr(ConsoleKey.Escape) Then
             isChanging = True
-            theTextBox.Text = FormatValue(lastValue)
+            If isEditing Then theTextBox.Text = FormatValue(lastValue)
             isChanging = False
             isEditing = False
             e.Handled = True
@@ -78,7 +78,8 @@ Public Class DisplayStiochiometric
 
         If e.KeyChar = vbCr Then
             isEditing = True
-            If Not IsNumeric(theTextBox.Text) Then
+            Dim enteredValue As Double
+            If Not Double.TryParse(theTextBox.Text, enteredValue) Then
                 ' isChanging is set before the message box because the box takes focus. That
                 ' raises LostFocus, which re-enters this handler, and the nested call exits at the
                 ' isChanging check.
@@ -93,19 +94,19 @@ Public Class DisplayStiochiometric
                 Select Case theTextBox.Name
                     Case "txtqm"
                         txtqm_Leave(sender, e)
-                        If Not sender.Text.Equals(txtqm.Text) Then thePlane.qm = Double.Parse(txtqm.Text)
+                        If Not Double.Parse(txtqm.Text).Equals(thePlane.qm) Then thePlane.qm = Double.Parse(txtqm.Text)
 
                     Case "txtKA"
                         txtKA_Leave(sender, e)
-                        If Not sender.Text.Equals(txtKA.Text) Then theIsotherm.K(0) = Double.Parse(txtKA.Text)
+                        If Not Double.Parse(txtKA.Text).Equals(theIsotherm.K(0)) Then theIsotherm.K(0) = Double.Parse(txtKA.Text)
 
                     Case "txtKB"
                         txtKB_Leave(sender, e)
-                        If Not sender.Text.Equals(txtKB.Text) Then theIsotherm.K(1) = Double.Parse(txtKB.Text)
+                        If Not Double.Parse(txtKB.Text).Equals(theIsotherm.K(1)) Then theIsotherm.K(1) = Double.Parse(txtKB.Text)
 
                     Case "txtKD"
                         txtKD_Leave(sender, e)
-                        If Not sender.Text.Equals(txtKD.Text) Then theIsotherm.K(2) = Double.Parse(txtKD.Text)
+                        If Not Double.Parse(txtKD.Text).Equals(theIsotherm.K(2)) Then theIsotherm.K(2) = Double.Parse(txtKD.Text)
 
                 End Select
                 txtKeyPress_NoEvent = False
@@ -117,10 +118,9 @@ Public Class DisplayStiochiometric
         End If
 
         ' KeyPress fires before the key changes the text, so the first key of an edit records the
-        ' value to restore on Escape. Double.Parse throws if the box already holds non-numeric
-        ' text.
+        ' value to restore on Escape.
         If Not isEditing Then
-            lastValue = Double.Parse(theTextBox.Text)
+            Double.TryParse(theTextBox.Text, lastValue)
             isEditing = True
         End If
     End Sub
