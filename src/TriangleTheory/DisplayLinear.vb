@@ -63,7 +63,7 @@ Public Class DisplayLinear
         ' the Esc character from reaching the box.
         If e.KeyChar = ChrW(Keys.Escape) Then ' If [Esc] is pressed, then restore the original value
             isChanging = True ' The text change that occurs in the subroutine fires the KeyPress event. In this case it is an automatic keypress, to be ignored. Therefore we use isChanging, which stops KeyPress events from being executed.
-            TTBox.Text = FormatValue(lastValue)
+            If isEditing Then TTBox.Text = FormatValue(lastValue)
             isChanging = False
             isEditing = False ' Done with editing. Exit editing mode.
             e.Handled = True
@@ -108,8 +108,9 @@ Public Class DisplayLinear
             ' value from before the edit. If the text is not numeric, the earlier lastValue is
             ' kept.
             If Not isEditing Then ' If not already editing,
-                If IsNumeric(TTBox.Text) Then ' Keep the original (literal) value
-                    lastValue = Double.Parse(TTBox.Text)
+                Dim previousValue As Double
+                If Double.TryParse(TTBox.Text, previousValue) Then ' Keep the original (literal) value
+                    lastValue = previousValue
                 End If
                 isEditing = True
             End If
