@@ -52,7 +52,7 @@ Public Class DisplayLangmuir
 
         If e.KeyChar = Chr(27) Then 'Process Esc key press
             isChanging = True
-            theTextBox.Text = FormatValue(lastValue)
+            If isEditing Then theTextBox.Text = FormatValue(lastValue)
             isChanging = False
             isEditing = False
             e.Handled = True
@@ -104,10 +104,9 @@ Public Class DisplayLangmuir
             e.Handled = True
         Else
             ' KeyPress fires before the character reaches the box, so the first key of an edit
-            ' saves the value shown before editing for Esc to restore. The text must parse at this
-            ' point, because Double.Parse throws otherwise.
+            ' saves the value shown before editing for Esc to restore.
             If (Not isEditing) Then
-                lastValue = Double.Parse(theTextBox.Text)
+                Double.TryParse(theTextBox.Text, lastValue)
                 isEditing = True
             End If
         End If
