@@ -82,7 +82,7 @@ Public Class DisplayBiLangmuir
         ' Escape puts back the value saved when editing began and swallows the key.
         If e.KeyChar = Chr(27) Then
             isChanging = True
-            theControl.Text = FormatValue(lastValue)
+            If isEditing Then theControl.Text = FormatValue(lastValue)
             isChanging = False
             isEditing = False
             e.Handled = True
