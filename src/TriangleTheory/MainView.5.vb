@@ -262,7 +262,7 @@ Partial Public Class MainView
         ' Escape restores the value from before the edit and ends editing.
         If e.KeyChar = Chr(27) Then 'handle escape characters by returning last value to textbox
             bLoading = True
-            txt.Text = FormatValue(lastValue)
+            If bEditing AndAlso Not txt.ReadOnly Then txt.Text = FormatValue(lastValue)
             bLoading = False
             bEditing = False
             e.Handled = True
@@ -401,9 +401,8 @@ Partial Public Class MainView
             If Not bEditing Then
                 bEditing = True
                 ' lastValue is captured on the first keystroke of an edit, before that key reaches
-                ' the box, so Escape can restore the pre-edit value. The box must hold a number at
-                ' this point.
-                lastValue = Double.Parse(txt.Text)
+                ' the box, so Escape can restore the pre-edit value.
+                Double.TryParse(txt.Text, lastValue)
             End If
         End If
     End Sub
