@@ -89,6 +89,17 @@ Public Class TriangleTheoryTests
         End Using
     End Sub
 
+    ' An entry in the panel goes to the plane's isotherm: HA = 0.5 < HB is reported.
+    <Fact>
+    Public Sub AnIsothermEntryGoesToThePlane()
+        Using w As FarmWindow = Open()
+            Dim v As MainView = Solved(w)
+            Dim panel As DisplayLinear = v.pnlIsotherm.Controls.OfType(Of DisplayLinear)().Single()
+            Assert.StartsWith("The component B has a", Assert.Single(StartEditingAndTypeIn(panel.txtLinearHA, "0.5")))
+            Assert.Equal(0.5, panel.SolutionPlane.theIsotherm.Henry(0))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ModeOneGivesTheZoneAndExternalFlowsOfThePointAndOneFlow()
         Using w As FarmWindow = Open()
@@ -106,6 +117,9 @@ Public Class TriangleTheoryTests
             Near(q(3), v.txtRecRate.Text)
             Near(5, w.Var("TT1.TriT.SwitchInterval").Value)
             Near(q(0), w.Var("TT1.TriT.Zone1Flow").Value)
+            ' Escape in a box not being edited leaves it alone.
+            Raise(v.txtDRate, "OnKeyPress", New KeyPressEventArgs(ChrW(27)))
+            Near(q(0) - q(3), v.txtDRate.Text)
 
             ' With the desorbent flow given instead, the switch time follows from it.
             v.optDRate.PerformClick()
@@ -181,6 +195,14 @@ Public Class TriangleTheoryTests
             Assert.Equal({"New value is above the upper bound"}, StartEditingAndTypeIn(panel.txtLinearHA, "2000"))
             Assert.Equal("3", panel.txtLinearHA.Text)
             Assert.Equal(3.0, w.Var("TT1.TriT.HenryHigh").Value)
+
+            ' So is text Double.Parse refuses; the next valid entry is taken.
+            v.cboIsothermType.SelectedItem = "Extended Langmuir"
+            Dim langmuir As DisplayLangmuir = v.pnlIsotherm.Controls.OfType(Of DisplayLangmuir)().Single()
+            Assert.Equal({"Non-numeric entry! Please enter a valid number"}, StartEditingAndTypeIn(langmuir.txtqmA, "5-"))
+            Assert.Equal("165", langmuir.txtqmA.Text)
+            StartEditingAndTypeIn(langmuir.txtqmA, "200")
+            Near(200 * 0.0321, langmuir.SolutionPlane.theIsotherm.Henry(0))
         End Using
     End Sub
 
@@ -310,6 +332,13 @@ Public Class TriangleTheoryTests
             Assert.Equal(40.0, w.Var("TT1.TriT.Clength").Value)
             Assert.Equal("cm", w.Var("TT1.TriT.Clength").Units)
             Assert.Equal(0.21, w.Var("TT1.TriT.IntVoidage").Value)
+
+            ' A flow in l/min shown in ft3/s and in Mft3/day.
+            Dim q As Double = CDbl(v.txtDRate.Text)
+            Choose(v.cboDRateUOM, "ft3/s")
+            Near(q / 1699.01, v.txtDRate.Text)
+            Choose(v.cboDRateUOM, "Mft3/day")
+            Near(q / 19.6645, v.txtDRate.Text)
         End Using
     End Sub
 
