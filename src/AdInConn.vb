@@ -62,11 +62,10 @@ Option Compare Text
             chkOpt(1).CheckState = IIf(Flowsheet.Global.GlobalRFlow.Value, System.Windows.Forms.CheckState.Checked, System.Windows.Forms.CheckState.Unchecked)
             chkOpt(2).CheckState = IIf(Flowsheet.Global.IsIsothermal.Value, System.Windows.Forms.CheckState.Checked, System.Windows.Forms.CheckState.Unchecked)
 
-            ' If an exception is raised before this line, bUpdate stays True and check box edits
-            ' are ignored until UserControl_Show clears it again.
             bUpdate = False
 
         Catch ex As Exception
+            bUpdate = False
             ChromShared.General.DisplayError("LoadValues")
             Exit Sub
         End Try
