@@ -138,6 +138,7 @@ ErrorHandler:
 		
 ErrorHandler: 
 		
+		IsLoading = False
 		Call DisplayError("LoadValues")
 		
 	End Sub
