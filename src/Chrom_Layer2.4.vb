@@ -132,6 +132,7 @@ Partial Public Class Chrom_Layer2
             v = Nothing
             bLoading = False
         Catch
+            bLoading = False
             MsgBox("Error occured during value load." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
     End Sub
@@ -142,7 +143,6 @@ Partial Public Class Chrom_Layer2
             Dim tb As TextBox
             Dim c As CheckBox
             Dim v As Object
-            ' bLoading is cleared only when the whole refresh succeeds.
             bLoading = True
             For Each t In cboOptions
                 With t    ' Loads values based on .Tag
@@ -179,6 +179,7 @@ Partial Public Class Chrom_Layer2
             Validate_Options()
             bLoading = False
         Catch
+            bLoading = False
             MsgBox("Error occured during value load." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
     End Sub
