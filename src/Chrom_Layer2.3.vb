@@ -41,13 +41,13 @@ Partial Public Class Chrom_Layer2
     'export spec values to an external file
     Private Sub Save_Spec()
 
+        Dim lFile As Integer
         Try
             ' Fixed length pads or truncates every string to 75 characters, so each name block in
             ' the file has the same size.
             Dim bf As New VB6.FixedLengthString(75)
             Dim strComp As String
             Dim z As Object
-            Dim lFile As Integer
             Dim comp As Object
             Dim iNumOfComps As Integer
             Dim lIndex As Integer
@@ -181,6 +181,7 @@ Partial Public Class Chrom_Layer2
         Catch ex As Exception
             ' Any failure during export is shown to the user and not rethrown.
             fraMain.Cursor = Cursors.Default
+            If lFile <> 0 Then FileClose(lFile)
             MsgBox(ex.ToString)
         End Try
 
