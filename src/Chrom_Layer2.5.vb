@@ -270,6 +270,7 @@ Partial Public Class Chrom_Layer2
             End Select
             fraMain.Cursor = System.Windows.Forms.Cursors.Default
         Catch
+            fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during button click." & vbNewLine & Err.Description & " " & vbNewLine & "Number: " & CStr(Err.Number), MsgBoxStyle.Critical, fraMain.Text)
 
             Exit Sub
