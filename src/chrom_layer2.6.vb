@@ -243,7 +243,10 @@ EventExitSub:
 		GoTo EventExitSub
 
 ErrCode:
+		txtBoxLeaveHandled = True
 		MsgBox("Error during value change." & vbCrLf & Err.Description & vbCrLf & "Number: " & CStr(Err.Number), MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, fraMain.Text)
+		If varCurr IsNot Nothing Then txtOptions(Index).Text = varCurr.Value
+		txtBoxLeaveHandled = False
 		fraMain.Cursor = System.Windows.Forms.Cursors.Default
 
 EventExitSub:
