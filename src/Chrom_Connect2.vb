@@ -256,7 +256,7 @@ Partial Public Class Chrom_Connect2
                                 ' the minimum-of-3 message. CShort fails on values above 32767,
                                 ' which lands in Err_Handl.
                                 If (0 < CShort(.Text)) Then
-                                    If CInt(.Text) < 3 Then
+                                    If CDbl(.Text) < 3 Then
                                         ' Set before the message box, which takes focus and raises
                                         ' LostFocus. Cleared only after the previous value is
                                         ' restored.
