@@ -816,6 +816,7 @@ ErrHandler:
             fraMain.Cursor = System.Windows.Forms.Cursors.Default
 
         Catch ex As Exception
+            fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during option change." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
 
@@ -899,6 +900,7 @@ ErrHandler:
 
         Catch ex As Exception
 
+            fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during button click." & vbNewLine & Err.Description & " " & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
 
         End Try
@@ -1115,7 +1117,7 @@ ErrHandler:
                         Case 1
                             ' Nodes must be 4 or more. CShort fails above 32767, and the error
                             ' handler then shows its message instead.
-                            If CShort(EntryText.Text) >= 4 Then
+                            If CDbl(EntryText.Text) >= 4 And CShort(EntryText.Text) >= 4 Then
                                 If var.Value <> EntryText.Text Then var.Value = EntryText.Text
                             Else
                                 txtOptLeft = True
@@ -1124,7 +1126,7 @@ ErrHandler:
                                 txtOptLeft = False
                             End If
                         Case 11
-                            If CShort(EntryText.Text) >= 4 Then
+                            If CDbl(EntryText.Text) >= 4 And CShort(EntryText.Text) >= 4 Then
                                 If var.Value <> EntryText.Text Then var.Value = EntryText.Text
                             Else
                                 txtOptLeft = True
@@ -1155,7 +1157,10 @@ ErrHandler:
 ErrHandler:
 
         fraMain.Cursor = System.Windows.Forms.Cursors.Default
+        txtOptLeft = True
         MsgBox("Error during value change." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
+        If var IsNot Nothing Then txtOptions(Index).Text = var.Value
+        txtOptLeft = False
 
 EventExitSub:
 
