@@ -264,8 +264,9 @@ Partial Public Class Chrom_Layer
     End Sub
 
     Private Sub Save_Spec()
+        Dim k As Integer
         Try
-            Dim I As Integer, k As Integer, VS As Object, FN As String
+            Dim I As Integer, VS As Object, FN As String
             Dim y As New VB6.FixedLengthString(75), sVar As Object, sTab As Object, t As Integer
             Dim sPath As String, NumberOfCases As Integer, temp As VarInfo
             Dim A As Integer, b As Integer, C As Integer
@@ -379,6 +380,7 @@ Partial Public Class Chrom_Layer
                 End If
             End With
         Catch
+            If k <> 0 Then FileClose(k)
             MsgBox("Serious error in file handling", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, fraMain.Text)
         End Try
     End Sub
@@ -526,6 +528,7 @@ LoadErr:
             If Not (strTypeName Like strColName Or strTypeName Like strIColName) Then
                 strPortType = ControlContext.Port_Material_Balance.Value
             End If
+            If Not strTypeName Like "ionx*" Then strBedType = ControlContext.Bed_Type.Value
 
             Call Validate_Options()
         Catch
@@ -659,6 +662,7 @@ LoadErr:
             End Select
             Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
         Catch
+            Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during option change." & VbCrLf & Err.Description & VbCrLf & _
                 "Number: " & Err.Number, MsgBoxStyle.Critical + _
                 MsgBoxStyle.OKOnly, fraMain.Text)
@@ -793,6 +797,7 @@ LoadErr:
             End Select
             Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
         Catch
+            Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during button click." & VbCrLf & Err.Description & " " & VbCrLf & _
                 "Number: " & Err.Number, MsgBoxStyle.Critical + _
                 MsgBoxStyle.OKOnly, fraMain.Text)
@@ -868,9 +873,10 @@ LoadErr:
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Dim Index As Short = txtOptions.GetIndex(eventSender)
         On Error GoTo ValErr
+        Dim var As Object
         Me.fraMain.Cursor = System.Windows.Forms.Cursors.WaitCursor
         With Me.txtOptions(Index)
-            Dim var As Object = Flowsheet.Resolve(strName & "." & .Tag)
+            var = Flowsheet.Resolve(strName & "." & .Tag)
             Select Case KeyAscii
                 Case 27
                     .Text = var.Value
@@ -881,9 +887,8 @@ LoadErr:
                     If IsNumeric(.Text) Then
                         Select Case Index
                             Case 1 'layers
-                                ' CShort rounds fractions, so "3.6" passes as 4. It raises an
-                                ' error above 32767, which goes to ValErr.
-                                If CShort(.Text) >= 4 Then
+                                ' CShort raises an error above 32767, which goes to ValErr.
+                                If CDbl(.Text) >= 4 And CShort(.Text) >= 4 Then
                                     If var.Value <> .Text Then
                                         var.Value = .Text
                                     End If
@@ -913,7 +918,7 @@ LoadErr:
                                     txtBoxLeaveHandled = False
                                 End If
                             Case 11 'npart
-                                If CShort(.Text) >= 4 Then
+                                If CDbl(.Text) >= 4 And CShort(.Text) >= 4 Then
                                     If var.Value <> .Text Then
                                         var.Value = .Text
                                     End If
@@ -945,9 +950,13 @@ LoadErr:
         Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
         GoTo EventExitSub
 ValErr:
+        txtBoxLeaveHandled = True
         MsgBox("Error during value change." & VbCrLf & Err.Description & VbCrLf & _
             "Number: " & Err.Number, MsgBoxStyle.Critical + _
             MsgBoxStyle.OKOnly, fraMain.Text)
+        If var IsNot Nothing Then txtOptions(Index).Text = var.Value
+        txtBoxLeaveHandled = False
+        Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
 EventExitSub:
         ' A KeyAscii of 0 marks the key handled so Enter or Esc never reaches the text box. After
         ' an error the key keeps its original value unless it was already cleared.
