@@ -130,6 +130,10 @@ Public Class OptionPagesTests
                 Assert.Equal("4", box.Text)
             Next
             Assert.Equal({"You must have a minimum of 3 nodes!", "There must be 1 or more" & vbNewLine & "nodes in a layer", "The value you have entered is not numeric"}, texts)
+            w.Page(Of Chrom_Connect2)().cboMain(0).SelectedItem = "Pipe"
+            box.Focus()
+            Assert.StartsWith("Error during value change.", Assert.Single(TypeIn(box, "40000")))
+            Assert.Equal("4", box.Text)
             Assert.Equal(4, w.Var("C1.Nodes").Value)
         End Using
     End Sub
@@ -189,6 +193,21 @@ Public Class OptionPagesTests
             Dim p As AdOutConn = w.Page(Of AdOutConn)()
             GlobalOptions(w, p.cboOpt, p.chkOpt)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AdInAndAdOutConnStillWriteTheGlobalsAfterFailingToLoadOne()
+        For Each path As String In {"AI1", "AO1"}
+            Dim errors As New IO.StringWriter, stderr As IO.TextWriter = Console.Error
+            Console.SetError(errors)
+            Using w As New FarmWindow("OptionPagesNoIsothermal.flowsheet", path)
+                Console.SetError(stderr)
+                Assert.Contains("Error in LoadValues", errors.ToString())
+                Dim chkOpt As CheckBoxArray = If(path = "AI1", w.Page(Of AdInConn)().chkOpt, w.Page(Of AdOutConn)().chkOpt)
+                chkOpt(0).CheckState = CheckState.Checked
+                Assert.Equal(True, w.Var("Global.GlobalPDriven").Value)
+            End Using
+        Next
     End Sub
 
     <Fact>
