@@ -69,9 +69,16 @@ Public Class ColumnPagesTests
         End Using
         Using w As New FarmWindow(Sheet, "R1")
             Assert.Equal({"There must be 1 or more" & vbCrLf & "elements in a layer"}, TypeIn(w.Page(Of Chrom_Layer2)().txtOptions(1), "0"))
+            Assert.Equal({"There must be 1 or more" & vbCrLf & "elements in a layer"}, TypeIn(w.Page(Of Chrom_Layer2)().txtOptions(1), "0.6"))
+            Assert.Equal(20, w.Var("R1.Nodes").Value)
         End Using
         Using w As New FarmWindow(Sheet, "X1")
-            Assert.Equal({"You must be 4 or more" & vbNewLine & "nodes in a layer"}, TypeIn(w.Page(Of IonX_Layer2)().txtOptions(1), "3"))
+            Dim p As IonX_Layer2 = w.Page(Of IonX_Layer2)()
+            Assert.Equal({"You must be 4 or more" & vbNewLine & "nodes in a layer"}, TypeIn(p.txtOptions(1), "3"))
+            p.txtOptions(1).Focus()
+            Assert.StartsWith("Error during value change.", Assert.Single(TypeIn(p.txtOptions(1), "40000")))
+            Assert.Equal("20", p.txtOptions(1).Text)
+            Assert.Equal(Cursors.Default, p.fraMain.Cursor)
             Assert.Equal(20, w.Var("X1.Nodes").Value)
         End Using
     End Sub
@@ -104,6 +111,27 @@ Public Class ColumnPagesTests
             Assert.Equal({"Initial", "Rateinitial", "Initial"}, {"A", "B", "Counterion"}.Select(Function(c) w.Var("CCC1.Column_(1).C(2,""" & c & """)").Spec))
             Assert.Equal({"Initial", "Initial", "Initial"}, {"A", "B", "Counterion"}.Select(Function(c) w.Var("CCC1.Column_(1).w(2,""" & c & """)").Spec))
             Assert.Equal({"LaunchFormView CCC1.Initials_FCWP"}, w.App.Calls)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LayerPresetsOfACccSeparatorOpenTheInitialsOfThePortBalanceThatOpenRead()
+        Dim file As String = TempFile("layer-ccc")
+        Using w As New FarmWindow(Sheet)
+            w.Farm.cboBlock(0).Text = "CCC1"
+            Dialogs(Sub() w.Farm.cmdBlock(0).PerformClick())
+            Dialogs(Sub() w.Farm.Chrom_Layer.PerformClick())
+            Dim p As Chrom_Layer = w.Page(Of Chrom_Layer)()
+            Dim balance = w.Var("CCC1.Port_Material_Balance")
+            balance.Value = "Instantaneous"
+            FileDialog(file, Sub() p.cmdButtons(5).PerformClick())
+            balance.Value = "Dynamic"
+            FileDialog(file, Sub() p.cmdButtons(4).PerformClick())
+            Assert.Equal("Instantaneous", balance.Value)
+            w.App.Calls.Clear()
+
+            p.cmdButtons(2).PerformClick()
+            Assert.Equal({"LaunchFormView CCC1.Initials_FCW"}, w.App.Calls)
         End Using
     End Sub
 
