@@ -905,7 +905,7 @@ LoadErr:
                                 End If
                             Case 2 'collocation points
                                 ' The accepted range is 3 to 7 inclusive.
-                                If CShort(.Text) >= 3 And CShort(.Text) <= 7 Then
+                                If CDbl(.Text) >= 3 And CDbl(.Text) <= 7 Then
                                     If var.Value <> .Text Then
                                         var.Value = .Text
                                     End If
