@@ -211,7 +211,7 @@ Private Sub txtNumLayers_KeyPress(ByVal eventSender As System.Object, ByVal even
             If IsNumeric(.Text) Then
                 ' The column count must be at least the larger of iNumIn and iNumOut, and at most
                 ' 40. For example, with 3 inlets and 5 outlets the allowed range is 5 to 40.
-                If CShort(.Text) >= IIf(iNumOut >= iNumIn, iNumOut, iNumIn) And CShort(.Text) <= 40 Then
+                If Math.Round(CDbl(.Text)) >= IIf(iNumOut >= iNumIn, iNumOut, iNumIn) And Math.Round(CDbl(.Text)) <= 40 Then
                     ' The port checks and table rebuild run only when the count really changes.
                     If ControlContext.Number_Ports.Value <> CShort(.Text) Then
                         fraMain.Cursor = System.Windows.Forms.Cursors.WaitCursor
