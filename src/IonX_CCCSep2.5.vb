@@ -31,7 +31,7 @@ Partial Public Class IonX_CCCSep2
                     If Not IsNumeric(sNewValue) Then BuildTable() : MsgBox("Please enter an integer" & Chr(13) & Chr(10) & "between " & CStr(IIf(iNumIn >= iNumOut, iNumIn, iNumOut)) & " and 40!", vbExclamation, "Non-Numeric Entry") : Exit Sub
                     ' Round-trip check rejects non-integers: "3.5" becomes 4, and "4" does not
                     ' match "3.5".
-                    If Not CStr(CShort(sNewValue)) Like sNewValue Then BuildTable() : MsgBox("Please enter an integer" & Chr(13) & Chr(10) & "between " & CStr(IIf(iNumIn >= iNumOut, iNumIn, iNumOut)) & " and 40!", vbExclamation, "Non-Ineteger Entry") : Exit Sub
+                    If CDbl(sNewValue) < Short.MinValue OrElse CDbl(sNewValue) > Short.MaxValue OrElse Not CStr(CShort(sNewValue)) Like sNewValue Then BuildTable() : MsgBox("Please enter an integer" & Chr(13) & Chr(10) & "between " & CStr(IIf(iNumIn >= iNumOut, iNumIn, iNumOut)) & " and 40!", vbExclamation, "Non-Ineteger Entry") : Exit Sub
 
                     ' Outlet ports are offset by iLayerOS: with iLayerOS = 2 and iNumLayers = 8,
                     ' only 3 to 10 are accepted.
@@ -89,11 +89,11 @@ Partial Public Class IonX_CCCSep2
 
     Private Sub UltraGrid1_DoubleClickCell(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickCellEventArgs) Handles UltraGrid1.DoubleClickCell
         ' Editing is blocked as follows: synchronous and running, every column; synchronous and
-        ' idle, all but column 1; asynchronous and running, columns 1 and 3; asynchronous and
+        ' idle, all but column 1; asynchronous and running, columns 0, 1 and 3; asynchronous and
         ' idle, column 3. "Asynch" never matches "Synch*" because it starts with A.
         If ControlContext.SwitchControl.Value Like "Synch*" And Simulation.state Like "running" Or _
         ControlContext.SwitchControl.Value Like "Synch*" And Not e.Cell.Column.Index = 1 And Not Simulation.state Like "running" Or _
-        (e.Cell.Column.Index = 1 Or e.Cell.Column.Index = 3) And ControlContext.SwitchControl.Value Like "Asynch*" And Simulation.state Like "running" Or _
+        (e.Cell.Column.Index = 0 Or e.Cell.Column.Index = 1 Or e.Cell.Column.Index = 3) And ControlContext.SwitchControl.Value Like "Asynch*" And Simulation.state Like "running" Or _
         e.Cell.Column.Index = 3 And ControlContext.SwitchControl.Value Like "Asynch*" And Not Simulation.state Like "running" Then Exit Sub
         ' Double-clicking the stream name moves editing to that row's Initial Port cell.
         If e.Cell.Column.Key = "Initial Port" Then EnterGridEditMode() Else If e.Cell.Column.Key = "External Stream" Then UltraGrid1.ActiveCell = UltraGrid1.Rows(e.Cell.Row.Index).Cells("Initial Port") : EnterGridEditMode() Else If e.Cell.Column.Key = "Async Shift" Then EnterGridEditMode()
