@@ -339,7 +339,7 @@ Partial Public Class Chrom_Carousel
 					If Index = 3 Then
 						' CInt rounds, so a fraction such as 2.5 fails the CInt = CDbl test and is
 						' rejected. The allowed range is 1 to lMaxColumns.
-						If CInt(txtOpt.Item(Index).Text) <> CDbl(txtOpt.Item(Index).Text) Or CInt(txtOpt.Item(Index).Text) < lIndexMin Or CInt(txtOpt.Item(Index).Text) > lMaxColumns Then
+						If CDbl(txtOpt.Item(Index).Text) < lIndexMin OrElse CDbl(txtOpt.Item(Index).Text) > lMaxColumns OrElse CInt(txtOpt.Item(Index).Text) <> CDbl(txtOpt.Item(Index).Text) Then
 							
 							txtCurIndexLeft = True
 							
@@ -368,7 +368,7 @@ Partial Public Class Chrom_Carousel
 						End If
 					ElseIf Index = 5 Then
 						' The upper limit is the column count held in lIndexMax, not lMaxColumns.
-						If CInt(txtOpt.Item(Index).Text) <> CDbl(txtOpt.Item(Index).Text) Or CInt(txtOpt.Item(Index).Text) < lIndexMin Or CInt(txtOpt.Item(Index).Text) > lIndexMax Then
+						If CDbl(txtOpt.Item(Index).Text) < lIndexMin OrElse CDbl(txtOpt.Item(Index).Text) > lIndexMax OrElse CInt(txtOpt.Item(Index).Text) <> CDbl(txtOpt.Item(Index).Text) Then
 							
 							txtCurIndexLeft = True
 							
