@@ -94,6 +94,13 @@ Partial Public Class Chrom_CCCSep2
                 End If
                 ustmp = Nothing
             ElseIf Me.UltraGrid1.ActiveCell.Column.Index = 2 Then
+                If Not _saveChange Then
+                    BuildTable()
+
+                    _saveChange = True
+                    Exit Sub
+                End If
+
                 If Not IsNumeric(sActive) Then
                     BuildTable()
                     MsgBox("Please enter a value" & vbCrLf & "between " & 0 & " and " & 1 & "!", MsgBoxStyle.Exclamation, "Non-Numeric Entry")
