@@ -125,9 +125,11 @@ Partial Public Class IonX_CCCSep2
             Dim sStreamName As String = Microsoft.VisualBasic.Left(.Text, InStr(1, .Text, sSep) - 1)
             Dim sInOut As String = Microsoft.VisualBasic.Mid(.Text, InStr(1, .Text, sSep) + Len(sSep))
             If sInOut Like sIn Then
+                Err.Clear()
                 ControlContext.Initial_Inlet_Port(sStreamName).Value = iPortS
-                bChanged = True
+                bChanged = (Err.Number = 0)
             ElseIf sInOut Like sOut Then
+                Err.Clear()
                 ' Mirrors the rule in CheckInitialPorts that stores the last port as 1 when there
                 ' is no recycle.
                 If Not bRecycle And iPortS = iNumLayers + iLayerOS Then
@@ -135,7 +137,10 @@ Partial Public Class IonX_CCCSep2
                 Else
                     ControlContext.Initial_Outlet_Port(sStreamName).Value = iPortS
                 End If
-                bChanged = True
+                bChanged = (Err.Number = 0)
+            End If
+            If Not bChanged And Err.Number <> 0 Then
+                Call General.DisplayError("cboPort_SelectedIndexChanged")
             End If
             If bChanged Then
                 ' The diagram is redrawn before the warning from CheckPort1 appears.
