@@ -10,6 +10,9 @@ Partial Public Class Chrom_CCCSep2
         ' Painting reads the port maps from ControlContext, so nothing is drawn until it is set.
         If ControlContext Is Nothing Then Exit Sub
 
+        Dim HashPen As New Pen(Color.Black, 1)
+        Dim SolidPen As New Pen(Color.Black, 1)
+        Dim RedPen As New Pen(Color.Red, 2)
         Try
 
             Dim lbl As System.Windows.Forms.Label
@@ -21,12 +24,9 @@ Partial Public Class Chrom_CCCSep2
             pattern(1) = 3
 
             With e.Graphics
-                Dim HashPen As New Pen(Color.Black, 1)
                 HashPen.DashStyle = DashStyle.Dash
                 HashPen.DashPattern = pattern
-                Dim SolidPen As New Pen(Color.Black, 1)
                 SolidPen.DashStyle = DashStyle.Solid
-                Dim RedPen As New Pen(Color.Red, 2)
 
                 StartX = pbxSMB.ClientRectangle.Left
                 EndX = StartX + pbxSMB.ClientRectangle.Width - 1
@@ -95,8 +95,8 @@ Partial Public Class Chrom_CCCSep2
                     End With
                 End While
 
-                ' Without both inlets and outlets, the arrow labels are left as they were.
-                If iNumIn <= 0 Or iNumOut <= 0 Then Exit Sub
+                ' With neither inlets nor outlets, the arrow labels are left as they were.
+                If iNumIn <= 0 And iNumOut <= 0 Then Exit Sub
 
                 'get rid of any extra and make sure there is enough boxes created
                 If lblIn.Count() < iNumIn Then
@@ -106,7 +106,11 @@ Partial Public Class Chrom_CCCSep2
                 Else
                     If lblIn.Count() > iNumIn Then
                         For i = lblIn.Count() To iNumIn + 1 Step -1
-                            lblIn.Unload(CShort(i) - 1)
+                            If i > 1 Then
+                                lblIn.Unload(CShort(i) - 1)
+                            Else
+                                lblIn(0).Visible = False
+                            End If
                         Next
                     End If
                 End If
@@ -117,7 +121,11 @@ Partial Public Class Chrom_CCCSep2
                 Else
                     If lblOut.Count() > iNumOut Then
                         For i = lblOut.Count() To iNumOut + 1 Step -1
-                            lblOut.Unload(CShort(i) - 1)
+                            If i > 1 Then
+                                lblOut.Unload(CShort(i) - 1)
+                            Else
+                                lblOut(0).Visible = False
+                            End If
                         Next
                     End If
                 End If
@@ -194,6 +202,10 @@ Partial Public Class Chrom_CCCSep2
         Catch
             DisplayError("pbxSMB_Paint")
 
+        Finally
+            HashPen.Dispose()
+            SolidPen.Dispose()
+            RedPen.Dispose()
         End Try
     End Sub
 
@@ -351,6 +363,7 @@ Partial Public Class Chrom_CCCSep2
                 .DrawEllipse(BlackPen, 472, 472, 33, 33)
                 .DrawLine(BlackPen, 488, 488, 416, 488)
                 .DrawLine(BlackPen, 416, 480, 416, 488)
+                BlackPen.Dispose()
             Else
                 ' With recycle off, the whole group box is cleared so no loop remains from an
                 ' earlier paint.
