@@ -50,7 +50,7 @@ Public Class CCCSepTests
     Public Sub TheColumnCountRunsFromTheStreamCountTo30AndMovesPortsBeyondIt()
         Using w As New FarmWindow("CCCSep.flowsheet", "CCC1")
             Dim p = w.Page(Of Chrom_CCCSep)()
-            For Each bad In {"2", "31", "x"}
+            For Each bad In {"2", "31", "40000", "x"}
                 Dim texts = TypeIn(p.txtNumLayers, bad)
                 Assert.Equal(If(bad = "x", "The value you have entered is not numeric", "You must have 3 to 30 columns in the unit"), texts.Single())
                 Assert.Equal("4", p.txtNumLayers.Text)
@@ -60,6 +60,16 @@ Public Class CCCSepTests
             Assert.Equal(3, w.Var("CCC1.Number_Ports").Value)
             Assert.StartsWith("Invalid port assignments where found.", moved.Single())
             Assert.Equal(3, w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TwoInletsBothUnconnectedAreNoClash()
+        Using w As New FarmWindow("CCCSep.flowsheet")
+            w.Var("CCC1.Initial_Inlet_Port(""F1"")").Value = 0
+            w.Var("CCC1.Initial_Inlet_Port(""D1"")").Value = 0
+            Dim texts = Dialogs(Sub() w.OpenFromChooser(0, "CCC1"))
+            Assert.DoesNotContain(texts, Function(t) t.StartsWith("Invalid port assignments"))
         End Using
     End Sub
 
