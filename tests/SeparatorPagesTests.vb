@@ -180,6 +180,7 @@ Public Class SeparatorPagesTests
             Assert.Equal({"Please enter an integer" & vbCrLf & "between 1 and 8!"}, Edit(p.UltraGrid1, 3, "Initial Port", "0"))
             Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 40!"}, Edit(p.UltraGrid1, 1, "Initial Port", "2.5"))
             Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 40!"}, Edit(p.UltraGrid1, 1, "Initial Port", "x"))
+            Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 40!"}, Edit(p.UltraGrid1, 1, "Initial Port", "99999"))
             Assert.Equal(5, w.Var("CS.Initial_Inlet_Port(F)").Value)
             Assert.Equal("5", p.UltraGrid1.Rows(1).Cells("Initial Port").Value)
             p.cboOption(7).Text = "Asynchronous"
@@ -221,6 +222,44 @@ Public Class SeparatorPagesTests
             Assert.False(p.UltraGrid1.Enabled)
             Assert.Equal({"1", "6", "4", "8"}, Column(p.UltraGrid1, "Current Port"))
             Assert.Equal({"D - In", "Unconnected", "Unconnected", "E - Out", "Unconnected", "F - In", "Unconnected", "R - Out"}, Tags(p.lblPort))
+        End Using
+    End Sub
+
+    ''' <summary>Types into a cell of the grid and presses Escape.</summary>
+    Private Shared Sub EditAndEscape(ByVal g As UltraGrid, ByVal row As Integer, ByVal column As String, ByVal text As String)
+        g.ActiveCell = g.Rows(row).Cells(column)
+        g.PerformAction(UltraGridAction.EnterEditMode)
+        CType(g.Controls(0), DataGridView).EditingControl.Text = text
+        Raise(g, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+    End Sub
+
+    <Fact>
+    Public Sub AShiftEditCancelledWithEscapeIsNotStoredAndTheNextEditIs()
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
+            Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
+            p.cboOption(7).Text = "Asynchronous"
+            EditAndEscape(p.UltraGrid1, 1, "Async Shift", "0.5")
+            Assert.Equal(0.0, w.Var("CS.Inlet_Port_Shift(F)").Value)
+            Assert.Empty(Edit(p.UltraGrid1, 1, "Initial Port", "4"))
+            Assert.Equal(4, w.Var("CS.Initial_Inlet_Port(F)").Value)
+        End Using
+        Using w As New FarmWindow("SeparatorPages.flowsheet", "IX")
+            Dim p As IonX_CCCSep2 = w.Page(Of IonX_CCCSep2)()
+            p.cboOption(7).Text = "Asynchronous"
+            EditAndEscape(p.UltraGrid1, 1, "Async Shift", "0.5")
+            Assert.Equal(0.0, w.Var("IX.Inlet_Port_Shift(IG)").Value)
+            Assert.Empty(Edit(p.UltraGrid1, 1, "Initial Port", "3"))
+            Assert.Equal(3, w.Var("IX.Initial_Inlet_Port(IG)").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TwoOutletsOnTheLastPortOfAClosedLoopKeepTheSecondOnIt()
+        Using w As New FarmWindow("SeparatorPages.flowsheet")
+            w.Var("CS.Initial_Outlet_Port(E)").Value = 8
+            w.Var("CS.Initial_Outlet_Port(R)").Value = 8
+            Dialogs(Sub() w.OpenFromChooser(0, "CS"))
+            Assert.Equal(8, w.Var("CS.Initial_Outlet_Port(R)").Value)
         End Using
     End Sub
 
@@ -269,6 +308,17 @@ Public Class SeparatorPagesTests
             Assert.Equal({"Please enter an integer" & vbCrLf & "between 2 and 7!"}, Edit(p.UltraGrid1, 3, "Initial Port", "1"))
             Assert.Equal(4, w.Var("IX.Initial_Outlet_Port(IW)").Value)
             Assert.Empty(w.App.Calls)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IonXWithInletsButNoOutletsTagsTheInletPorts()
+        Using w As New FarmWindow("SeparatorPages.flowsheet")
+            w.App.Simulation.Flowsheet.Streams("IP").FromPort.Connection.Clear()
+            Dialogs(Sub() w.OpenFromChooser(0, "IX"))
+            Dim p As IonX_CCCSep2 = w.Page(Of IonX_CCCSep2)()
+            p.pbxSMB.Refresh()
+            Assert.Equal({"IF - In", "Unconnected", "Unconnected", "IG - In", "Unconnected", "Unconnected", "Unconnected"}, Tags(p.lblPort))
         End Using
     End Sub
 
@@ -321,12 +371,14 @@ Public Class SeparatorPagesTests
             Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(p.txtOpt(3), "51"))
             Assert.Single(TypeIn(p.txtOpt(3), "2.5"))
             Assert.Equal({"The value you have entered is not numeric"}, TypeIn(p.txtOpt(3), "x"))
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(p.txtOpt(3), "1e10"))
             Assert.Equal(4, w.Var("CR.Number_Columns").Value)
             ' Fewer columns than the index: the index comes down with them.
             Assert.Empty(TypeIn(p.txtOpt(3), "3"))
             Assert.Equal({3, 3}, {w.Var("CR.Number_Columns").Value, w.Var("CR.Index").Value})
             Assert.Equal("3", p.txtOpt(5).Text)
             Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 3"}, TypeIn(p.txtOpt(5), "4"))
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 3"}, TypeIn(p.txtOpt(5), "1e10"))
             Assert.Empty(TypeIn(p.txtOpt(5), "2"))
             Assert.Equal(2, w.Var("CR.Index").Value)
         End Using
@@ -381,6 +433,8 @@ Public Class SeparatorPagesTests
             Assert.Empty(TypeIn(p.txtOpt(6), "2"))
             Assert.Equal(20.0, w.App.Simulation.CommunicationInterval)
             Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(p.txtOpt(3), "51"))
+            Assert.Equal({"The value you have entered is not" & vbNewLine & "an integer or in the range 1 to 50"}, TypeIn(p.txtOpt(3), "1e10"))
+            Assert.Equal(3, w.Var("IR.Number_Columns").Value)
             w.App.Simulation.State = "Paused"
             Assert.Equal(2, Dialogs(Sub() p.cmdMain(2).PerformClick(), DialogResult.Yes).Count)
             Assert.Equal({1, 2, 3}, PortMap(w, "IR", 3))
