@@ -22,6 +22,7 @@ Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, B
         Dim bUpdateVal As Boolean
         Dim I, J As Integer
         Dim cboTemp As System.Windows.Forms.ComboBox
+        Dim bIncrDisabled As Boolean
 
         On Error GoTo ErrHandler
 
@@ -49,6 +50,7 @@ Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, B
                 ' change are applied, so the flowsheet is updated once they are both set. They are
                 ' turned back on below.
                 Flowsheet.DisableIncrementalUpdate()
+                bIncrDisabled = True
                 X.Value = cboTemp.Text
                 bUpdateVal = True
                 System.Windows.Forms.Application.DoEvents()
@@ -74,6 +76,7 @@ Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, B
                     End If
                 End If
                 Flowsheet.EnableIncrementalUpdate()
+                bIncrDisabled = False
                 EnableControls()
             End If
         Else
@@ -143,6 +146,7 @@ Private Sub cboOption_SelectedIndexChanged(ByVal eventSender As System.Object, B
 
 ErrHandler: 
         Call General.DisplayError("cboOption_SelectedIndexChanged")
+        If bIncrDisabled Then Flowsheet.EnableIncrementalUpdate()
         fraMain.Cursor = System.Windows.Forms.Cursors.Default
 End Sub
 
@@ -207,7 +211,7 @@ Private Sub txtNumLayers_KeyPress(ByVal eventSender As System.Object, ByVal even
             If IsNumeric(.Text) Then
                 ' The column count must be at least the larger of iNumIn and iNumOut, and at most
                 ' 40. For example, with 3 inlets and 5 outlets the allowed range is 5 to 40.
-                If CShort(.Text) >= IIf(iNumOut >= iNumIn, iNumOut, iNumIn) And CShort(.Text) <= 40 Then
+                If Math.Round(CDbl(.Text)) >= IIf(iNumOut >= iNumIn, iNumOut, iNumIn) And Math.Round(CDbl(.Text)) <= 40 Then
                     ' The port checks and table rebuild run only when the count really changes.
                     If ControlContext.Number_Ports.Value <> CShort(.Text) Then
                         fraMain.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -331,6 +335,8 @@ Public Overrides Sub OpenHelp()
     End Sub
 
     Private Function TextWidth(ByVal Str As String) As Single
-        Return CreateGraphics.MeasureString(Str, Font).Width
+        Using g As System.Drawing.Graphics = CreateGraphics()
+            Return g.MeasureString(Str, Font).Width
+        End Using
     End Function
 End Class

@@ -67,6 +67,7 @@ Partial Public Class Chrom_Connect2
             oTmp = Nothing
             bLoading = False
         Catch
+            bLoading = False
             MsgBox("Error occured during value load." & vbNewLine _
                 & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
@@ -190,6 +191,7 @@ Partial Public Class Chrom_Connect2
             End With
             fraMain.Cursor = System.Windows.Forms.Cursors.Default
         Catch
+            fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during option change." & vbNewLine & _
                 Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
@@ -254,7 +256,7 @@ Partial Public Class Chrom_Connect2
                                 ' the minimum-of-3 message. CShort fails on values above 32767,
                                 ' which lands in Err_Handl.
                                 If (0 < CShort(.Text)) Then
-                                    If CInt(.Text) < 3 Then
+                                    If CDbl(.Text) < 3 Then
                                         ' Set before the message box, which takes focus and raises
                                         ' LostFocus. Cleared only after the previous value is
                                         ' restored.
@@ -292,9 +294,12 @@ Partial Public Class Chrom_Connect2
         GoTo EventExitSub
 
 Err_Handl:
+        txtMainLeft = True
         MsgBox("Error during value change." & vbNewLine & _
             Err.Description & vbNewLine & "Number: " & Err.Number, _
             MsgBoxStyle.Critical, fraMain.Text)
+        If oTmp IsNot Nothing Then txtMain(Index).Text = oTmp.Value
+        txtMainLeft = False
         fraMain.Cursor = System.Windows.Forms.Cursors.Default
 
 EventExitSub:

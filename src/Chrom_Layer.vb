@@ -106,8 +106,9 @@ Partial Public Class Chrom_Layer
     End Property
 
     Private Sub Open_Spec()
+        Dim k As Integer
         Try
-            Dim I As Integer, j As Integer, k As Integer, VS As Object, Comp As Object, FN As String
+            Dim I As Integer, j As Integer, VS As Object, Comp As Object, FN As String
             Dim y As New VB6.FixedLengthString(75), State As Boolean, sMsg As String, t As Integer
             Dim sPath As String, NumberOfCases As Integer
 
@@ -255,6 +256,7 @@ Partial Public Class Chrom_Layer
                 End If
             End With
         Catch
+            If k <> 0 Then FileClose(k)
             MsgBox("Serious error in file handling." & VbCrLf & Err.Description & " " & VbCrLf & _
                 "Number: " & Err.Number, MsgBoxStyle.Critical + _
                 MsgBoxStyle.OKOnly, fraMain.Text)
@@ -262,8 +264,9 @@ Partial Public Class Chrom_Layer
     End Sub
 
     Private Sub Save_Spec()
+        Dim k As Integer
         Try
-            Dim I As Integer, k As Integer, VS As Object, FN As String
+            Dim I As Integer, VS As Object, FN As String
             Dim y As New VB6.FixedLengthString(75), sVar As Object, sTab As Object, t As Integer
             Dim sPath As String, NumberOfCases As Integer, temp As VarInfo
             Dim A As Integer, b As Integer, C As Integer
@@ -377,6 +380,7 @@ Partial Public Class Chrom_Layer
                 End If
             End With
         Catch
+            If k <> 0 Then FileClose(k)
             MsgBox("Serious error in file handling", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, fraMain.Text)
         End Try
     End Sub
@@ -511,17 +515,20 @@ LoadErr:
             Next
             For Each TXT In txtOptions
                 With TXT
-                    VarSet = Flowsheet.Resolve(strName & "." & .Tag)
-                    .Text = VarSet.Value
+                    If Not (.Tag Like "Npart" And strTypeName Like "ionx*") Then
+                        VarSet = Flowsheet.Resolve(strName & "." & .Tag)
+                        .Text = VarSet.Value
+                    End If
                 End With
             Next
             VarSet = Nothing
             strName = Me.ControlContext.Name
             strTypeName = Me.ControlContext.TypeName
-            ' Port type is re-read only for types whose name contains "smb".
-            If strTypeName Like "*smb*" Then
+            ' Port type is re-read for types other than the two column names, as in StartUp.
+            If Not (strTypeName Like strColName Or strTypeName Like strIColName) Then
                 strPortType = ControlContext.Port_Material_Balance.Value
             End If
+            If Not strTypeName Like "ionx*" Then strBedType = ControlContext.Bed_Type.Value
 
             Call Validate_Options()
         Catch
@@ -655,6 +662,7 @@ LoadErr:
             End Select
             Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
         Catch
+            Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during option change." & VbCrLf & Err.Description & VbCrLf & _
                 "Number: " & Err.Number, MsgBoxStyle.Critical + _
                 MsgBoxStyle.OKOnly, fraMain.Text)
@@ -789,6 +797,7 @@ LoadErr:
             End Select
             Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
         Catch
+            Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during button click." & VbCrLf & Err.Description & " " & VbCrLf & _
                 "Number: " & Err.Number, MsgBoxStyle.Critical + _
                 MsgBoxStyle.OKOnly, fraMain.Text)
@@ -864,9 +873,10 @@ LoadErr:
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Dim Index As Short = txtOptions.GetIndex(eventSender)
         On Error GoTo ValErr
+        Dim var As Object
         Me.fraMain.Cursor = System.Windows.Forms.Cursors.WaitCursor
         With Me.txtOptions(Index)
-            Dim var As Object = Flowsheet.Resolve(strName & "." & .Tag)
+            var = Flowsheet.Resolve(strName & "." & .Tag)
             Select Case KeyAscii
                 Case 27
                     .Text = var.Value
@@ -877,9 +887,8 @@ LoadErr:
                     If IsNumeric(.Text) Then
                         Select Case Index
                             Case 1 'layers
-                                ' CShort rounds fractions, so "3.6" passes as 4. It raises an
-                                ' error above 32767, which goes to ValErr.
-                                If CShort(.Text) >= 4 Then
+                                ' CShort raises an error above 32767, which goes to ValErr.
+                                If CDbl(.Text) >= 4 And CShort(.Text) >= 4 Then
                                     If var.Value <> .Text Then
                                         var.Value = .Text
                                     End If
@@ -896,7 +905,7 @@ LoadErr:
                                 End If
                             Case 2 'collocation points
                                 ' The accepted range is 3 to 7 inclusive.
-                                If CShort(.Text) >= 3 And CShort(.Text) <= 7 Then
+                                If CDbl(.Text) >= 3 And CDbl(.Text) <= 7 Then
                                     If var.Value <> .Text Then
                                         var.Value = .Text
                                     End If
@@ -909,7 +918,7 @@ LoadErr:
                                     txtBoxLeaveHandled = False
                                 End If
                             Case 11 'npart
-                                If CShort(.Text) >= 4 Then
+                                If CDbl(.Text) >= 4 And CShort(.Text) >= 4 Then
                                     If var.Value <> .Text Then
                                         var.Value = .Text
                                     End If
@@ -941,9 +950,13 @@ LoadErr:
         Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
         GoTo EventExitSub
 ValErr:
+        txtBoxLeaveHandled = True
         MsgBox("Error during value change." & VbCrLf & Err.Description & VbCrLf & _
             "Number: " & Err.Number, MsgBoxStyle.Critical + _
             MsgBoxStyle.OKOnly, fraMain.Text)
+        If var IsNot Nothing Then txtOptions(Index).Text = var.Value
+        txtBoxLeaveHandled = False
+        Me.fraMain.Cursor = System.Windows.Forms.Cursors.Default
 EventExitSub:
         ' A KeyAscii of 0 marks the key handled so Enter or Esc never reaches the text box. After
         ' an error the key keeps its original value unless it was already cleared.

@@ -262,15 +262,17 @@ Partial Public Class IonX_Layer2
 
 ErrHandler:
 
+        If lFileNumO <> 0 Then FileClose(lFileNumO)
         MsgBox("Serious error in file handling." & vbNewLine & Err.Description & " " & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
 
     End Sub
 
     Private Sub Save_Spec()
 
+        Dim lFileNumO As Integer
+
         Try
 
-            Dim lFileNumO As Integer
 
             Dim i As Integer
             Dim j As Integer
@@ -452,6 +454,7 @@ ErrHandler:
             End With
 
         Catch ex As Exception
+            If lFileNumO <> 0 Then FileClose(lFileNumO)
             Call DisplayError("Save_Spec")
         End Try
 
@@ -650,6 +653,8 @@ ErrHandler:
 
         Catch ex As Exception
 
+            bLoading = False
+
             MsgBox("Error occured during value load." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
 
         End Try
@@ -811,6 +816,7 @@ ErrHandler:
             fraMain.Cursor = System.Windows.Forms.Cursors.Default
 
         Catch ex As Exception
+            fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during option change." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
         End Try
 
@@ -894,6 +900,7 @@ ErrHandler:
 
         Catch ex As Exception
 
+            fraMain.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("Error during button click." & vbNewLine & Err.Description & " " & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
 
         End Try
@@ -1057,6 +1064,8 @@ ErrHandler:
                     lLastHelpID = 315
                 Case 3
                     lLastHelpID = 326
+                Case 4
+                    lLastHelpID = 294
                 Case Else
 
             End Select
@@ -1108,7 +1117,7 @@ ErrHandler:
                         Case 1
                             ' Nodes must be 4 or more. CShort fails above 32767, and the error
                             ' handler then shows its message instead.
-                            If CShort(EntryText.Text) >= 4 Then
+                            If CDbl(EntryText.Text) >= 4 And CShort(EntryText.Text) >= 4 Then
                                 If var.Value <> EntryText.Text Then var.Value = EntryText.Text
                             Else
                                 txtOptLeft = True
@@ -1117,7 +1126,7 @@ ErrHandler:
                                 txtOptLeft = False
                             End If
                         Case 11
-                            If CShort(EntryText.Text) >= 4 Then
+                            If CDbl(EntryText.Text) >= 4 And CShort(EntryText.Text) >= 4 Then
                                 If var.Value <> EntryText.Text Then var.Value = EntryText.Text
                             Else
                                 txtOptLeft = True
@@ -1147,7 +1156,11 @@ ErrHandler:
 
 ErrHandler:
 
+        fraMain.Cursor = System.Windows.Forms.Cursors.Default
+        txtOptLeft = True
         MsgBox("Error during value change." & vbNewLine & Err.Description & vbNewLine & "Number: " & Err.Number, MsgBoxStyle.Critical, fraMain.Text)
+        If var IsNot Nothing Then txtOptions(Index).Text = var.Value
+        txtOptLeft = False
 
 EventExitSub:
 

@@ -52,7 +52,7 @@ Public Class DisplayLangmuir
 
         If e.KeyChar = Chr(27) Then 'Process Esc key press
             isChanging = True
-            theTextBox.Text = FormatValue(lastValue)
+            If isEditing Then theTextBox.Text = FormatValue(lastValue)
             isChanging = False
             isEditing = False
             e.Handled = True
@@ -60,7 +60,8 @@ Public Class DisplayLangmuir
             isEditing = True
 
 
-            If Not (IsNumeric(theTextBox.Text)) Then
+            Dim enteredValue As Double
+            If Not Double.TryParse(theTextBox.Text, enteredValue) Then
                 ' The message box takes focus, which raises LostFocus and calls txt_KeyPress
                 ' again. isChanging makes that call return early instead of showing a second
                 ' message.
@@ -75,22 +76,22 @@ Public Class DisplayLangmuir
                 Select Case theTextBox.Name
                     Case "txtqmA"
                         txtqmA_Leave(sender, e)
-                        If Not (sender.Text.Equals(Me.txtqmA.Text)) Then
+                        If Not (Double.Parse(txtqmA.Text).Equals(theIsotherm.qm(0))) Then
                             theIsotherm.qm(0) = Double.Parse(txtqmA.Text)
                         End If
                     Case "txtqmB"
                         txtqmB_Leave(sender, e)
-                        If Not (sender.Text.Equals(Me.txtqmB.Text)) Then
+                        If Not (Double.Parse(txtqmB.Text).Equals(theIsotherm.qm(1))) Then
                             theIsotherm.qm(1) = Double.Parse(txtqmB.Text)
                         End If
                     Case "txtbA"
                         txtbA_Leave(sender, e)
-                        If Not (sender.Text.Equals(Me.txtbA.Text)) Then
+                        If Not (Double.Parse(Me.txtbA.Text).Equals(theIsotherm.b(0))) Then
                             theIsotherm.b(0) = Double.Parse(Me.txtbA.Text)
                         End If
                     Case "txtbB"
                         txtbB_Leave(sender, e)
-                        If Not (sender.Text.Equals(Me.txtbA.Text)) Then
+                        If Not (Double.Parse(txtbB.Text).Equals(theIsotherm.b(1))) Then
                             theIsotherm.b(1) = Double.Parse(txtbB.Text)
                         End If
                 End Select
@@ -103,10 +104,9 @@ Public Class DisplayLangmuir
             e.Handled = True
         Else
             ' KeyPress fires before the character reaches the box, so the first key of an edit
-            ' saves the value shown before editing for Esc to restore. The text must parse at this
-            ' point, because Double.Parse throws otherwise.
+            ' saves the value shown before editing for Esc to restore.
             If (Not isEditing) Then
-                lastValue = Double.Parse(theTextBox.Text)
+                Double.TryParse(theTextBox.Text, lastValue)
                 isEditing = True
             End If
         End If
