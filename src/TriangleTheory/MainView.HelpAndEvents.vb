@@ -2,7 +2,7 @@ Namespace TriangleTheory
 Partial Public Class MainView
     Inherits UserControl
 
-#If False Then ' The full property in MainView.4.vb is the one built.
+#If False Then ' The full property in MainView.ContextAndPlane.vb is the one built.
     ''' <summary>
     ''' Declared as Object and read late-bound by CallHelp2. The host must set it before OpenHelp is
     ''' called.
