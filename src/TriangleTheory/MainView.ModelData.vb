@@ -24,7 +24,7 @@ Partial Public Class MainView
 
         If mvarControlContext Is Nothing Then Exit Sub
 
-        Dim oTark As Object = mvarControlContext.TriT
+        Dim oTriT As Object = mvarControlContext.TriT
         ' bLoading stays True while fields are filled so other handlers can tell a load from a
         ' user edit; it is reset only after the plane update below.
         bLoading = True
@@ -40,22 +40,22 @@ Partial Public Class MainView
         If bMassBase Then
             oNewField = mvarControlContext.Hb
             txtColumnL.Text = FormatValue(oNewField.Value("CurrentUnits"))
-            oTark.Clength.value = oNewField.Value("CurrentUnits")
-            oTark.Clength.units = oNewField.Units
+            oTriT.Clength.value = oNewField.Value("CurrentUnits")
+            oTriT.Clength.units = oNewField.Units
             cboColumnLUOM.SelectedItem = oNewField.Units
             oNewField = mvarControlContext.Ei("BaseUnits")
             txtColumnEi.Text = FormatValue(oNewField.Value("CurrentUnits"))
-            oTark.ExtVoidage.value = oNewField.Value("CurrentUnits")
+            oTriT.ExtVoidage.value = oNewField.Value("CurrentUnits")
             oNewField = mvarControlContext.Ep("BaseUnits")
             txtColumnEp.Text = FormatValue(oNewField.Value("CurrentUnits"))
-            oTark.IntVoidage.value = oNewField.Value("CurrentUnits")
+            oTriT.IntVoidage.value = oNewField.Value("CurrentUnits")
 
             If bSingleComponent Then
                 oNewField = mvarControlContext.RHOs
                 txtColumnRHOp.Text = FormatValue(oNewField.Value("CurrentUnits"))
                 cboColumnRHOpUOM.SelectedItem = oNewField.Units
-                oTark.SolidDensity.value = oNewField.Value("CurrentUnits")
-                oTark.SolidDensity.units = oNewField.Units
+                oTriT.SolidDensity.value = oNewField.Value("CurrentUnits")
+                oTriT.SolidDensity.units = oNewField.Units
             End If
         Else
             iNPorts = mvarControlContext.Number_Ports.Value
@@ -85,16 +85,16 @@ Partial Public Class MainView
         oNewField = mvarControlContext.Db
         txtColumnDia.Text = FormatValue(oNewField.value("CurrentUnits"))
         cboColumnDiaUOM.selectedItem = oNewField.units
-        oTark.CDiam.value = oNewField.Value("CurrentUnits")
-        oTark.CDiam.units = oNewField.Units
+        oTriT.CDiam.value = oNewField.Value("CurrentUnits")
+        oTriT.CDiam.units = oNewField.Units
 
         ' Enable density if single component on mass base...
         lblColumnRHOp.Enabled = bSingleComponent
         txtColumnRHOp.Enabled = bSingleComponent
         cboColumnRHOpUOM.Enabled = bSingleComponent
         chkMassBased.Checked = bSingleComponent
-        oTark.MassBased.Value = bSingleComponent
-        oTark.IsothermType.Value = mvarControlContext.Isotherm_Form.Value
+        oTriT.MassBased.Value = bSingleComponent
+        oTriT.IsothermType.Value = mvarControlContext.Isotherm_Form.Value
 
         ' Only the listed forms are passed on; any other string leaves IsothForm empty, so the
         ' isotherm plane is not loaded from the model.
