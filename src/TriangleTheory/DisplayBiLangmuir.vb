@@ -89,8 +89,8 @@ Public Class DisplayBiLangmuir
             Exit Sub
         ElseIf e.KeyChar = Chr(13) Then
             isEditing = True
-            ' IsNumeric and Double.Parse can disagree on some inputs. Anything rejected here is
-            ' reset to the saved value, and the model is not touched.
+            ' Text that Double.Parse cannot read is reset to the saved value, and the model is
+            ' not touched.
             Dim enteredValue As Double
             If Not Double.TryParse(theControl.Text, enteredValue) Then
                 isChanging = True
