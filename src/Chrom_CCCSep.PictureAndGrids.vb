@@ -11,17 +11,14 @@ Partial Public Class Chrom_CCCSep
         ' Nothing can be drawn until the control has a context.
         If ControlContext Is Nothing Then Exit Sub
 
-        Dim myPen As System.Drawing.Pen = Nothing
-        Dim myNewPen As System.Drawing.Pen = Nothing
-        Dim myRedPen As System.Drawing.Pen = Nothing
+        Dim myPen As New System.Drawing.Pen(Color.Black, 1)
+        Dim myNewPen As New System.Drawing.Pen(Color.Black, 1.0F) With {.DashStyle = Drawing2D.DashStyle.Solid}
+        Dim myRedPen As New System.Drawing.Pen(Color.Red, 2.0F)
         Try
             Dim myDash() As Single = {4.0F, 3.0F}
             Dim myGraph As Drawing.Graphics = e.Graphics
-            myPen = New System.Drawing.Pen(Color.Black, 1)
             myPen.DashStyle = Drawing2D.DashStyle.Dash
             myPen.DashPattern = myDash
-            myNewPen = New System.Drawing.Pen(Color.Black, 1.0F) With {.DashStyle = Drawing2D.DashStyle.Solid}
-            myRedPen = New System.Drawing.Pen(Color.Red, 2.0F)
 
             '---------- Draw SMB ---------
             StartX = pbxSMB.ClientRectangle.Left
@@ -181,9 +178,9 @@ Partial Public Class Chrom_CCCSep
             ' event.
             ChromShared.General.DisplayError("pbxSMB_Paint")
         Finally
-            If myPen IsNot Nothing Then myPen.Dispose()
-            If myNewPen IsNot Nothing Then myNewPen.Dispose()
-            If myRedPen IsNot Nothing Then myRedPen.Dispose()
+            myPen.Dispose()
+            myNewPen.Dispose()
+            myRedPen.Dispose()
         End Try
     End Sub
     ''' <summary>
