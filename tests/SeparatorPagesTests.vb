@@ -5,13 +5,13 @@ Imports Xunit
 
 Public Class SeparatorPagesTests
 
-    ''' <summary>Edits a cell of the grid as the page's own Enter key does: enter edit mode, type, exit.</summary>
-    Private Shared Function Edit(ByVal g As UltraGrid, ByVal row As Integer, ByVal column As String, ByVal text As String) As List(Of String)
+    ''' <summary>Edits a cell of the grid as the page's own Enter key does: enter edit mode, type, exit; with escape, presses Escape instead of exiting.</summary>
+    Private Shared Function Edit(ByVal g As UltraGrid, ByVal row As Integer, ByVal column As String, ByVal text As String, Optional ByVal escape As Boolean = False) As List(Of String)
         Return Dialogs(Sub()
                            g.ActiveCell = g.Rows(row).Cells(column)
                            g.PerformAction(UltraGridAction.EnterEditMode)
                            CType(g.Controls(0), DataGridView).EditingControl.Text = text
-                           g.PerformAction(UltraGridAction.ExitEditMode)
+                           If escape Then Raise(g, "OnKeyDown", New KeyEventArgs(Keys.Escape)) Else g.PerformAction(UltraGridAction.ExitEditMode)
                        End Sub)
     End Function
 
@@ -225,20 +225,12 @@ Public Class SeparatorPagesTests
         End Using
     End Sub
 
-    ''' <summary>Types into a cell of the grid and presses Escape.</summary>
-    Private Shared Sub EditAndEscape(ByVal g As UltraGrid, ByVal row As Integer, ByVal column As String, ByVal text As String)
-        g.ActiveCell = g.Rows(row).Cells(column)
-        g.PerformAction(UltraGridAction.EnterEditMode)
-        CType(g.Controls(0), DataGridView).EditingControl.Text = text
-        Raise(g, "OnKeyDown", New KeyEventArgs(Keys.Escape))
-    End Sub
-
     <Fact>
     Public Sub AShiftEditCancelledWithEscapeIsNotStoredAndTheNextEditIs()
         Using w As New FarmWindow("SeparatorPages.flowsheet", "CS")
             Dim p As Chrom_CCCSep2 = w.Page(Of Chrom_CCCSep2)()
             p.cboOption(7).Text = "Asynchronous"
-            EditAndEscape(p.UltraGrid1, 1, "Async Shift", "0.5")
+            Edit(p.UltraGrid1, 1, "Async Shift", "0.5", escape:=True)
             Assert.Equal(0.0, w.Var("CS.Inlet_Port_Shift(F)").Value)
             Assert.Empty(Edit(p.UltraGrid1, 1, "Initial Port", "4"))
             Assert.Equal(4, w.Var("CS.Initial_Inlet_Port(F)").Value)
@@ -246,7 +238,7 @@ Public Class SeparatorPagesTests
         Using w As New FarmWindow("SeparatorPages.flowsheet", "IX")
             Dim p As IonX_CCCSep2 = w.Page(Of IonX_CCCSep2)()
             p.cboOption(7).Text = "Asynchronous"
-            EditAndEscape(p.UltraGrid1, 1, "Async Shift", "0.5")
+            Edit(p.UltraGrid1, 1, "Async Shift", "0.5", escape:=True)
             Assert.Equal(0.0, w.Var("IX.Inlet_Port_Shift(IG)").Value)
             Assert.Empty(Edit(p.UltraGrid1, 1, "Initial Port", "3"))
             Assert.Equal(3, w.Var("IX.Initial_Inlet_Port(IG)").Value)
