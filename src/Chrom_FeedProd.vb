@@ -27,9 +27,6 @@ Imports ChromShared
         Dim strBlocktype As String
 
         Dim blResult As Boolean
-        ' This local hides the field of the same name, so Load_Buttons and Load_Values never see
-        ' the value computed here.
-        Dim blPeriodic As Boolean
         Dim blHasInjectionFeed As Boolean
         Dim blHasColumn As Boolean
         Dim blHasSeparator As Boolean

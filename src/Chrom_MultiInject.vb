@@ -260,11 +260,9 @@ Imports ChromShared
             Dim PropertyValue As Object
             Dim cboBox As System.Windows.Forms.ComboBox
 
-            ' Each box is emptied before its check. The loop stops at the first box that differs
-            ' from the block, so later boxes keep their items until LoadValues refills them.
+            ' The loop stops at the first box that differs from the block.
             For Each cboBox In cboOption
                 With cboBox
-                    .Items.Clear()
                     'UPGRADE_WARNING: Couldn't resolve default property of object Flowsheet. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                     PropertyValue = Flowsheet.Resolve(ControlContext.GetPath & "." & .Tag)
                     'UPGRADE_WARNING: Couldn't resolve default property of object PropertyValue.Value. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'

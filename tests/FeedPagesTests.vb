@@ -54,7 +54,8 @@ Public Class FeedPagesTests
     Public Sub FeedProdEditsTheFeedSpecAndItsAccumulationButtonFollowsReporting()
         Using w As New FarmWindow("FeedPages.flowsheet", "F1")
             Dim p As Chrom_FeedProd = w.Page(Of Chrom_FeedProd)()
-            Assert.Equal({"Specify", "Results", "Accumulation", "Help"}, p.cmdButtons.Select(Function(b) b.Text))
+            ' The multi-injector's continuous outlet flowrate makes the flowsheet periodic.
+            Assert.Equal({"Chromatogram", "Results", "Accumulation", "Help"}, p.cmdButtons.Select(Function(b) b.Text))
             Assert.True(p.fraSpec.Visible)
             Assert.Equal("Component Concentrations", p.cboSpec.Text)
 
@@ -84,15 +85,17 @@ Public Class FeedPagesTests
 
     ''' <summary>
     ''' The block scan: a cycle creator alone makes the flowsheet cyclic, an injection feed does not,
-    ''' and multi-injectors override both by their outlet flowrate mode.
+    ''' and multi-injectors override both by their outlet flowrate mode; only a continuous one makes
+    ''' the first button Chromatogram.
     ''' </summary>
     <Theory>
-    <InlineData("FeedPagesStreams.flowsheet", True)>
-    <InlineData("FeedPages.flowsheet", True)>
-    <InlineData("FeedPagesOrganizer.flowsheet", False)>
-    Public Sub FeedProdSetsCyclicFromTheTopologyAndTheMultiInjectModes(ByVal file As String, ByVal cyclic As Boolean)
+    <InlineData("FeedPagesStreams.flowsheet", True, "Specify")>
+    <InlineData("FeedPages.flowsheet", True, "Chromatogram")>
+    <InlineData("FeedPagesOrganizer.flowsheet", False, "Specify")>
+    Public Sub FeedProdSetsCyclicFromTheTopologyAndTheMultiInjectModes(ByVal file As String, ByVal cyclic As Boolean, ByVal first As String)
         Using w As New FarmWindow(file, "F1")
             Assert.Equal(cyclic, w.Var("Global.Cyclic").Value)
+            Assert.Equal(first, w.Page(Of Chrom_FeedProd)().cmdButtons(1).Text)
         End Using
     End Sub
 
@@ -108,6 +111,12 @@ Public Class FeedPagesTests
             Assert.False(p.lblOption(4).Enabled)
             Assert.False(p.cmdMain(2).Enabled)
             Assert.True(w.Var("MI1.Set_Cycle_Time").Value)
+            ' A tick with nothing changed on the block reloads nothing, so the cyclic flag that
+            ' another page set stays.
+            w.Var("Global.Cyclic").Value = True
+            Raise(p.tmrUpdate, "OnTick", EventArgs.Empty)
+            Assert.True(w.Var("Global.Cyclic").Value)
+            Assert.Equal({"Single", "Continuous"}, Items(p.cboOption(0)))
 
             p.cboOption(0).SelectedIndex = 1
             Assert.Equal("Continuous", w.Var("MI1.Injection_Mode").Value)
