@@ -100,6 +100,35 @@ Public Class TriangleTheoryTests
         End Using
     End Sub
 
+    ' Lambda loaded from the model is the mean of IP(1) of A and B (3 and 1), however often it is
+    ' loaded; on a mass basis the plane's offset is lambda times the packing density.
+    <Fact>
+    Public Sub TheModifiedLangmuirLambdaIsTheModelsMeanAndScaledOnAMassBasis()
+        Using w As FarmWindow = Open()
+            w.Var("TT1.IP(2,A)").Value = 9.67
+            w.Var("TT1.IP(3,A)").Value = 0.127
+            w.Var("TT1.IP(2,B)").Value = 9.67
+            w.Var("TT1.IP(3,B)").Value = 0.045
+            LoadFromUnit(Of DisplayModifiedLangmuir)(w, "Linear with Extended Langmuir")
+            Dim panel As DisplayModifiedLangmuir = LoadFromUnit(Of DisplayModifiedLangmuir)(w, "Linear with Extended Langmuir")
+            Assert.Equal("2", panel.txtLambda.Text)
+            Assert.Equal(2.0, w.Var("TT1.TriT.Lambda").Value)
+
+            View(w).chkMassBased.Checked = True
+            Assert.Equal(2.0 * 1490, panel.SolutionPlane.Offset)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheStoichiometricPanelStoresTheChosenDesorbent()
+        Using w As FarmWindow = Open()
+            w.Var("TT1.IP(2,A)").Value = 2.67
+            w.Var("TT1.IP(2,B)").Value = 1.0
+            LoadFromUnit(Of DisplayStiochiometric)(w, "Stoichiometric Equilibrium").cboDesorbComp.SelectedItem = "D"
+            Assert.Equal("D", w.Var("TT1.TriT.Desorb").Value)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ModeOneGivesTheZoneAndExternalFlowsOfThePointAndOneFlow()
         Using w As FarmWindow = Open()
@@ -242,11 +271,13 @@ Public Class TriangleTheoryTests
             Near(4, v.txtSolPlaneM1LimitL.Text)
 
             StartEditingAndTypeIn(v.txtColumnL, "60")
+            v.chkMassBased.Checked = True
+            v.txtColumnRHOp.Text = "1200"
             panel.txtLinearHA.Text = "5"
             v.btnUpdatePlane2.PerformClick()
-            v.chkMassBased.Checked = True
             v.cmdCommitData.PerformClick()
             Assert.Equal(60.0, w.Var("TT1.Hb").Value("cm"))
+            Assert.Equal(1200.0, w.Var("TT1.RHOs").Value("kg/m3"))
             Assert.Equal(5.0, w.Var("TT1.IP(1,A)").Value)
             Assert.Equal(0.0, w.Var("TT1.IP(2,A)").Value)
             Assert.Equal("Mass Base g/g", w.Var("TT1.IsothermLoadingBase").Value)
@@ -264,6 +295,7 @@ Public Class TriangleTheoryTests
             v.tabMain.SelectedTab = v.tpgColumnConfig
             Dialogs(Sub() v.cmdLoadData.PerformClick())
             Assert.Equal("60", v.txtColumnL.Text)
+            Assert.Equal({60.0, 0.42, 0.21}, {"Clength", "ExtVoidage", "IntVoidage"}.Select(Function(m) CDbl(w.Var("TT1.TriT." & m).Value)))
             Assert.Equal("3", v.pnlIsotherm.Controls.OfType(Of DisplayLinear)().Single().txtLinearHA.Text)
 
             v.cmdCommitData.PerformClick()
@@ -382,6 +414,16 @@ Public Class TriangleTheoryTests
         v.tabMain.SelectedTab = v.tpgSepPlane
         v.btnUpdatePlane.PerformClick()
         Return v
+    End Function
+
+    ' Loads the unit's data, with its isotherm of the given form, into the view on its column tab;
+    ' returns the isotherm panel.
+    Private Shared Function LoadFromUnit(Of T As Control)(ByVal w As FarmWindow, ByVal form As String) As T
+        Dim v As MainView = View(w)
+        w.Var("TT1.Isotherm_Form").Value = form
+        v.tabMain.SelectedTab = v.tpgColumnConfig
+        Dialogs(Sub() v.cmdLoadData.PerformClick())
+        Return v.pnlIsotherm.Controls.OfType(Of T)().Single()
     End Function
 
     ' Types text into a box as a user does: a first key starts the edit, then the text and Enter.

@@ -41,7 +41,8 @@ Public Class DisplayModifiedLangmuir : Inherits DisplayIsotherm
     End Sub
     Public Overrides Sub UpdateDisplayParams()
         With thePlane
-            .Offset = theIsotherm.lambda
+            ' Scaled by rhop on a mass basis, as UpdatePlaneParams does.
+            .Offset = theIsotherm.lambda * If(.MassBasedIsotherm, .rhop, 1.0#)
             txtLambda.Text = FormatValue(theIsotherm.lambda)
             txtqmA.Text = FormatValue(theIsotherm.qm(0))
             txtqmB.Text = FormatValue(theIsotherm.qm(1))
@@ -223,10 +224,11 @@ Public Class DisplayModifiedLangmuir : Inherits DisplayIsotherm
                 ' Lambda is shared by both components, so each contributes half of its IP(1)
                 ' value; 0.4 and 0.6 together contribute 0.5.
                 ModelValue = theModel.Resolve("IP(1,""" & CompName(0) & """)")
-                If Not (ModelValue Is Nothing) Then theIsotherm.lambda += ModelValue.Value / 2
+                If Not (ModelValue Is Nothing) Then lambda += ModelValue.Value / 2
 
                 ModelValue = theModel.Resolve("IP(1,""" & CompName(1) & """)")
-                If Not (ModelValue Is Nothing) Then theIsotherm.lambda += ModelValue.Value / 2
+                If Not (ModelValue Is Nothing) Then lambda += ModelValue.Value / 2
+                theIsotherm.lambda = lambda
             End If
             If Not CompName(0).Equals("High") Then
                 ModelValue = theModel.Resolve("IP(2,""" & CompName(0) & """)")

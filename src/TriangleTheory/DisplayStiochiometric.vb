@@ -353,7 +353,7 @@ Public Class DisplayStiochiometric
         ' The real-time handlers do nothing until GetFromModel or InitialiseFromModel has set the
         ' context.
         If mvarControlContext IsNot Nothing Then
-            mvarControlContext.TriT.Desorb.value = cboDesorbComp.SelectedValue
+            mvarControlContext.TriT.Desorb.value = cboDesorbComp.SelectedItem
         End If
 
     End Sub

@@ -74,11 +74,17 @@ Partial Public Class MainView
             txtColumnL.Text = FormatValue(VoidFrac)
             ' Column 1 units are shown because every averaged value above was converted to them.
             cboColumnLUOM.SelectedItem = mvarControlContext.Hb_Column(1).units
+            oTriT.Clength.value = VoidFrac
+            oTriT.Clength.units = mvarControlContext.Hb_Column(1).units
             txtColumnEi.Text = FormatValue(IntEp)
+            oTriT.ExtVoidage.value = IntEp
             txtColumnEp.Text = FormatValue(TotalIntHold)
+            oTriT.IntVoidage.value = TotalIntHold
             If bSingleComponent Then
                 txtColumnRHOp.Text = FormatValue(SolDens)
                 cboColumnRHOpUOM.SelectedItem = mvarControlContext.RHOs_Column(1).units
+                oTriT.SolidDensity.value = SolDens
+                oTriT.SolidDensity.units = mvarControlContext.RHOs_Column(1).units
             End If
         End If
 
@@ -132,7 +138,7 @@ Partial Public Class MainView
     End Sub
 
 
-    Private Sub tabMain_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabMain.TabIndexChanged
+    Private Sub tabMain_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabMain.SelectedIndexChanged
         ' Runs only for the tab at index 4.
         If tabMain.SelectedIndex = 4 Then
             If Me.PlaneIsotherm Is Nothing Or Me.oPlane Is Nothing Then

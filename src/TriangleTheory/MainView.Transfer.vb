@@ -129,10 +129,8 @@ Partial Public Class MainView
         Dim blnIdenticalColumnAssumption As Boolean
         blnIdenticalColumnAssumption = mvarControlContext.Column_Assumption.Value.Equals("Identical")
         Dim bMassBasedIsotherm As Boolean
-        ' Read before the loading basis is rewritten further down, so RHOs is written only when
-        ' the model was already mass based on entry. It is not decided by
-        ' oPlane.MassBasedIsotherm.
-        bMassBasedIsotherm = mvarControlContext.IsothermLoadingBase.Value.Equals("Mass Base g/g")
+        ' RHOs is written when the basis committed below, the plane's, is mass based.
+        bMassBasedIsotherm = oPlane.MassBasedIsotherm
         'should use standardunits
         olr = mvarControlContext.Resolve("Db")
         ' The diameter is scalar in both column assumptions.
